@@ -1,0 +1,51 @@
+Partial Class FrmMain
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents RadMenuSeparatorItem28 As Telerik.WinControls.UI.RadMenuSeparatorItem
+    Friend WithEvents MenuSupportForum As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuHomePage As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuSeparatorItem29 As Telerik.WinControls.UI.RadMenuSeparatorItem
+    Friend WithEvents MenuAbout As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents CommandBarStripSelectionBrush As Telerik.WinControls.UI.CommandBarStripElement
+    Friend WithEvents CommandBarLabelSelectionBrushTitle As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents TSBtnSelectionBrushRectangular As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnSelectionBrushCircular As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents CommandBarSeparator27 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarLabel14 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents TSBtnSelectionBrushWi As Telerik.WinControls.UI.CommandBarTextBox
+    Friend WithEvents CommandBarLabel15 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents TSBtnSelectionBrushHe As Telerik.WinControls.UI.CommandBarTextBox
+    Friend WithEvents TSSelectionBrushSeparator1 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CtlSelectionBrushTension As PosIpCtl_2010.CtlPosPopupCombSlider
+    Friend WithEvents CtlSelectionBrushTolerance As PosIpCtl_2010.CtlPosPopupCombSlider
+    Friend WithEvents CommandBarHostItemSelectionBrushTolerance As Telerik.WinControls.UI.CommandBarHostItem
+    Friend WithEvents CommandBarHostItemSelectionBrushTension As Telerik.WinControls.UI.CommandBarHostItem
+    Friend WithEvents CommandBarLabel16 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents TSBtnMagicSelectionBrushMode As Telerik.WinControls.UI.CommandBarDropDownButton
+    Friend WithEvents TSBtnMagicSelectionBrushMode_Inside As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnMagicSelectionBrushMode_Outside As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnMagicSelectionBrushMode_DirectSelectFillHoles As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnMagicSelectionBrushMode_DirectSelect As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSSelectionBrushLblSpace1 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents TSSelectionBrushSeparator2 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents TSBtnPaintBrushes As Telerik.WinControls.UI.CommandBarSplitButton
+    Friend WithEvents CommandBarLabelSelectionBrushUnits As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarStripPaintBrush As Telerik.WinControls.UI.CommandBarStripElement
+    Friend WithEvents CommandBarLabelPaintBrush1 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents TSBtnPaintBrushShapeRect As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushShapeCirc As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushShapeTri As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushShapeHeart As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushShapeMisc1 As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushShapeMisc2 As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushShapeMisc3 As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushShapeMisc4 As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents CommandBarHostItemCustomPaintBrush As Telerik.WinControls.UI.CommandBarHostItem
+    Friend WithEvents CommandBarSeparator28 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents TSLblPaintBrushSpace1 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarLabelPaintBrush2 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarLabelPaintBrush3 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents TSBtnPaintBrushWi As Telerik.WinControls.UI.CommandBarTextBox
+    Friend WithEvents TSBtnPaintBrushHe As Telerik.WinControls.UI.CommandBarTextBox
+    Friend WithEvents CommandBarLabelPaintBrushUnits As Telerik.WinControls.UI.CommandBarLabel
+End Class

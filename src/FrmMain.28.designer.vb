@@ -1,0 +1,51 @@
+Partial Class FrmMain
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents CtlPosPopupBrushShapeSelect2 As PosIpCtl_2010.CtlPosPopupBrushShapeSelect
+    Friend WithEvents TimerRefreshBrush As System.Windows.Forms.Timer
+    Friend WithEvents TSBtnPaintBrushesGeo As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnPaintBrushesTemplates As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents CommandBarSeparator6 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarLabelPaintBrushAngle As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarTextBoxPaintBrushAngle As Telerik.WinControls.UI.CommandBarTextBox
+    Friend WithEvents CommandBarLabel4 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarSeparator9 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents TSBtnPaintBrushAntiAlias As Telerik.WinControls.UI.CommandBarDropDownButton
+    Friend WithEvents TSBtnPaintBrushAntiAliasON As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnPaintBrushAntiAliasOFF As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnPaintBrushFlipH As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushFlipV As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushInvert As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents CommandBarSeparator17 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents TSBtnPaintBrushDefaultBrushEffect As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushEffectOutline As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushEffectWetEdge As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents CommandBarSeparator29 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarSeparator30 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarHostItemPaintBrushTexture As Telerik.WinControls.UI.CommandBarHostItem
+    Friend WithEvents CtlPaintBrushTexture As PosIpCtl_2010.CtlPopupTextureSelector
+    Friend WithEvents TSLblPaintBrushTexture As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents TSLblPaintBrushSpace2 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents TSBtnPatternFillBrush As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents TSBtnPaintBrushSorceInputMode As Telerik.WinControls.UI.CommandBarDropDownButton
+    Friend WithEvents TSBtnPaintBrushSorceInputModeFirstTouched As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnPaintBrushSorceInputModeSelectedAlternate As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnPaintBrushSorceInputModeSelectedWithCopy As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnErasers As Telerik.WinControls.UI.CommandBarSplitButton
+    Friend WithEvents TSBtnErasersGeo As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnErasersMagic As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnMagicEraserAntiAlias As Telerik.WinControls.UI.CommandBarDropDownButton
+    Friend WithEvents TSBtnMagicEraserAntiAliasON As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnMagicEraserAntiAliasOFF As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents CommandBarSeparator31 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents TSBtnSelectionBrushes As Telerik.WinControls.UI.CommandBarSplitButton
+    Friend WithEvents CommandBarSeparator32 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents TSBtnManualSelections_BrushA As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnSmartSelections_MagicSelectionBrushA As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents CommandBarSeparator33 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarSeparator34 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents TSBtnSpecialBrushes As Telerik.WinControls.UI.CommandBarSplitButton
+    Friend WithEvents TSBtnRefinersBrushes As Telerik.WinControls.UI.CommandBarSplitButton
+    Friend WithEvents TSBtnCloneBrush As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnRecoveryBrush As Telerik.WinControls.UI.RadMenuItem
+End Class

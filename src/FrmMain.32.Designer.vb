@@ -1,0 +1,50 @@
+Partial Class FrmMain
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents MenuPUSelectionsDeleteSelectedArea As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuSeparatorItem40 As Telerik.WinControls.UI.RadMenuSeparatorItem
+    Friend WithEvents MenuPUSelectionsClearSelectedAreaFillForeStyle As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuPUSelectionsClearSelectedAreaFillBGStyle As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents CommandBarSeparator38 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents TSBtnShowBrushShade As Telerik.WinControls.UI.CommandBarToggleButton
+    Friend WithEvents RadMenuSeparatorItem41 As Telerik.WinControls.UI.RadMenuSeparatorItem
+    Friend WithEvents MenuRetouchMask As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents PicStyleReplace As System.Windows.Forms.PictureBox
+    Friend WithEvents TimerBaners1 As System.Windows.Forms.Timer
+    Friend WithEvents MenuHelpPremiumSubscription As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents CommandBarSeparator39 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents TSBtnHelpDonate As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents TSBtnPremiumSubscription As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents BtnStyleReplace As System.Windows.Forms.Button
+    Friend WithEvents BtnFocusDummy As System.Windows.Forms.Button
+    Friend WithEvents TSPB1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents TimerCommandLine As System.Windows.Forms.Timer
+    Friend WithEvents TimerTipOfTheDay As System.Windows.Forms.Timer
+    Friend WithEvents MenuTipOfTheDay As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadLabelElement1 As Telerik.WinControls.UI.RadLabelElement
+    Friend WithEvents VisualStudio2012DarkTheme1 As Telerik.WinControls.Themes.VisualStudio2012DarkTheme
+    Friend WithEvents MenuSoftwareSkin As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuThemeSilver As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuThemeHighContrast As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuThemeClassic As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents Office2010SilverTheme1 As Telerik.WinControls.Themes.Office2010SilverTheme
+    Friend WithEvents TSBtnSwitchToNOVICEInterface As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator40 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarLabelObjectBlendMode As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarLabel13 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarLabel17 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarLabel18 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarLabel19 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents ImgLstMenus24px As System.Windows.Forms.ImageList
+    Friend WithEvents ImgLstToolsSetA24px As System.Windows.Forms.ImageList
+    Friend WithEvents MenuIconSize As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuSetIconSize16 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuSetIconSize24 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuOpenFile As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuOpenFreeImageStock As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents MenuOpenFromURL As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSBtnOpen As Telerik.WinControls.UI.CommandBarDropDownButton
+    Friend WithEvents TSOpenFile As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSOpenFreeImageStock As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents TSOpenFromURL As Telerik.WinControls.UI.RadMenuItem
+End Class
