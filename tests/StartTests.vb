@@ -1,0 +1,4 @@
+Imports Xunit
+
+Public Class PlaceholderTests
+End Class
