@@ -876,7 +876,7 @@ Partial Class FrmMain
         Me.MainMenu1.Font = New System.Drawing.Font("Segoe UI", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MainMenu1.ForeColor = System.Drawing.Color.Black
         Me.MainMenu1.GutterOrientation = Telerik.WinControls.UI.GutterOrientation.Vertical
-        Me.MainMenu1.Items.AddRange(New Telerik.WinControls.RadItem() {Me.MenuHome, Me.MenuFile, Me.MenuEdit, Me.MenuView, Me.MenuImage, Me.MenuInternetImage, Me.MenuLayer, Me.MenuSelection, Me.MenuEffects, Me.MenuImageAdjustments, Me.MenuFilters, Me.MenuWindow, Me.MenuHelp, Me.MenuOnlineTools})
+        Me.MainMenu1.Items.AddRange(New Telerik.WinControls.RadItem() {Me.MenuHome, Me.MenuFile, Me.MenuEdit, Me.MenuView, Me.MenuImage, Me.MenuLayersAndObjects, Me.MenuSelections, Me.MenuEffects, Me.MenuAdjustments, Me.MenuFilters, Me.MenuHelp, Me.MenuOnlineTools})
         Me.MainMenu1.Location = New System.Drawing.Point(1, 45)
         Me.MainMenu1.MaxItemsInRow = 13
         Me.MainMenu1.MenuItemAutoSizeMode = Telerik.WinControls.RadMenuItemAutoSizeMode.ShrinkAndGrow

@@ -152,6 +152,8 @@ Partial Public Class FrmMain
         ' channel.
         ToolPropetries_Sampler.ToolSamplerSize = New Size(1, 1)
         '------------------------------------------------- pp Lines ---------------------------------------------------------------------
+        IdlBfr_VOBJCommon = New PosIpCtl_2010.Cls2010VectorialObject(False)
+        IdlBfr_VOBJFloodFill = New PosIpCtl_2010.Cls2010VectorialObject(False)
         IdlBfr_VOBJLines = New PosIpCtl_2010.Cls2010VectorialObject(False)
 
         IdlBfr_VOBJLines.CreateVLine(0, 0, 200, 0, 10, 1, 100, 0, 0, 100, System.Drawing.Drawing2D.LineCap.Flat, System.Drawing.Drawing2D.LineCap.Flat, System.Drawing.Drawing2D.DashStyle.Solid, System.Drawing.Drawing2D.DashCap.Flat, Nothing)

@@ -431,8 +431,8 @@ Partial Public Class FrmMain
                 End If
                 ' The usable height is the main client height less the menu strip and status
                 ' strip; the child's bottom edge is kept within 90% of that.
-                If l_FrmImage.Top + lh > (Me.ClientSize.Height - Me.MainMenuStrip.Height - RadStatusStrip1.Height) * 0.9 Then
-                    lh = ((Me.ClientSize.Height - Me.MainMenuStrip.Height - RadStatusStrip1.Height) * 0.9 - l_FrmImage.Top)
+                If l_FrmImage.Top + lh > (Me.ClientSize.Height - Me.MainMenu1.Height - RadStatusStrip1.Height) * 0.9 Then
+                    lh = ((Me.ClientSize.Height - Me.MainMenu1.Height - RadStatusStrip1.Height) * 0.9 - l_FrmImage.Top)
                 End If
                 ' In the docking interface only floating document windows are resized; a docked or
                 ' tabbed window keeps the size the dock gives it.
@@ -546,7 +546,7 @@ Partial Public Class FrmMain
     Public Function GetOwnerChiledForm(ByRef l_CtlPPPImage As CtlPPPImager) As FrmImage
         If l_CtlPPPImage.ParentForm Is Nothing = False Then
             If TypeOf l_CtlPPPImage.ParentForm Is FrmImage Then
-                Return CType(ActiveCtlPPPImage.ParentForm, FrmImage)
+                Return CType(l_CtlPPPImage.ParentForm, FrmImage)
             Else
                 Return Nothing
             End If

@@ -34,7 +34,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Sub ClipBoardChanged()
         Dim data As IDataObject
-        data = Clipboard.GetDataObject()
+        data = If(Clipboard.GetDataObject(), New DataObject)
         If data.GetDataPresent(DataFormats.Bitmap) Or data.GetDataPresent(DataFormats.Text) Or data.GetDataPresent(DataFormats.Rtf) Then
             MenuPaste.Enabled = True
             Me.RadMenuPUPaste.Enabled = True

@@ -1,12 +1,10 @@
 Option Strict Off
 Option Explicit On
 
-Imports Photo_Pos_Pro_3
-Imports TorbenixIpCtl_2010
+Imports PosIpCtl_2010
 Imports TorbenixMessageLib.NET
-Imports TorbenixIpCtl_2010.CtlPPPImager
+Imports PosIpCtl_2010.CtlPPPImager
 
-Namespace Global.Photo_Torbenix_Pro_3
 Partial Public Class FrmMain
     Inherits Telerik.WinControls.UI.RadForm
 
@@ -20,16 +18,16 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub SetBrushShapeViaBrushToolbarButtonsState(ByRef l_BrushVobj As Cls2010VectorialObject)
         If Me.TSBtnPaintBrushShapeRect.ToggleState = Telerik.WinControls.Enumerations.ToggleState.On Then
-            l_BrushVobj.Tag1 = "VectorialShapeBrush" : l_BrushVobj.ShapeLibrary = TorbenixIpCtl_2010.MdlPaths.pathType.RectanglesLib : l_BrushVobj.ShapeID = 0
+            l_BrushVobj.Tag1 = "VectorialShapeBrush" : l_BrushVobj.ShapeLibrary = PosIpCtl_2010.MdlPaths.pathType.RectanglesLib : l_BrushVobj.ShapeID = 0
         End If
         If Me.TSBtnPaintBrushShapeCirc.ToggleState = Telerik.WinControls.Enumerations.ToggleState.On Then
-            l_BrushVobj.Tag1 = "VectorialShapeBrush" : l_BrushVobj.ShapeLibrary = TorbenixIpCtl_2010.MdlPaths.pathType.RectanglesLib : l_BrushVobj.ShapeID = 2
+            l_BrushVobj.Tag1 = "VectorialShapeBrush" : l_BrushVobj.ShapeLibrary = PosIpCtl_2010.MdlPaths.pathType.RectanglesLib : l_BrushVobj.ShapeID = 2
         End If
         If Me.TSBtnPaintBrushShapeTri.ToggleState = Telerik.WinControls.Enumerations.ToggleState.On Then
-            l_BrushVobj.Tag1 = "VectorialShapeBrush" : l_BrushVobj.ShapeLibrary = TorbenixIpCtl_2010.MdlPaths.pathType.RectanglesLib : l_BrushVobj.ShapeID = 4
+            l_BrushVobj.Tag1 = "VectorialShapeBrush" : l_BrushVobj.ShapeLibrary = PosIpCtl_2010.MdlPaths.pathType.RectanglesLib : l_BrushVobj.ShapeID = 4
         End If
         If Me.TSBtnPaintBrushShapeHeart.ToggleState = Telerik.WinControls.Enumerations.ToggleState.On Then
-            l_BrushVobj.Tag1 = "VectorialShapeBrush" : l_BrushVobj.ShapeLibrary = TorbenixIpCtl_2010.MdlPaths.pathType.HeartsLib : l_BrushVobj.ShapeID = 1
+            l_BrushVobj.Tag1 = "VectorialShapeBrush" : l_BrushVobj.ShapeLibrary = PosIpCtl_2010.MdlPaths.pathType.HeartsLib : l_BrushVobj.ShapeID = 1
         End If
         If Me.TSBtnPaintBrushShapeMisc1.ToggleState = Telerik.WinControls.Enumerations.ToggleState.On Then
             ' The Misc brushes set only Tag1. ShapeLibrary and ShapeID keep whatever a previous
@@ -49,10 +47,10 @@ Partial Public Class FrmMain
         ' The custom brush is checked last so it overrides any built-in shape toggle. The bitmap
         ' case sets only Tag1 and Tag2.
         If Me.TSBtnCustomBrushShape.BtnSelect_Checked = True Then
-            If Me.TSBtnCustomBrushShape.CurBrushType = CtlTorbenixPopupBrushShapeSelect.CurSelectedItemType.VectorialPath Then
+            If Me.TSBtnCustomBrushShape.CurBrushType = CtlPosPopupBrushShapeSelect.CurSelectedItemType.VectorialPath Then
                 l_BrushVobj.Tag1 = "VectorialShapeBrush" : l_BrushVobj.ShapeLibrary = Me.TSBtnCustomBrushShape.CurSelectedPath_Library : l_BrushVobj.ShapeID = Me.TSBtnCustomBrushShape.CurSelectedPath_ID
             End If
-            If Me.TSBtnCustomBrushShape.CurBrushType = CtlTorbenixPopupBrushShapeSelect.CurSelectedItemType.Bitmap Then
+            If Me.TSBtnCustomBrushShape.CurBrushType = CtlPosPopupBrushShapeSelect.CurSelectedItemType.Bitmap Then
                 l_BrushVobj.Tag1 = "BitmapBrush" : l_BrushVobj.Tag2 = Me.TSBtnCustomBrushShape.CurBtimapFilePath
             End If
         End If
@@ -65,7 +63,7 @@ Partial Public Class FrmMain
     ''' Builds the refiner brush for the given effect, then points the parameter slider at that
     ''' brush's first parameter.
     ''' </summary>
-    Private Sub PresetRefinerOrEffectBrush(ByVal EffectType As TorbenixIpCtl_2010.PaintBrushRefineEffect)
+    Private Sub PresetRefinerOrEffectBrush(ByVal EffectType As PosIpCtl_2010.PaintBrushRefineEffect)
         Select Case EffectType
             Case PaintBrushRefineEffect.NaturalSmudge_Fine : _
                 idlBfr_VobjRefinerBrush.CreateVShape(5, 5, 1, 100, 15, 60, 100, 1, 2, 0, 3, Nothing, Nothing, 0, System.Drawing.Drawing2D.DashStyle.Solid, System.Drawing.Drawing2D.DashCap.Flat)
@@ -145,18 +143,18 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub SyncMagicEraserToolbarInterface()
-        Dim l_UnitsCTL As TorbenixIpCtl_2010.ClsGeometricUnits
+        Dim l_UnitsCTL As PosIpCtl_2010.ClsGeometricUnits
 
         ' Only the magic eraser owns this toolbar. For any other tool the controls are left
         ' untouched.
-        If Me.CurrentMainWorkingTool <> TorbenixIpCtl_2010.CtlPPPImager.EditingToolType.MagicEraser Then Exit Sub
+        If Me.CurrentMainWorkingTool <> PosIpCtl_2010.CtlPPPImager.EditingToolType.MagicEraser Then Exit Sub
 
         ' Both toggles are cleared first so that exactly one ends up On. Rectangles library ID 0
         ' shows rectangular, and every other shape or library shows circular.
         Me.TSBtnSelectionBrushRectangular.ToggleState = Telerik.WinControls.Enumerations.ToggleState.Off
         Me.TSBtnSelectionBrushCircular.ToggleState = Telerik.WinControls.Enumerations.ToggleState.Off
         Select Case ToolPropetries_MagicEraser.BrushShapeLib
-            Case TorbenixIpCtl_2010.MdlPaths.pathType.RectanglesLib
+            Case PosIpCtl_2010.MdlPaths.pathType.RectanglesLib
                 Select Case ToolPropetries_MagicEraser.BrushShapeID
                     Case 0 : Me.TSBtnSelectionBrushRectangular.ToggleState = Telerik.WinControls.Enumerations.ToggleState.On
                     Case 2 : Me.TSBtnSelectionBrushCircular.ToggleState = Telerik.WinControls.Enumerations.ToggleState.On
@@ -171,7 +169,7 @@ Partial Public Class FrmMain
         Me.CtlSelectionBrushTolerance.Value = Me.ToolPropetries_MagicEraser.BrushMagicTolerance
         Me.CtlSelectionBrushTension.Value = Me.ToolPropetries_MagicEraser.MaxFilterWiHe
 
-        l_UnitsCTL = New TorbenixIpCtl_2010.ClsGeometricUnits
+        l_UnitsCTL = New PosIpCtl_2010.ClsGeometricUnits
         l_UnitsCTL.Units = Me.ViewUnits
 
         If Me.ActiveCtlPPPImage IsNot Nothing Then
@@ -218,9 +216,9 @@ Partial Public Class FrmMain
         Dim l_DockMain As Telerik.WinControls.UI.Docking.RadDock
         Dim I As Integer
         Dim child As FrmImage
-        Dim l_PPPComboItem As TorbenixIpCtl_2010.ClsPPPComboItem
+        Dim l_PPPComboItem As PosIpCtl_2010.ClsPPPComboItem
 
-        If (MdlMain.AppInterfaceType = TorbenixIpCtl_2010.MdlMain.EnuAppInterface.DockingHandler) Then
+        If (MdlMain.AppInterfaceType = MdlMain.AppInterfaceTypes.DockingInterface) Then
             l_Cmb.Items.Clear()
             l_DockMain = Me.Controls.Item("RadDock1")
 
@@ -232,7 +230,7 @@ Partial Public Class FrmMain
                     If child IsNot Nothing Then
                         ' Each item shows the file name of the image being edited and carries the
                         ' child form's Name as its key.
-                        l_PPPComboItem = New TorbenixIpCtl_2010.ClsPPPComboItem(My.Computer.FileSystem.GetName(child.CtlPPPImager1.InEditFilePath), child.Name)
+                        l_PPPComboItem = New PosIpCtl_2010.ClsPPPComboItem(My.Computer.FileSystem.GetName(child.CtlPPPImager1.InEditFilePath), child.Name)
                         l_Cmb.Items.Add(l_PPPComboItem)
                         l_PPPComboItem = Nothing
                     End If
@@ -241,12 +239,12 @@ Partial Public Class FrmMain
         End If
     End Function
 
-    Private Sub CtlTorbenixActionsManager1_NeedScriptsInitPath(ByRef SctiprsInitPath As String) Handles CtlTorbenixActionsManager1.NeedScriptsInitPath
-        SctiprsInitPath = TorbenixIpCtl_2010.MdlMain.AppScriptsPath
+    Private Sub CtlPosActionsManager1_NeedScriptsInitPath(ByRef SctiprsInitPath As String) Handles CtlPosActionsManager1.NeedScriptsInitPath
+        SctiprsInitPath = PosIpCtl_2010.MdlMain.AppScriptsPath
     End Sub
 
     Private Sub FrmMain_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
-        System.Diagnostics.Process.Start(TorbenixIpCtl_2010.MdlHelpRelateds.HelpDefURL)
+        System.Diagnostics.Process.Start(PosIpCtl_2010.MdlHelpRelateds.HelpDefURL)
 
     End Sub
 
@@ -267,17 +265,17 @@ Partial Public Class FrmMain
     ''' Any version other than the free one reports Premium_Busines.
     ''' </summary>
     Public Function CallerAppPremiumType() As Long
-        If MdlMain.SoftwareVersionType = TorbenixIpCtl_2010.MdlMain.PhotoTorbenixProVersionType.FreeVersion Then
-            Return TorbenixIpCtl_2010.MdlMain.PremiumType.NotPremium
+        If MdlMain.SoftwareVersionType = PosIpCtl_2010.MdlMain.PhotoPosProVersionType.Freeware Then
+            Return PosIpCtl_2010.MdlMain.PremiumType.NotPremium
         Else
-            Return TorbenixIpCtl_2010.MdlMain.PremiumType.Premium_Busines
+            Return PosIpCtl_2010.MdlMain.PremiumType.Premium_Busines
         End If
     End Function
 
     Public Function FreewareUser_PremiumFeatureRequested(ByVal l_Feature As String)
         ' The feature name and the MAC address are passed as query parameters. The function
         ' assigns no return value.
-        Process.Start(MdlMain.ProductMainRouterURL.LinkURL & "?NavigatationID=PhotoTorbenixProPremiumFeatureRequested&Param1=" & l_Feature & "&Mac_Adrr=" & MdlMain.getMacAddress())
+        Process.Start(MdlMain.ProductMainRouterURL.LinkURL & "?NavigatationID=PhotoPosProPremiumFeatureRequested&Param1=" & l_Feature & "&Mac_Adrr=" & MdlMain.getMacAddress())
     End Function
 
     Private Sub TimerMessager_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMessager.Tick
@@ -306,7 +304,7 @@ Partial Public Class FrmMain
         Try
             l_Form = Me.GetActiveImageForm()
             If l_Form IsNot Nothing Then
-                l_Form.CtlTorbenixBanner1.InitBanner(MdlMain.ProductRootURL.LinkURL & "/PhotoTorbenixPro_FreePhotoEditor_v3/cgi-bin/PPP3Banners/GetBanners1.aspx")
+                l_Form.CtlTorbenixBanner1.InitBanner(MdlMain.ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/PPP3Banners/GetBanners1.aspx")
             End If
         Catch ex As Exception
         End Try
@@ -336,4 +334,3 @@ Partial Public Class FrmMain
     End Sub
 
 End Class
-End Namespace

@@ -1,20 +1,13 @@
-Imports Photo_Pos_Pro_3
-Namespace Global.Photo_Torbenix_Pro_3
 Partial Class FrmMain
     Inherits Telerik.WinControls.UI.RadForm
 
-    Friend WithEvents CtlTorbenixPopupObjectOpacity As TorbenixIpCtl_2010.CtlTorbenixPopupCombSlider
     Friend WithEvents CommandBarLabel2 As Telerik.WinControls.UI.CommandBarLabel
     Friend WithEvents CommandBarLabel3 As Telerik.WinControls.UI.CommandBarLabel
-    Friend WithEvents CommandBarObjectsCommonLabel1 As Telerik.WinControls.UI.CommandBarLabel
-    Friend WithEvents CommandBarDropDownObjectsBlendMode As Telerik.WinControls.UI.CommandBarDropDownList
-    Friend WithEvents TSBtnObjectFeatherMode As Telerik.WinControls.UI.CommandBarDropDownButton
     Friend WithEvents TSMenuObjectSmoothFeather As Telerik.WinControls.UI.RadMenuItem
     Friend WithEvents TSMenuObjectSharpFeather As Telerik.WinControls.UI.RadMenuItem
     Friend WithEvents CommandBarLabel5 As Telerik.WinControls.UI.CommandBarLabel
     Friend WithEvents CommandBarSeparatorCurves1 As Telerik.WinControls.UI.CommandBarSeparator
     Friend WithEvents CommandBarLabel6 As Telerik.WinControls.UI.CommandBarLabel
-    Friend WithEvents TSBtnLineAntiAlias As Telerik.WinControls.UI.CommandBarDropDownButton
     Friend WithEvents TSBtnLineAntiAliasON As Telerik.WinControls.UI.RadMenuItem
     Friend WithEvents TSBtnLineAntiAliasOFF As Telerik.WinControls.UI.RadMenuItem
     Friend WithEvents TSBtnCurveLessControlPoints As Telerik.WinControls.UI.CommandBarButton
@@ -24,21 +17,9 @@ Partial Class FrmMain
     Friend WithEvents CommandBarLabelCurveControlPointsTitle As Telerik.WinControls.UI.CommandBarLabel
     Friend WithEvents CommandBarLabelCurveTensTitle As Telerik.WinControls.UI.CommandBarLabel
     Friend WithEvents CommandBarHostCurveTens As Telerik.WinControls.UI.CommandBarHostItem
-    Friend WithEvents CtlCurveTens As TorbenixIpCtl_2010.CtlTorbenixPopupCombSlider
+    Friend WithEvents CtlCurveTens As PosIpCtl_2010.CtlPosPopupCombSlider
     Friend WithEvents CommandBarSeparatorCurves2 As Telerik.WinControls.UI.CommandBarSeparator
-    Friend WithEvents CommandBarStripShapes As Telerik.WinControls.UI.CommandBarStripElement
-    Friend WithEvents TSBtnShapeTypeFilled As Telerik.WinControls.UI.CommandBarToggleButton
-    Friend WithEvents TSBtnShapeTypeOutlined As Telerik.WinControls.UI.CommandBarToggleButton
-    Friend WithEvents TSBtnShapeTypeFilledAndOutlined As Telerik.WinControls.UI.CommandBarToggleButton
     Friend WithEvents CommandBarLabelShapeTitle As Telerik.WinControls.UI.CommandBarLabel
-    Friend WithEvents TSBtnRectShape As Telerik.WinControls.UI.CommandBarToggleButton
-    Friend WithEvents TSBtnSqrShape As Telerik.WinControls.UI.CommandBarToggleButton
-    Friend WithEvents TSBtnEllipseShape As Telerik.WinControls.UI.CommandBarToggleButton
-    Friend WithEvents TSBtnCircShape As Telerik.WinControls.UI.CommandBarToggleButton
-    Friend WithEvents TSBtnTriShape As Telerik.WinControls.UI.CommandBarToggleButton
-    Friend WithEvents TSBtnLozShape As Telerik.WinControls.UI.CommandBarToggleButton
-    Friend WithEvents TSBtnPentShape As Telerik.WinControls.UI.CommandBarToggleButton
-    Friend WithEvents TSBtnHeartShape As Telerik.WinControls.UI.CommandBarToggleButton
     Friend WithEvents CommandBarHostItemCustomPathShape As Telerik.WinControls.UI.CommandBarHostItem
     Friend WithEvents CommandBarSeparator18 As Telerik.WinControls.UI.CommandBarSeparator
     Friend WithEvents CommandBarLabel7 As Telerik.WinControls.UI.CommandBarLabel
@@ -49,14 +30,9 @@ Partial Class FrmMain
     Friend WithEvents CommandBarDropDownList5 As Telerik.WinControls.UI.CommandBarDropDownList
     Friend WithEvents CommandBarSeparator20 As Telerik.WinControls.UI.CommandBarSeparator
     Friend WithEvents CommandBarLabelShapeOutlineTitle As Telerik.WinControls.UI.CommandBarLabel
-    Friend WithEvents CommandBarDropDownShapeOutlineDashStyle As Telerik.WinControls.UI.CommandBarDropDownList
-    Friend WithEvents CtlShapeOutlineThickness As TorbenixIpCtl_2010.CtlTorbenixPopupCombSlider
     Friend WithEvents CommandBarHostShapeOutlineThickness As Telerik.WinControls.UI.CommandBarHostItem
     Friend WithEvents CommandBarLabel8 As Telerik.WinControls.UI.CommandBarLabel
     Friend WithEvents CommandBarSeparator21 As Telerik.WinControls.UI.CommandBarSeparator
-    Friend WithEvents TSBtnShapeAntiAlias As Telerik.WinControls.UI.CommandBarDropDownButton
-    Friend WithEvents TSBtnShapeAntiAliasON As Telerik.WinControls.UI.RadMenuItem
-    Friend WithEvents TSBtnShapeAntiAliasOFF As Telerik.WinControls.UI.RadMenuItem
     Friend WithEvents CommandBarLabel9 As Telerik.WinControls.UI.CommandBarLabel
     Friend WithEvents TsBtnContLines As Telerik.WinControls.UI.RadMenuItem
     Friend WithEvents CommandBarLabelCurveJoinMode As Telerik.WinControls.UI.CommandBarLabel
@@ -64,4 +40,3 @@ Partial Class FrmMain
     Friend WithEvents CommandBarSeparatorCurves3 As Telerik.WinControls.UI.CommandBarSeparator
     Friend WithEvents CommandBarLabelSpaceCurveLineJoin As Telerik.WinControls.UI.CommandBarLabel
 End Class
-End Namespace

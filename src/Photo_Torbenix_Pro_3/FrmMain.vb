@@ -1,49 +1,28 @@
-Imports Photo_Pos_Pro_3
 Imports Telerik.WinControls
-Imports TorbenixIpCtl_2010
-Imports TorbenixIpCtl_2010.CtlLayersManage
-Imports TorbenixIpCtl_2010.CtlPPPNoviceEditor
-Imports TorbenixIpCtl_2010.MdlMain
+Imports PosIpCtl_2010
+Imports PosIpCtl_2010.CtlLayersManage
+Imports PosIpCtl_2010.CtlPPPPStarterInterface
+Imports PosIpCtl_2010.MdlMain
 Imports System.IO
 Imports TorbenixMessageLib.NET
 
-Namespace Global.Photo_Torbenix_Pro_3
 Partial Public Class FrmMain
     Inherits Telerik.WinControls.UI.RadForm
 
-    Private AppDataPath As String
 
     Private l_TemplatesRootDir As String
 
-    Private CharsetList() As ExtendedCharset
 
     Public MessageRotator As ClsRotator
 
-    Private LoggedPreformed As Boolean
 
-    Friend WithEvents CtlStyleBackPicker As CtlStylePicker
-    Friend WithEvents CtlLayersManage1 As CtlLayersManage
 
-    Private l_DefTbrTopDelta As Integer
 
-    Friend WithEvents CtlStyleForePicker As TorbenixIpCtl_2010.CtlStylePicker
-    Friend WithEvents PanelStylesPickers As System.Windows.Forms.Panel
-    Friend WithEvents SplitContainerForeColor As System.Windows.Forms.SplitContainer
-    Friend WithEvents SplitContainerBackColor As System.Windows.Forms.SplitContainer
-    Friend WithEvents MenuHelpDonate As Telerik.WinControls.UI.RadMenuItem
-    Friend WithEvents CtlTorbenixActionsManager1 As TorbenixIpCtl_2010.CtlTorbenixActionsManager
-    Friend WithEvents TimerBaners1 As System.Windows.Forms.Timer
-    Friend WithEvents MenuHelpPremiumSubscription As Telerik.WinControls.UI.RadMenuItem
-    Friend WithEvents CommandBarSeparator39 As Telerik.WinControls.UI.CommandBarSeparator
-    Friend WithEvents TSBtnHelpDonate As Telerik.WinControls.UI.CommandBarButton
-    Friend WithEvents TSBtnPremiumSubscription As Telerik.WinControls.UI.CommandBarButton
-    Friend WithEvents MenuSetIconSize16 As Telerik.WinControls.UI.RadMenuItem
-    Friend WithEvents MenuSetIconSize24 As Telerik.WinControls.UI.RadMenuItem
 
 
     Private Sub InitPPP()
 
-        AppBrandName = "Photo Torbenix Pro"
+        AppBrandName = "Photo Pos Pro"
         AppOfficialBuiled = 47
         AppAditionalVersionString = "Official Build (" & AppOfficialBuiled & ")"
         PPPSettings.LoadSettings(My.Settings.PPPMainSettings)
@@ -65,30 +44,30 @@ Partial Public Class FrmMain
                 l_DefTbrTopDelta = 20
         End Select
 
-        TorbenixIpCtl_2010.MdlMain.InitApp()
-        TorbenixIpCtl_2010.MdlMain.nuSetImageDefPath("syhoanii")
-        TorbenixIpCtl_2010.MdlMain.RegKeyBrandUser = AppGlobalRegEntryKey
-        TorbenixIpCtl_2010.MdlMain.SpeedControlVSQuqlity = 0
-        TorbenixIpCtl_2010.MdlMain.HighMemoryUsageVSLowSpeed = 0
+        PosIpCtl_2010.MdlMain.InitApp()
+        PosIpCtl_2010.MdlMain.nuSetImageDefPath("syhoanii")
+        PosIpCtl_2010.MdlMain.RegKeyBrandUser = AppGlobalRegEntryKey
+        PosIpCtl_2010.MdlMain.SpeedControlVSQuqlity = 0
+        PosIpCtl_2010.MdlMain.HighMemoryUsageVSLowSpeed = 0
         If My.Computer.FileSystem.DirectoryExists(AppDataPath) = False Then My.Computer.FileSystem.CreateDirectory(AppDataPath)
 
-        TorbenixIpCtl_2010.MdlMain.GlblCtl_FrmFileOpenDialog = MdlMain.Glbl_FrmFileOpenDialog
-        TorbenixIpCtl_2010.MdlMain.AppDataRoot = AppDataPath
-        TorbenixIpCtl_2010.MdlMain.AppMasksImagesPath = AppDataRoot & "\Creative Contents\Masks\Mask Images"
-        TorbenixIpCtl_2010.MdlMain.AppMasksStylesPath = AppDataRoot & "\Creative Contents\Masks\Mask Styles"
-        TorbenixIpCtl_2010.MdlMain.AppFiltersPath = AppDataRoot & "\Filters\Misc"
-        TorbenixIpCtl_2010.MdlMain.AppCurvesPath = AppDataRoot & "\Curves\General"
-        TorbenixIpCtl_2010.MdlMain.AppLayerVectorialCurvesPath = AppDataRoot & "\Curves\General"
-        TorbenixIpCtl_2010.MdlMain.AppTexturePath = AppDataRoot & "\Textures Bitmaps\Misc"
-        TorbenixIpCtl_2010.MdlMain.AppPatternPath = AppDataRoot & "\Pattern Bitmaps\Misc"
-        TorbenixIpCtl_2010.MdlMain.Glbl_StylesPath = AppDataRoot & "\Creative Contents\Styles"
+        PosIpCtl_2010.MdlMain.GlblCtl_FrmFileOpenDialog = MdlMain.Glbl_FrmFileOpenDialog
+        PosIpCtl_2010.MdlMain.AppDataRoot = AppDataPath
+        PosIpCtl_2010.MdlMain.AppMasksImagesPath = AppDataRoot & "\Creative Contents\Masks\Mask Images"
+        PosIpCtl_2010.MdlMain.AppMasksStylesPath = AppDataRoot & "\Creative Contents\Masks\Mask Styles"
+        PosIpCtl_2010.MdlMain.AppFiltersPath = AppDataRoot & "\Filters\Misc"
+        PosIpCtl_2010.MdlMain.AppCurvesPath = AppDataRoot & "\Curves\General"
+        PosIpCtl_2010.MdlMain.AppLayerVectorialCurvesPath = AppDataRoot & "\Curves\General"
+        PosIpCtl_2010.MdlMain.AppTexturePath = AppDataRoot & "\Textures Bitmaps\Misc"
+        PosIpCtl_2010.MdlMain.AppPatternPath = AppDataRoot & "\Pattern Bitmaps\Misc"
+        PosIpCtl_2010.MdlMain.Glbl_StylesPath = AppDataRoot & "\Creative Contents\Styles"
 
-        TorbenixIpCtl_2010.MdlMain.AppHistoryPath = AppDataRoot & "\History"
-        TorbenixIpCtl_2010.MdlMain.AppScriptsPath = AppDataRoot & "\Scripts\Misc"
-        TorbenixIpCtl_2010.MdlMain.AppPaintBrushesPath = AppDataRoot & "\Paint Brushes\Misc"
-        TorbenixIpCtl_2010.MdlMain.Glbl_DlgRasterActions_TexturePath = TorbenixIpCtl_2010.MdlMain.AppTexturePath
+        PosIpCtl_2010.MdlMain.AppHistoryPath = AppDataRoot & "\History"
+        PosIpCtl_2010.MdlMain.AppScriptsPath = AppDataRoot & "\Scripts\Misc"
+        PosIpCtl_2010.MdlMain.AppPaintBrushesPath = AppDataRoot & "\Paint Brushes\Misc"
+        PosIpCtl_2010.MdlMain.Glbl_DlgRasterActions_TexturePath = PosIpCtl_2010.MdlMain.AppTexturePath
         l_TemplatesRootDir = AppDataRoot & "\Templates"
-        TorbenixIpCtl_2010.MdlMain.App_SoftwareExifTag = Application.ProductName & " v" & Application.ProductVersion & " " & AppAditionalVersionString & " " & IIf(Environment.Is64BitProcess = True, "64 Bit", "32 Bit") & " Version"
+        PosIpCtl_2010.MdlMain.App_SoftwareExifTag = Application.ProductName & " v" & Application.ProductVersion & " " & AppAditionalVersionString & " " & IIf(Environment.Is64BitProcess = True, "64 Bit", "32 Bit") & " Version"
         CtlLayersManage1 = New CtlLayersManage
         Me.Controls.Add(CtlLayersManage1)
         CtlLayersManage1.AutoScroll = True
@@ -102,7 +81,7 @@ Partial Public Class FrmMain
         CtlLayersManage1.TabIndex = 30
         CtlLayersManage1.Tag = ""
         CtlLayersManage1.Visible = False
-        CtlStyleForePicker = New TorbenixIpCtl_2010.CtlStylePicker
+        CtlStyleForePicker = New PosIpCtl_2010.CtlStylePicker
         SplitContainerForeColor.Panel1.Controls.Add(CtlStyleForePicker)
 
         CtlStyleForePicker.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
@@ -129,7 +108,7 @@ Partial Public Class FrmMain
         CtlStyleForePicker.AdvancedAutoPopuoLocation = False
 
 
-        CtlStyleBackPicker = New TorbenixIpCtl_2010.CtlStylePicker
+        CtlStyleBackPicker = New PosIpCtl_2010.CtlStylePicker
         SplitContainerBackColor.Panel2.Controls.Add(CtlStyleBackPicker)
         CtlStyleBackPicker.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         CtlStyleBackPicker.DropDownDefGradientsDir = Nothing
@@ -152,7 +131,7 @@ Partial Public Class FrmMain
         End Try
         CtlStyleBackPicker.AdvancedAutoPopuoLocation = False
 
-        TorbenixIpCtl_2010.MdlMain.ApplySkin(PanelStylesPickers, True)
+        PosIpCtl_2010.MdlMain.ApplySkin(PanelStylesPickers, True)
 
         Dim CharsetListStr As String
         Dim CharSetListArr() As String
@@ -176,14 +155,14 @@ Partial Public Class FrmMain
         InitToolsDefualts()
         LoadFromSettings()
         Me.Icon = My.Resources.MainFormIcon
-        If My.Computer.FileSystem.DirectoryExists(TorbenixIpCtl_2010.MdlMain.AppHistoryPath) = True Then
+        If My.Computer.FileSystem.DirectoryExists(PosIpCtl_2010.MdlMain.AppHistoryPath) = True Then
             Try
-                Kill(TorbenixIpCtl_2010.MdlMain.AppHistoryPath & "\*.hist")
+                Kill(PosIpCtl_2010.MdlMain.AppHistoryPath & "\*.hist")
             Catch ex As Exception
             End Try
         End If
         MessageRotator = New ClsRotator
-        MessageRotator.ClassTempMsgSavePath = TorbenixIpCtl_2010.MdlMain.AppDataRoot
+        MessageRotator.ClassTempMsgSavePath = PosIpCtl_2010.MdlMain.AppDataRoot
         MessageRotator.UserMustAllowAdsInOrderToRunTheSoftware = False
 
         If LoggedPreformed = False Then
@@ -193,14 +172,14 @@ Partial Public Class FrmMain
 
         MdlMain.GetPPP3_ServerVars()
 
-        TorbenixIpCtl_2010.MdlMain.relatedEXE_PremiumContentSubscriptionIsValid = MdlMain.PremiumContentSubscriptionIsValid
+        PosIpCtl_2010.MdlMain.relatedEXE_PremiumContentSubscriptionIsValid = MdlMain.PremiumContentSubscriptionIsValid
 
         If MdlMain.EnablePopUpsMacAdrr = 1 Then MessageRotator.MsgSendMacAddr = True Else MessageRotator.MsgSendMacAddr = False
-        TorbenixIpCtl_2010.MdlMain.relatedEXE_FrmMsmUpgradeToPremium = FrmMsmUpgradeToPremium
-        TorbenixIpCtl_2010.MdlMain.relatedEXE_FrmMsgFireWall = FrmMsgFireWall
+        PosIpCtl_2010.MdlMain.relatedEXE_FrmMsmUpgradeToPremium = FrmMsmUpgradeToPremium
+        PosIpCtl_2010.MdlMain.relatedEXE_FrmMsgFireWall = FrmMsgFireWall
         InitPremiumSubscription()
 
-        If MdlMain.SoftwareVersionType = PhotoTorbenixProVersionType.ppvt_Freeware Then
+        If MdlMain.SoftwareVersionType = PhotoPosProVersionType.Freeware Then
             If MdlMain.BannersTimeGap < 1 Then MdlMain.BannersTimeGap = 1
             If MdlMain.BannersTimeGap > 60 Then MdlMain.BannersTimeGap = 60
             TimerBaners1.Interval = MdlMain.BannersTimeGap * 60000
@@ -228,20 +207,20 @@ Partial Public Class FrmMain
         GetBuyNowURL()
 
         MdlMain.ProductMainRouterURL.LinkText = "Main Router"
-        MdlMain.ProductMainRouterURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoTorbenixPro_FreePhotoEditor_v3/cgi-bin/MainRouter1.aspx"
+        MdlMain.ProductMainRouterURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/MainRouter1.aspx"
 
 
         MdlMain.ProductDonateURL.LinkText = "Donate Us"
         MdlMain.ProductDonateURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/donateus.asp"
 
         MdlMain.ProductWhatsNewURL.LinkText = Application.ProductName
-        MdlMain.ProductWhatsNewURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoTorbenixPro_FreePhotoEditor_v3/PPP3Help.aspx?HelpTopic=WhatsNew"
+        MdlMain.ProductWhatsNewURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/PPP3Help.aspx?HelpTopic=WhatsNew"
 
         MdlMain.ProductUsersGuideURL.LinkText = Application.ProductName
-        MdlMain.ProductUsersGuideURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoTorbenixPro_FreePhotoEditor_v3/PPP3Help.aspx"
+        MdlMain.ProductUsersGuideURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/PPP3Help.aspx"
 
         MdlMain.ProductTutorialsURL.LinkText = Application.ProductName
-        MdlMain.ProductTutorialsURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoTorbenixPro_FreePhotoEditor_v3/PPP3Help.aspx?HelpTopic=TutorialsMainIndex"
+        MdlMain.ProductTutorialsURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/PPP3Help.aspx?HelpTopic=TutorialsMainIndex"
 
 
         MdlMain.SupportForumURL.LinkText = Application.ProductName
@@ -255,26 +234,26 @@ Partial Public Class FrmMain
         MdlMain.GetPerfectPhotoAIURL.LinkText = Application.ProductName
         MdlMain.GetPerfectPhotoAIURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PPP3OnlineEditor/GetPerfectPhoto.aspx"
 
-        MdlMain.PhotoTorbenixSnapURL.LinkText = Application.ProductName
-        MdlMain.PhotoTorbenixSnapURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PPP3OnlineEditor/Default.aspx"
+        MdlMain.PhotoPosSnapURL.LinkText = Application.ProductName
+        MdlMain.PhotoPosSnapURL.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PPP3OnlineEditor/Default.aspx"
 
         MdlMain.OnlinePhotoCrop.LinkText = Application.ProductName
         MdlMain.OnlinePhotoCrop.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PPP3OnlineEditor/Default.aspx?EditorToolsMode=Signle_Tool_Crop"
 
-        TorbenixIpCtl_2010.MdlMain.Glbl_ProductRootURL = MdlMain.ProductRootURL.LinkURL
-        TorbenixIpCtl_2010.MdlMain.Glbl_ProductMainRouterURL = MdlMain.ProductMainRouterURL.LinkURL
+        PosIpCtl_2010.MdlMain.Glbl_ProductRootURL = MdlMain.ProductRootURL.LinkURL
+        PosIpCtl_2010.MdlMain.Glbl_ProductMainRouterURL = MdlMain.ProductMainRouterURL.LinkURL
 
-        TorbenixIpCtl_2010.MdlHelpRelateds.HelpDefURL = MdlMain.ProductRootURL.LinkURL & "/PhotoTorbenixPro_FreePhotoEditor_v3/PPP3Help.aspx"
+        PosIpCtl_2010.MdlHelpRelateds.HelpDefURL = MdlMain.ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/PPP3Help.aspx"
 
-        CtlTorbenixActionsManager1.EnableDownloadMore = True
-        CtlTorbenixActionsManager1.DownloadMoreLink = MdlMain.ProductMainRouterURL.LinkURL & "?NavigatationID=DownlodMoreStuff&Param1=CommandScripts"
+        CtlPosActionsManager1.EnableDownloadMore = True
+        CtlPosActionsManager1.DownloadMoreLink = MdlMain.ProductMainRouterURL.LinkURL & "?NavigatationID=DownlodMoreStuff&Param1=CommandScripts"
 
 
         MdlMain.FreewareSaveLimitGetFreeKey.LinkText = "Get Free Save Key"
-        MdlMain.FreewareSaveLimitGetFreeKey.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoTorbenixPro_FreePhotoEditor_v3/cgi-bin/MainRouter1.aspx?NavigatationID=FreewareSaveLimitGetFreeKey&Mac_Adrr=" & MdlMain.getMacAddress()
+        MdlMain.FreewareSaveLimitGetFreeKey.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/MainRouter1.aspx?NavigatationID=FreewareSaveLimitGetFreeKey&Mac_Adrr=" & MdlMain.getMacAddress()
 
-        MdlMain.PhotoTorbenixProAPI1_aspx.LinkText = ""
-        MdlMain.PhotoTorbenixProAPI1_aspx.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PPP3_BS/PhotoTorbenixProAPI1.aspx"
+        MdlMain.PhotoPosProAPI1_aspx.LinkText = ""
+        MdlMain.PhotoPosProAPI1_aspx.LinkURL = MdlMain.ProductRootURL.LinkURL & "/PPP3_BS/PhotoPosProAPI1.aspx"
 
     End Sub
     Private Sub InitPremiumSubscription()
@@ -284,21 +263,21 @@ Partial Public Class FrmMain
             Dim tmp_rkval As String
             tmp_rkval = GetSetting(MdlMain.AppGlobalRegEntryKey, "Vars", "rkval", "123")
             If Validate_SH1_Hash(str_orgv, tmp_rkval) Then
-                MdlMain.SoftwareVersionType = PhotoTorbenixProVersionType.ppvt_Premium
+                MdlMain.SoftwareVersionType = PhotoPosProVersionType.PremiumVersion
             End If
 
         ElseIf MdlMain.Alv = 0 Then
-            MdlMain.SoftwareVersionType = PhotoTorbenixProVersionType.ppvt_Freeware
+            MdlMain.SoftwareVersionType = PhotoPosProVersionType.Freeware
             SaveSetting(MdlMain.AppGlobalRegEntryKey, "Vars", "rkval", "123")
 
         ElseIf MdlMain.Alv = 10 Then
-            MdlMain.SoftwareVersionType = PhotoTorbenixProVersionType.ppvt_Premium
+            MdlMain.SoftwareVersionType = PhotoPosProVersionType.PremiumVersion
         End If
 
         PPPNoviceEditorFrm.CtlPPPPStarterInterface1.TSBtnDonate_Visibility = ElementVisibility.Visible
         PPPNoviceEditorFrm.CtlPPPPStarterInterface1.TSBtnPremiumSubscription_Visibility = ElementVisibility.Visible
 
-        If MdlMain.SoftwareVersionType = PhotoTorbenixProVersionType.ppvt_Premium Then
+        If MdlMain.SoftwareVersionType = PhotoPosProVersionType.PremiumVersion Then
             CommandBarSeparator39.Visibility = ElementVisibility.Collapsed
 
             MenuHelpDonate.Visibility = ElementVisibility.Collapsed
@@ -319,13 +298,13 @@ Partial Public Class FrmMain
             PPPNoviceEditorFrm.CtlPPPPStarterInterface1.TSBtnDonate_Visibility = ElementVisibility.Collapsed
         End If
 
-        If MdlMain.SoftwareVersionType = PhotoTorbenixProVersionType.ppvt_Freeware Then
+        If MdlMain.SoftwareVersionType = PhotoPosProVersionType.Freeware Then
             If Trm = 1 Then 'Turn FreeSoftware to Premium
-                MdlMain.SoftwareVersionType = PhotoTorbenixProVersionType.ppvt_Premium
+                MdlMain.SoftwareVersionType = PhotoPosProVersionType.PremiumVersion
             End If
         End If
 
-        If MdlMain.SoftwareVersionType = PhotoTorbenixProVersionType.ppvt_Freeware Then 'Enforce Version Upgrade
+        If MdlMain.SoftwareVersionType = PhotoPosProVersionType.Freeware Then 'Enforce Version Upgrade
             If CallerAppVersion() < PPP3_FreewareMinVer Then
                 UpdateSoftwareURL.LinkText = "Check For Updates..."
                 UpdateSoftwareURL.LinkURL = ProductRootURL.LinkURL & "/photopospro_update.asp"
@@ -339,4 +318,3 @@ Partial Public Class FrmMain
     End Sub
 End Class
 
-End Namespace

@@ -1,12 +1,7 @@
-Imports Photo_Pos_Pro_3
-Namespace Global.Photo_Torbenix_Pro_3
 Partial Class FrmMain
     Inherits Telerik.WinControls.UI.RadForm
 
-    Friend WithEvents CommandBarHostItemRefinerParam1 As Telerik.WinControls.UI.CommandBarHostItem
-    Friend WithEvents CommandBarSeparatorRefinerParams As Telerik.WinControls.UI.CommandBarSeparator
-    Friend WithEvents CtlRefinerParam1 As TorbenixIpCtl_2010.CtlTorbenixPopupCombSlider
-    Friend WithEvents CommandBarLabelRefinerSpace1 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CtlRefinerParam1 As PosIpCtl_2010.CtlPosPopupCombSlider
     Friend WithEvents TSBtnEffectBrush_Pinch As Telerik.WinControls.UI.RadMenuItem
     Friend WithEvents MenuEffectsOptics As Telerik.WinControls.UI.RadMenuItem
     Friend WithEvents MenuEffectsMagical As Telerik.WinControls.UI.RadMenuItem
@@ -45,4 +40,3 @@ Partial Class FrmMain
     Friend WithEvents MenuStarDust As Telerik.WinControls.UI.RadMenuItem
     Friend WithEvents MenuFireworks As Telerik.WinControls.UI.RadMenuItem
 End Class
-End Namespace

@@ -1,0 +1,7 @@
+''' <summary>
+''' Selection helpers of the program. FrmMain.4.vb imports this module; it uses none of its
+''' members, so the module is empty.
+''' </summary>
+Public Module MdlSelections
+
+End Module

@@ -1,0 +1,502 @@
+' Stand-in for the imaging engine's main control CtlPPPImager: layers and masks, flip, rotate, resize, canvas size and crop,
+' and the object and text members (this stand-in holds no vector objects, so those find nothing selected).
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Imaging
+
+Partial Public Class CtlPPPImager
+
+    Private l_RtfFontName As String = "Arial"
+    Private l_RtfFontSize As Single = 24
+    Private l_RtfFontStyle As FontStyle = FontStyle.Regular
+    Private l_RtfAlignment As HorizontalAlignment = HorizontalAlignment.Left
+    Private l_RtfCharSet As Byte = 1
+
+#Region "Layers and masks"
+    Private Function NewEmptyLayer() As ImagerLayer
+        Return New ImagerLayer With {.Name = "Layer " & (l_Layers.Count + 1), .Bmp = New Bitmap(l_W, l_H, PixelFormat.Format32bppArgb)}
+    End Function
+
+    Private Sub InsertLayer(ByVal l_Layer As ImagerLayer)
+        l_Layers.Insert(l_ActiveLayer + 1, l_Layer)
+        l_ActiveLayer += 1
+    End Sub
+
+    ''' <summary>Adds an empty layer (empty file name) or a layer holding the image file, above the active layer.</summary>
+    Public Sub CreateNewLayer(ByVal SelectedFilename As String)
+        Dim l_Layer As ImagerLayer = NewEmptyLayer()
+        If SelectedFilename <> "" Then
+            Dim l_Bmp As Bitmap = LoadBitmapFile(SelectedFilename)
+            If l_Bmp Is Nothing Then MsgBox("The file could not be loaded: " & SelectedFilename, MsgBoxStyle.Exclamation) : l_Layer.Bmp.Dispose() : Return
+            Using g As Graphics = Graphics.FromImage(l_Layer.Bmp)
+                g.DrawImage(l_Bmp, New Rectangle(0, 0, l_Bmp.Width, l_Bmp.Height))
+            End Using
+            l_Bmp.Dispose()
+            l_Layer.Name = IO.Path.GetFileNameWithoutExtension(SelectedFilename)
+        End If
+        BeginStep("New Layer")
+        InsertLayer(l_Layer)
+        EndStep()
+        RaiseEvent RefeshParentToolbars()
+    End Sub
+
+    ''' <summary>Asks name, fill and opacity in the dialog, then adds the layer above the active one.</summary>
+    Public Sub CreateNewLayer(ByVal l_ForeStyle As Cls2010Styles, ByVal l_BackStyle As Cls2010Styles, ByVal l_Form As FrmAddNewLayer)
+        l_Form.LayerName = "Layer " & (l_Layers.Count + 1)
+        If l_Form.ShowDialog(Me) <> DialogResult.OK Then Return
+        Dim l_Layer As ImagerLayer = NewEmptyLayer()
+        l_Layer.Name = l_Form.LayerName
+        l_Layer.Opacity = CInt(l_Form.LayerOpacity * 255 / 100)
+        Dim l_Fill As Color = Color.Transparent
+        Select Case l_Form.LayerFill
+            Case FrmAddNewLayer.NewLayerFill.ForeStyle : If l_ForeStyle IsNot Nothing Then l_Fill = l_ForeStyle.PosStyleType_m_SolidColor
+            Case FrmAddNewLayer.NewLayerFill.BackStyle : If l_BackStyle IsNot Nothing Then l_Fill = l_BackStyle.PosStyleType_m_SolidColor
+            Case FrmAddNewLayer.NewLayerFill.White : l_Fill = Color.White
+        End Select
+        Using g As Graphics = Graphics.FromImage(l_Layer.Bmp)
+            g.Clear(l_Fill)
+        End Using
+        BeginStep("New Layer")
+        InsertLayer(l_Layer)
+        EndStep()
+        RaiseEvent RefeshParentToolbars()
+    End Sub
+
+    Public Sub CloneLayer(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        BeginStep("Clone Layer")
+        Dim l_Copy As ImagerLayer = ActiveLayer.Clone()
+        l_Copy.Name &= " copy"
+        InsertLayer(l_Copy)
+        EndStep()
+    End Sub
+
+    ''' <summary>Deletes the active layer; the last layer is cleared instead.</summary>
+    Public Sub DeleteActiveAndSelectedObjects(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        BeginStep("Delete Layer")
+        If l_Layers.Count > 1 Then
+            ActiveLayer.Bmp.Dispose()
+            l_Layers.RemoveAt(l_ActiveLayer)
+            l_ActiveLayer = Math.Max(0, l_ActiveLayer - 1)
+        Else
+            MapPixels(ActiveLayer.Bmp, Nothing, Function(x, y, c) Color.Transparent)
+        End If
+        EndStep()
+        RaiseEvent RefeshParentToolbars()
+    End Sub
+
+    Public Sub DeselectAllObjectsAndGroups(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean, ByVal l_RaiseEvents As Boolean)
+        RaiseEvent SelectedObjectsCountChanged(0)
+    End Sub
+
+    Public Sub ChangeObjectPotision(ByVal l_Action As ChangeLayerPositionAction, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        Dim l_To As Integer = l_ActiveLayer
+        Select Case l_Action
+            Case ChangeLayerPositionAction.MoveTop : l_To = l_Layers.Count - 1
+            Case ChangeLayerPositionAction.MoveUp : l_To = Math.Min(l_Layers.Count - 1, l_ActiveLayer + 1)
+            Case ChangeLayerPositionAction.MoveDown : l_To = Math.Max(0, l_ActiveLayer - 1)
+            Case ChangeLayerPositionAction.MoveBottom : l_To = 0
+        End Select
+        If l_To = l_ActiveLayer Then Return
+        BeginStep("Move Layer")
+        Dim l_Layer As ImagerLayer = ActiveLayer
+        l_Layers.RemoveAt(l_ActiveLayer)
+        l_Layers.Insert(l_To, l_Layer)
+        l_ActiveLayer = l_To
+        EndStep()
+    End Sub
+
+    ''' <summary>Merges all visible layers into one layer.</summary>
+    Public Sub MergeAndFlatSelectedLayers(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        If l_Layers.Count < 2 Then Return
+        BeginStep("Merge Layers")
+        Dim l_Flat As Bitmap = GetEntireImageFlatView()
+        Dim l_Name As String = l_Layers(0).Name
+        For Each l_Layer As ImagerLayer In l_Layers
+            l_Layer.Bmp.Dispose()
+        Next
+        l_Layers.Clear()
+        l_Layers.Add(New ImagerLayer With {.Name = l_Name, .Bmp = l_Flat})
+        l_ActiveLayer = 0
+        EndStep()
+        RaiseEvent RefeshParentToolbars()
+    End Sub
+
+    Public Sub EditActiveLayerInfo()
+        Dim l_Values() As String = AskValues("Layer Info", {"Name", "Opacity (%)"}, {ActiveLayer.Name, CStr(Math.Round(ActiveLayer.Opacity * 100 / 255))})
+        If l_Values Is Nothing Then Return
+        BeginStep("Layer Info")
+        ActiveLayer.Name = l_Values(0)
+        ActiveLayer.Opacity = CInt(Math.Max(0, Math.Min(100, Val(l_Values(1)))) * 255 / 100)
+        EndStep()
+    End Sub
+
+    Public Sub SaveSelectedOrActiveObjectsToFile()
+        Using l_Dlg As New SaveFileDialog With {.Filter = "PNG image|*.png", .FileName = ActiveLayer.Name & ".png"}
+            If l_Dlg.ShowDialog(Me) = DialogResult.OK Then ActiveLayer.Bmp.Save(l_Dlg.FileName, ImageFormat.Png)
+        End Using
+    End Sub
+
+    Public Sub LoadObjectsToFile()
+        Using l_Dlg As New OpenFileDialog With {.Filter = "Images|*.png;*.jpg;*.jpeg;*.bmp;*.gif;*.tif;*.tiff|All files|*.*"}
+            If l_Dlg.ShowDialog(Me) = DialogResult.OK Then CreateNewLayer(l_Dlg.FileName)
+        End Using
+    End Sub
+
+    ''' <summary>Gives the active layer a mask that reveals all, hides all or follows the selection (chosen in the dialog).</summary>
+    Public Sub CreateNewMask(ByVal l_Form As FrmNewLayerMask)
+        If l_Form.ShowDialog(Me) <> DialogResult.OK Then Return
+        BeginStep("New Layer Mask")
+        Dim l_Mask(l_W * l_H - 1) As Byte
+        For i As Integer = 0 To l_Mask.Length - 1
+            Select Case l_Form.MaskFill
+                Case FrmNewLayerMask.NewMaskFill.HideAll : l_Mask(i) = 0
+                Case FrmNewLayerMask.NewMaskFill.FromSelection : l_Mask(i) = If(l_SelMask Is Nothing, 255, l_SelMask(i))
+                Case Else : l_Mask(i) = 255
+            End Select
+        Next
+        ActiveLayer.Mask = l_Mask
+        EndStep()
+    End Sub
+
+    Public Sub SetObjectAlphaMaskInvert(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        If ActiveLayer.Mask Is Nothing Then Return
+        BeginStep("Invert Layer Mask")
+        Dim l_Mask As Byte() = ActiveLayer.Mask
+        For i As Integer = 0 To l_Mask.Length - 1 : l_Mask(i) = CByte(255 - l_Mask(i)) : Next
+        EndStep()
+    End Sub
+
+    Public Sub SetObjectAlphaMaskRemove(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        If ActiveLayer.Mask Is Nothing Then Return
+        BeginStep("Remove Layer Mask")
+        ActiveLayer.Mask = Nothing
+        EndStep()
+    End Sub
+
+    Private Function PremiumAllowed(ByVal l_FeatureName As String) As Boolean
+        Dim l_Allow As Boolean = False
+        RaiseEvent PremiumFeatureRequested(l_FeatureName, l_Allow)
+        Return l_Allow
+    End Function
+
+    ''' <summary>Grouping works on selected objects; this stand-in holds none, so only the premium gate runs.</summary>
+    Public Sub GroupSelectedObjects(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        If Not PremiumAllowed("GroupLayers") Then Return
+        RaiseEvent SelectedObjectsCountChanged(SelectedObjectsCount)
+    End Sub
+
+    Public Sub UnGroupSelectedObjects(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        RaiseEvent SelectedObjectsCountChanged(SelectedObjectsCount)
+    End Sub
+#End Region
+
+#Region "Whole-image transforms"
+    ''' <summary>Replaces every layer (and mask, and selection) by the result of the function on it.</summary>
+    Private Sub TransformAllLayers(ByVal l_Description As String, ByVal l_NewW As Integer, ByVal l_NewH As Integer, ByVal l_Draw As Action(Of Graphics, Bitmap))
+        BeginStep(l_Description)
+        Dim l_Apply As Func(Of Bitmap, Bitmap) = Function(l_Src)
+                                                     Dim l_Dst As New Bitmap(l_NewW, l_NewH, PixelFormat.Format32bppArgb)
+                                                     Using g As Graphics = Graphics.FromImage(l_Dst)
+                                                         g.InterpolationMode = InterpolationMode.HighQualityBicubic
+                                                         l_Draw(g, l_Src)
+                                                     End Using
+                                                     Return l_Dst
+                                                 End Function
+        For Each l_Layer As ImagerLayer In l_Layers
+            Dim l_New As Bitmap = l_Apply(l_Layer.Bmp)
+            If l_Layer.Mask IsNot Nothing Then
+                Using l_M As Bitmap = MaskToBitmap(l_Layer.Mask), l_M2 As Bitmap = l_Apply(l_M)
+                    l_Layer.Mask = AlphaOf(l_M2)
+                End Using
+            End If
+            l_Layer.Bmp.Dispose()
+            l_Layer.Bmp = l_New
+        Next
+        l_W = l_NewW : l_H = l_NewH
+        SetSelectionMask(Nothing)
+        l_CropRect = Rectangle.Empty
+        EndStep()
+    End Sub
+
+    Private Sub RotateFlipLayers(ByVal l_Description As String, ByVal l_Type As RotateFlipType, ByVal l_ActiveOnly As Boolean)
+        BeginStep(l_Description)
+        For Each l_Layer As ImagerLayer In l_Layers
+            If l_ActiveOnly AndAlso l_Layer IsNot ActiveLayer Then Continue For
+            l_Layer.Bmp.RotateFlip(l_Type)
+            If l_Layer.Mask IsNot Nothing Then
+                Using l_M As Bitmap = MaskToBitmap(l_Layer.Mask)
+                    l_M.RotateFlip(l_Type)
+                    l_Layer.Mask = AlphaOf(l_M)
+                End Using
+            End If
+        Next
+        l_W = ActiveLayer.Bmp.Width : l_H = ActiveLayer.Bmp.Height
+        SetSelectionMask(Nothing)
+        EndStep()
+    End Sub
+
+    Public Sub FlipObject(ByVal l_Mode As FlipMode, ByVal l_ExecMode As ExecuteActionMode, ByVal l_AddToHistory As Boolean)
+        Dim l_Type As RotateFlipType = RotateFlipType.RotateNoneFlipX
+        If l_Mode = FlipMode.VerticalFlip Then l_Type = RotateFlipType.RotateNoneFlipY
+        If l_Mode = FlipMode.BothFlip Then l_Type = RotateFlipType.RotateNoneFlipXY
+        If l_ExecMode = ExecuteActionMode.Execute_SelectedAreaOnly Then
+            Dim l_Box As Rectangle = SelectionBounds()
+            If l_Box.IsEmpty Then Return
+            BeginStep("Flip Selected Area")
+            Using l_Part As Bitmap = SelectedPixels(False)
+                l_Part.RotateFlip(l_Type)
+                MapPixels(ActiveLayer.Bmp, l_SelMask, Function(x, y, c) Color.Transparent)
+                Using g As Graphics = Graphics.FromImage(ActiveLayer.Bmp)
+                    g.DrawImageUnscaled(l_Part, l_Box.X, l_Box.Y)
+                End Using
+            End Using
+            EndStep()
+        Else
+            RotateFlipLayers("Flip", l_Type, l_ExecMode = ExecuteActionMode.Execute_SELECTEDLayers AndAlso l_ExecMode <> ExecuteActionMode.Execute_ALLLayers)
+        End If
+    End Sub
+
+    ''' <summary>Rotates the whole image counter-clockwise by the angle (degrees); the canvas grows to hold it.</summary>
+    Public Sub RotateByAngle(ByVal l_Angle As Single, ByVal l_ExecMode As ExecuteActionMode, ByVal l_AddToHistory As Boolean)
+        Dim l_A As Single = ((l_Angle Mod 360) + 360) Mod 360
+        If l_A = 0 Then Return
+        If l_A = 90 Then RotateFlipLayers("Rotate", RotateFlipType.Rotate270FlipNone, False) : Return
+        If l_A = 180 Then RotateFlipLayers("Rotate", RotateFlipType.Rotate180FlipNone, False) : Return
+        If l_A = 270 Then RotateFlipLayers("Rotate", RotateFlipType.Rotate90FlipNone, False) : Return
+        Dim l_Rad As Double = l_A * Math.PI / 180
+        Dim l_NewW As Integer = CInt(Math.Ceiling(Math.Abs(l_W * Math.Cos(l_Rad)) + Math.Abs(l_H * Math.Sin(l_Rad))))
+        Dim l_NewH As Integer = CInt(Math.Ceiling(Math.Abs(l_W * Math.Sin(l_Rad)) + Math.Abs(l_H * Math.Cos(l_Rad))))
+        Dim l_OldW As Integer = l_W, l_OldH As Integer = l_H
+        TransformAllLayers("Rotate", l_NewW, l_NewH, Sub(g, l_Src)
+                                                         g.TranslateTransform(l_NewW / 2.0F, l_NewH / 2.0F)
+                                                         g.RotateTransform(-l_A)
+                                                         g.DrawImage(l_Src, -l_OldW / 2.0F, -l_OldH / 2.0F, l_OldW, l_OldH)
+                                                     End Sub)
+    End Sub
+
+    Public Sub ApplyActionWithMiniPreviewViaUserInterface(ByVal l_Action As MiniPreviewOnlyActionType)
+        Dim l_Values() As String = AskValues("Rotate", {"Angle (degrees, counter-clockwise)"}, {"90"})
+        If l_Values IsNot Nothing Then RotateByAngle(CSng(Val(l_Values(0))), ExecuteActionMode.Execute_ALLLayers, True)
+    End Sub
+
+    ''' <summary>Scales every layer to the new size.</summary>
+    Public Sub ResizeActiveFrame(ByVal l_NewW As Integer, ByVal l_NewH As Integer, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean, ByVal l_RaiseEvents As Boolean, ByVal l_Interpolation As InterpolationMode)
+        l_NewW = Math.Max(1, l_NewW) : l_NewH = Math.Max(1, l_NewH)
+        TransformAllLayers("Resize Image", l_NewW, l_NewH, Sub(g, l_Src)
+                                                               If l_Interpolation <> InterpolationMode.Invalid Then g.InterpolationMode = l_Interpolation
+                                                               g.PixelOffsetMode = PixelOffsetMode.Half
+                                                               g.DrawImage(l_Src, 0, 0, l_NewW, l_NewH)
+                                                           End Sub)
+        RaiseEvent TitleTextChanged(ImageTitleText)
+    End Sub
+
+    Public Sub Resize_ViaUserInterface()
+        Dim l_Values() As String = AskValues("Resize Image", {"Width (pixels)", "Height (pixels)"}, {CStr(l_W), CStr(l_H)})
+        If l_Values IsNot Nothing Then ResizeActiveFrame(CInt(Val(l_Values(0))), CInt(Val(l_Values(1))), True, True, True, InterpolationMode.HighQualityBicubic)
+    End Sub
+
+    ''' <summary>Changes the canvas size and DPI (asked in the dialog); new area of the bottom layer takes the back style's colour.</summary>
+    Public Sub AdjustBoardSizeAndResolution_ViaUserInterface(ByVal l_ForeStyle As Cls2010Styles, ByVal l_BackStyle As Cls2010Styles, ByVal l_Form As FrmBoardSize)
+        If l_Form Is Nothing Then l_Form = New FrmBoardSize
+        l_Form.BoardWidth = l_W : l_Form.BoardHeight = l_H : l_Form.BoardDPI = l_Dpi
+        If l_Form.ShowDialog(Me) <> DialogResult.OK Then Return
+        Dim l_NewW As Integer = l_Form.BoardWidth, l_NewH As Integer = l_Form.BoardHeight
+        Dim l_Anchor As Integer = CInt(l_Form.BoardAnchor)
+        Dim l_Col As Integer = If((l_Anchor And &H111) <> 0, 0, If((l_Anchor And &H222) <> 0, 1, 2))
+        Dim l_Row As Integer = If(l_Anchor < &H10, 0, If(l_Anchor < &H100, 1, 2))
+        Dim l_Dx As Integer = (l_NewW - l_W) * l_Col \ 2, l_Dy As Integer = (l_NewH - l_H) * l_Row \ 2
+        Dim l_Bottom As Bitmap = l_Layers(0).Bmp
+        Dim l_Back As Color = If(l_BackStyle Is Nothing, Color.White, l_BackStyle.PosStyleType_m_SolidColor)
+        l_Dpi = l_Form.BoardDPI
+        TransformAllLayers("Canvas Size", l_NewW, l_NewH, Sub(g, l_Src)
+                                                              If l_Src Is l_Bottom Then g.Clear(l_Back)
+                                                              g.DrawImageUnscaled(l_Src, l_Dx, l_Dy)
+                                                          End Sub)
+    End Sub
+#End Region
+
+#Region "Crop"
+    Private Sub CropTo(ByVal l_Description As String, ByVal l_Box As Rectangle, ByVal l_Angle As Single)
+        l_Box.Intersect(New Rectangle(0, 0, l_W, l_H))
+        If l_Box.Width < 1 OrElse l_Box.Height < 1 Then Return
+        TransformAllLayers(l_Description, l_Box.Width, l_Box.Height, Sub(g, l_Src)
+                                                                        g.TranslateTransform(l_Box.Width / 2.0F, l_Box.Height / 2.0F)
+                                                                        g.RotateTransform(l_Angle)
+                                                                        g.TranslateTransform(-(l_Box.X + l_Box.Width / 2.0F), -(l_Box.Y + l_Box.Height / 2.0F))
+                                                                        g.DrawImageUnscaled(l_Src, 0, 0)
+                                                                    End Sub)
+        RaiseEvent TitleTextChanged(ImageTitleText)
+    End Sub
+
+    Public Sub CropSelectedArea(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean, ByVal l_RaiseEvents As Boolean)
+        If l_SelMask IsNot Nothing Then CropTo("Crop Selection", SelectionBounds(), 0)
+    End Sub
+
+    ''' <summary>Crops away the borders that have the colour of the top-left pixel.</summary>
+    Public Sub AutoTrimImage()
+        CropTo("Auto Crop", TrimBounds(), 0)
+    End Sub
+
+    Private Function TrimBounds() As Rectangle
+        Using l_Flat As Bitmap = GetEntireImageFlatView()
+            Dim l_Corner As Integer = l_Flat.GetPixel(0, 0).ToArgb()
+            Dim l_X0 As Integer = l_W, l_Y0 As Integer = l_H, l_X1 As Integer = -1, l_Y1 As Integer = -1
+            MapPixels(l_Flat, Nothing, Function(x, y, c)
+                                           If c.ToArgb() <> l_Corner Then l_X0 = Math.Min(l_X0, x) : l_X1 = Math.Max(l_X1, x) : l_Y0 = Math.Min(l_Y0, y) : l_Y1 = Math.Max(l_Y1, y)
+                                           Return c
+                                       End Function)
+            If l_X1 < 0 Then Return New Rectangle(0, 0, l_W, l_H)
+            Return Rectangle.FromLTRB(l_X0, l_Y0, l_X1 + 1, l_Y1 + 1)
+        End Using
+    End Function
+
+    ''' <summary>Places a crop frame of the given size at the image centre.</summary>
+    Public Sub CreateCropRect(ByVal l_Reserved As Object, Optional ByVal l_Reserved2 As Object = Nothing, Optional ByVal l_Width As Integer = 0, Optional ByVal l_Height As Integer = 0, Optional ByVal l_KeepInside As Boolean = False, Optional ByVal l_Angle As Single = 0)
+        l_Width = Math.Max(1, Math.Min(l_Width, l_W)) : l_Height = Math.Max(1, Math.Min(l_Height, l_H))
+        l_CropRect = New Rectangle((l_W - l_Width) \ 2, (l_H - l_Height) \ 2, l_Width, l_Height)
+        l_CropAngle = l_Angle
+    End Sub
+
+    ''' <summary>Sets the crop frame to the whole image, or (True) to the image without its plain borders.</summary>
+    Public Sub InitCropRect(ByVal l_AutoTrim As Boolean)
+        l_CropRect = If(l_AutoTrim, TrimBounds(), New Rectangle(0, 0, l_W, l_H))
+        l_CropAngle = 0
+    End Sub
+
+    Public Sub ApplyCrop()
+        If Not l_CropRect.IsEmpty Then CropTo("Crop", l_CropRect, l_CropAngle)
+    End Sub
+
+    Public ReadOnly Property CropInfo As CropFrameInfo
+        Get
+            Dim l_Info As New CropFrameInfo
+            l_Info.CropFrameValid = Not l_CropRect.IsEmpty
+            l_Info.CromFrameRect = l_CropRect
+            l_Info.CropFrameAngle = l_CropAngle
+            Return l_Info
+        End Get
+    End Property
+#End Region
+
+#Region "Vector objects and texts (none are held: nothing is selected)"
+    Public ReadOnly Property SelectedObjectsCount As Integer
+        Get
+            Return 0
+        End Get
+    End Property
+
+    Public ReadOnly Property ActiveVObjRef As Cls2010VectorialObject
+        Get
+            Return Nothing
+        End Get
+    End Property
+
+    Public Function GetActiveSelectedObjectType() As SelectionObjectType
+        Return SelectionObjectType.NoObject
+    End Function
+
+    Public Function DoesSelectedObjectsContainsSpecificObjectType(ByVal l_Type As SelectionObjectType) As Boolean
+        Return False
+    End Function
+
+    Public ReadOnly Property DoesAllSelectedObjectAreFromTheSameType As SelectionObjectType_Extended
+        Get
+            Return SelectionObjectType_Extended.NoObjectSelected
+        End Get
+    End Property
+
+    ''' <summary>Object opacity: applied to the active layer.</summary>
+    Public Sub SetObjectOpacity(ByVal l_Opacity As Single, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        BeginStep("Opacity")
+        ActiveLayer.Opacity = CInt(Math.Max(0, Math.Min(255, l_Opacity * 255 / 100)))
+        EndStep()
+    End Sub
+
+    Public Sub SetObjectBlendMode(ByVal l_BlendMode As VObj_BlendMode, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+    End Sub
+
+    Public Sub SetObjectCommonProperties(ByVal l_Property As ClsChangeObjectPropertiesActionCommand.ObjectPropertyType, Optional ByVal l_Value As Single = 0, Optional ByVal l_AddToHistory As Boolean = True, Optional ByVal l_RefreshView As Boolean = True)
+        If l_Property = ClsChangeObjectPropertiesActionCommand.ObjectPropertyType.ObjectOpacity AndAlso l_Value > 0 Then SetObjectOpacity(l_Value, l_AddToHistory, l_RefreshView)
+    End Sub
+
+    Public Sub SetObjectLineProperties(ByVal l_Property As LineObjectProperyName, ByVal l_Value As Object, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+    End Sub
+
+    Public Sub SetObjectShapeProperties(ByVal l_Property As ShapeObjectProperyName, ByVal l_Value1 As Object, ByVal l_Value2 As Object, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+    End Sub
+
+    Public Sub SetObjectRTFTextProperties(ByVal l_Property As RTFObjectPropertyName, ByVal l_Value1 As Object, ByVal l_Value2 As Object, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+    End Sub
+
+    Public Sub SetObjectTextOverPathProperties(ByVal l_Property As TextOverPathObjectPropertyName, ByVal l_Value1 As String, ByVal l_Value2 As Long, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+    End Sub
+
+    Public Sub EnableTextOverPathEdit()
+    End Sub
+
+    Public Sub DisableTextOverPathEdit()
+    End Sub
+
+    ''' <summary>The online objects browser is not available here: nothing is chosen.</summary>
+    Public Function BrowsePPPCloudObjectsDir(ByVal l_ObjectsKind As Integer, ByVal l_RootURL As String, ByVal l_Title As String) As String
+        Return ""
+    End Function
+
+    Public ReadOnly Property RTFGetSelectedTextAlignment As HorizontalAlignment
+        Get
+            Return l_RtfAlignment
+        End Get
+    End Property
+
+    Public ReadOnly Property RTFGetSelectedTextStyle As FontStyle
+        Get
+            Return l_RtfFontStyle
+        End Get
+    End Property
+
+    Public ReadOnly Property RTFGetSelectedFontName As String
+        Get
+            Return l_RtfFontName
+        End Get
+    End Property
+
+    Public ReadOnly Property RTFGetSelectedFontSize As Single
+        Get
+            Return l_RtfFontSize
+        End Get
+    End Property
+
+    Public ReadOnly Property RTFGetSelectedFontCharSet As Byte
+        Get
+            Return l_RtfCharSet
+        End Get
+    End Property
+
+    ''' <summary>Sets the alignment or a style flag of the text in edit.</summary>
+    Public Sub RTFSetSelectedTextStyle(ByVal l_Property As RTFObjectPropertyName, ByVal l_On As Boolean)
+        Dim l_Flag As FontStyle = FontStyle.Regular
+        Select Case l_Property
+            Case RTFObjectPropertyName.RTFTextObjectAlignLeft : l_RtfAlignment = HorizontalAlignment.Left
+            Case RTFObjectPropertyName.RTFTextObjectAlignCenter : l_RtfAlignment = HorizontalAlignment.Center
+            Case RTFObjectPropertyName.RTFTextObjectAlignRight : l_RtfAlignment = HorizontalAlignment.Right
+            Case RTFObjectPropertyName.RFTTextObjectBoldON : l_Flag = FontStyle.Bold
+            Case RTFObjectPropertyName.RFTTextObjectItalicON : l_Flag = FontStyle.Italic
+            Case RTFObjectPropertyName.RFTTextObjectUnderLineON : l_Flag = FontStyle.Underline
+            Case RTFObjectPropertyName.RFTTextObjectStrikeoutON : l_Flag = FontStyle.Strikeout
+        End Select
+        If l_Flag <> FontStyle.Regular Then l_RtfFontStyle = If(l_On, l_RtfFontStyle Or l_Flag, l_RtfFontStyle And Not l_Flag)
+    End Sub
+
+    Public Sub RTFSetSelectedFontName(ByVal l_FontName As String)
+        l_RtfFontName = l_FontName
+    End Sub
+
+    Public Sub RTFSetSelectedFontSize(ByVal l_FontSize As Single)
+        l_RtfFontSize = l_FontSize
+    End Sub
+
+    Public Sub RTFSetSelectedFontCharset(ByVal l_CharSet As Byte)
+        l_RtfCharSet = l_CharSet
+    End Sub
+#End Region
+
+End Class
