@@ -46,6 +46,7 @@ Partial Class FrmFullScreenPreview
         Me.KeyPreview = True
         Me.Name = "FrmFullScreenPreview"
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Full Screen Preview"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.PicImage, System.ComponentModel.ISupportInitialize).EndInit()

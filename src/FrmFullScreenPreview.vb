@@ -18,6 +18,8 @@ Public Class FrmFullScreenPreview
         If l_ImageForms.Count = 0 Then Exit Sub
         l_CurIndex = Math.Max(0, l_ImageForms.IndexOf(TryCast(l_ActiveForm, FrmImage)))
         ShowCurrentImage()
+        ' The window covers the whole screen the image is on, with or without a window manager.
+        Me.Bounds = Screen.FromControl(l_ImageForms(l_CurIndex)).Bounds
         Me.ShowDialog()
         Me.Dispose()
     End Sub

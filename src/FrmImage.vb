@@ -7,10 +7,12 @@ Public Class FrmImage
 
     ''' <summary>
     ''' The main editor takes this window's imager as the active one and hooks its panels and
-    ''' pickers to it.
+    ''' pickers to it. A window hosted in a dock tab is no MDI child and gets no Activated; it
+    ''' becomes visible when its tab is selected, so that counts as activation too. Nothing is
+    ''' hooked while the program shuts down.
     ''' </summary>
-    Private Sub FrmImage_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
-        If PPPMainEditorFrm Is Nothing Then Exit Sub
+    Private Sub FrmImage_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.VisibleChanged
+        If PPPMainEditorFrm Is Nothing OrElse Not Me.Visible OrElse PPPMainEditorFrm.ContinueShutDown Then Exit Sub
         PPPMainEditorFrm.pActiveImgFrm = Me
         PPPMainEditorFrm.ActiveCtlPPPImage = CtlPPPImager1
         PPPMainEditorFrm.ChiledFormActivated()

@@ -3,7 +3,7 @@ Imports PosIpCtl_2010
 Partial Public Class FrmMain
     Inherits Telerik.WinControls.UI.RadForm
 
-#Region "Must declarations (properties backing fields, active image, buffers)"
+#Region "Must declarations (property backing fields, active image)"
 
     ''' <summary>
     ''' The brush RefreshBrushes picked for the current tool; LoadBrush reuses it.

@@ -8,6 +8,7 @@ Public Class FrmRegApp
     Private Sub FrmRegApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.MainFormIcon
         TxtLicenceID.Text = Trim(getMacAddress())
+        Me.ActiveControl = TxtKey
     End Sub
 
     Private Sub BtnRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRegister.Click

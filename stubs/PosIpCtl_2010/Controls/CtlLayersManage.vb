@@ -14,7 +14,8 @@ Public Class CtlLayersManage
 
     Private WithEvents l_Imager As CtlPPPImager
     Private SplitMain As New SplitContainer
-    Private WithEvents LstLayers As New CheckedListBox
+    ' A minimum size: Mono's list box fails to select an item while it is zero-sized (a hidden panel).
+    Private WithEvents LstLayers As New CheckedListBox With {.MinimumSize = New Size(20, 40)}
     Private WithEvents LstEffects As New ListBox
     Private WithEvents SldOpacity As New TrackBar
     Private WithEvents ToolLayers As New ToolStrip

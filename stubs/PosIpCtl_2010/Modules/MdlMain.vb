@@ -113,6 +113,14 @@ Public Module MdlMain
             For Each l_Dir As String In l_SubDirs
                 Directory.CreateDirectory((l_AppDataRoot & "\" & l_Dir).Replace("\", Path.DirectorySeparatorChar))
             Next
+            ' The program ships its default files (the dock layout...) in AppData beside the exe.
+            Dim l_Defaults As String = Path.Combine(Application.StartupPath, "AppData")
+            If Directory.Exists(l_Defaults) Then
+                For Each l_File As String In Directory.GetFiles(l_Defaults)
+                    Dim l_Target As String = (l_AppDataRoot & "\" & Path.GetFileName(l_File)).Replace("\", Path.DirectorySeparatorChar)
+                    If Not File.Exists(l_Target) Then File.Copy(l_File, l_Target)
+                Next
+            End If
         Catch ex As Exception
             Debug.WriteLine("AppData folders: " & ex.Message)
         End Try
