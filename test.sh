@@ -5,10 +5,18 @@ cd "$(dirname "$0")"
 dotnet build PhotoPosPro3.sln -c Release -nologo -clp:ErrorsOnly
 out=tests/bin/Release/net48
 export MONO_IOMAP=all
-set +e
-xvfb-run -a mono "$out/runner/xunit.console.exe" "$out/PhotoPosPro3.Tests.dll" -noshadow -parallel none -noappdomain -xml "$out/results.xml" | tee "$out/console.txt"
-rc=${PIPESTATUS[0]}
-set -e
+rm -f "$out/results.xml"
+# Mono's WinForms can hang in its finalizers once the runner is done, so the run is ended when the
+# results are written (or after 40 minutes).
+setsid xvfb-run -a -s "-screen 0 1600x1000x24" mono "$out/xunit.console.exe" "$out/PhotoPosPro3.Tests.dll" -noshadow -parallel none -noappdomain -xml "$out/results.xml" > "$out/console.txt" 2>&1 &
+pid=$!
+for _ in $(seq 1 2400); do
+  if [ -s "$out/results.xml" ] || ! kill -0 "$pid" 2>/dev/null; then break; fi
+  sleep 1
+done
+sleep 3
+kill -- -"$pid" 2>/dev/null || true
+grep -v '^\s*at \|^$' "$out/console.txt" || true
 python3 - "$out/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
@@ -17,5 +25,5 @@ except Exception:
     a = []
 p = sum(int(x.get("passed", 0)) for x in a); f = sum(int(x.get("failed", 0)) + int(x.get("errors", 0) or 0) for x in a)
 print(f"{p} passed, {f} failed")
+sys.exit(0 if a and f == 0 else 1)
 PY
-exit $rc

@@ -187,8 +187,7 @@ Partial Public Class FrmMain
     End Function
 
     ''' <summary>
-    ''' Creates the image window, loads the file into its imager, gives it the current view settings
-    ''' and shows it as an MDI child, which the dock turns into a document tab.
+    ''' Creates the image window, loads the file into its imager and shows it.
     ''' </summary>
     Private Function OpenImageDocument(ByVal l_FilePath As String) As Boolean
         If FileIO.FileSystem.FileExists(l_FilePath) = False Then
@@ -196,30 +195,14 @@ Partial Public Class FrmMain
             Return False
         End If
 
-        l_FrmImageCounter += 1
-        Dim l_FrmImage As New FrmImage
-        l_FrmImage.Name = "FrmImage" & l_FrmImageCounter
-        l_FrmImage.Text = FileIO.FileSystem.GetName(l_FilePath)
-
+        Dim l_FrmImage As FrmImage = NewImageDocument(FileIO.FileSystem.GetName(l_FilePath))
         If l_FrmImage.CtlPPPImager1.OpenImageFile(l_FilePath) = False Then
             l_FrmImage.Dispose()
             MsgBox("Unable to open " & l_FilePath)
             Return False
         End If
-
-        With l_FrmImage.CtlPPPImager1
-            .Units = l_ViewUnits
-            .HideSelectionAreaMarks = l_HideSelectionAreaMarks
-            .Switch_ShowGrid = SwitchProperties_ShowGrid
-            .Switch_ShowRulers = SwitchProperties_ShowRulers
-            .Switch_AxisLines = SwitchProperties_AxisLines
-            .ActiveEditingTool = l_CurrentMainWorkingTool
-        End With
-
-        l_FrmImage.MdiParent = Me
-        l_FrmImage.Show()
+        ShowImageDocument(l_FrmImage)
         LastOpenImageDialogPath = FileIO.FileSystem.GetParentPath(l_FilePath)
-        If AppInterfaceType <> AppInterfacesType.MDIForms Then TimerSelectLastAddedImageTab.Enabled = True
         Return True
     End Function
 

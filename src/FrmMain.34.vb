@@ -33,12 +33,15 @@ Partial Public Class FrmMain
         Dim l_Dlg As New OpenFileDialog With {.InitialDirectory = l_Dir, .Filter = "Images|*.png;*.jpg;*.jpeg;*.bmp;*.gif;*.tif;*.tiff|All files|*.*"}
         If l_Dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         Dim l_FrmImage As FrmImage = NewImageDocument("Untitled")
-        If l_FrmImage.CtlPPPImager1.OpenImageFile(l_Dlg.FileName) = False Then
+        Try
+            Using l_Bmp As New Bitmap(l_Dlg.FileName)
+                l_FrmImage.CtlPPPImager1.NewImageFromBitmap(l_Bmp, l_Bmp.HorizontalResolution)
+            End Using
+        Catch ex As Exception
             l_FrmImage.Dispose()
             MsgBox("Unable to open " & l_Dlg.FileName)
             Exit Sub
-        End If
-        l_FrmImage.CtlPPPImager1.PPPImgActiveFilePath = ""
+        End Try
         ShowImageDocument(l_FrmImage)
     End Sub
 

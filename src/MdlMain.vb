@@ -147,7 +147,21 @@ Public Module MdlMain
     Public Sub Main()
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
+        InitProgram()
 
+        ' "Novice" or "Pro", written by the interface chooser; the main editor when nothing is saved.
+        If GetSetting(AppGlobalRegEntryKey, "FrmSelectSoftwareInterface", "SelectedInterface", "Pro") = "Novice" Then
+            Application.Run(New ClsPPPApplicationContext(PPPNoviceEditorFrm))
+        Else
+            Application.Run(New ClsPPPApplicationContext(PPPMainEditorFrm))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads the saved theme and icon size, sets the interface and the server address, and creates
+    ''' both editor windows.
+    ''' </summary>
+    Public Sub InitProgram()
         EditorTheme = CInt(Val(GetSetting(AppGlobalRegEntryKey, "MdlMain", "EditorTheme", CStr(ThemeStyle.Classic))))
         Select Case GetSetting(AppGlobalRegEntryKey, "MdlMain", "EditorIconSize", "0")
             Case "16" : AppIconSize = AppIconsSize.IconsSize_16x16
@@ -160,13 +174,6 @@ Public Module MdlMain
 
         PPPMainEditorFrm = New FrmMain
         PPPNoviceEditorFrm = New FrmPPPStarterInterface
-
-        ' "Novice" or "Pro", written by the interface chooser; the main editor when nothing is saved.
-        If GetSetting(AppGlobalRegEntryKey, "FrmSelectSoftwareInterface", "SelectedInterface", "Pro") = "Novice" Then
-            Application.Run(New ClsPPPApplicationContext(PPPNoviceEditorFrm))
-        Else
-            Application.Run(New ClsPPPApplicationContext(PPPMainEditorFrm))
-        End If
     End Sub
 
     ''' <summary>
