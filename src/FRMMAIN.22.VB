@@ -215,7 +215,7 @@ Partial Public Class FrmMain
     Private Sub TSCmbFontCharset_SelectedIndexChanged(sender As Object, e As Telerik.WinControls.UI.Data.PositionChangedEventArgs)
 
 
-        If CurrentMainWorkingTool = PosIpCtl_2010.CtlPPPImager.EditingToolType.RTF_Text AndAlso Not ActiveCtlPPPImage Is Nothing AndAlso IsNumeric(TSCmbFontSize.Text) Then ActiveCtlPPPImage.RTFSetSelectedFontCharset(CharsetList(TSCmbFontCharset.SelectedIndex).CharSetValue)
+        If CurrentMainWorkingTool = PosIpCtl_2010.CtlPPPImager.EditingToolType.RTF_Text AndAlso Not ActiveCtlPPPImage Is Nothing AndAlso TSCmbFontCharset.SelectedIndex >= 0 Then ActiveCtlPPPImage.RTFSetSelectedFontCharset(CharsetList(TSCmbFontCharset.SelectedIndex).CharSetValue)
         If CurrentMainWorkingTool = PosIpCtl_2010.CtlPPPImager.EditingToolType.Text_over_a_path Then
 
         End If

@@ -71,6 +71,8 @@ Public Class FrmHomeScreen
         End If
 
         If Glbl_ServerConnectionEstablidhed Then
+            ' The stock block's frame shows the server's image stock browser.
+            RetStr = Replace(RetStr, "~ProductRootURL~", ProductRootURL.LinkURL)
             ' The fewer recent files there are, the taller the tip frame: more than 6 gives
             ' 420px, 1 to 6 gives 620px, and none gives 870px.
             If PPPSettings.RecentFilesClc.Count > 6 Then
@@ -278,17 +280,18 @@ Public Class FrmHomeScreen
     End Sub
 
     ''' <summary>
-    ''' Saves the new ID, so the next page build continues from here.
+    ''' Saves the new ID, so the next page build continues from here. A browser that shows no
+    ''' page (Mono's) has no tip frame to move.
     ''' </summary>
     Private Sub NextTip()
         CurTipID += 1
         SaveSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", CurTipID)
-        WebBrowser1.Document.GetElementById("iframe1").SetAttribute("src", ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/TipOfTheDay/GetTip.aspx?TipID=" & CurTipID)
+        If WebBrowser1.Document IsNot Nothing Then WebBrowser1.Document.GetElementById("iframe1").SetAttribute("src", ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/TipOfTheDay/GetTip.aspx?TipID=" & CurTipID)
     End Sub
 
     Private Sub PrevTip()
         CurTipID -= 1
         SaveSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", CurTipID)
-        WebBrowser1.Document.GetElementById("iframe1").SetAttribute("src", ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/TipOfTheDay/GetTip.aspx?TipID=" & CurTipID)
+        If WebBrowser1.Document IsNot Nothing Then WebBrowser1.Document.GetElementById("iframe1").SetAttribute("src", ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/TipOfTheDay/GetTip.aspx?TipID=" & CurTipID)
     End Sub
 End Class

@@ -425,6 +425,10 @@ Partial Public Class FrmMain
     Private Sub TSBtnSmartSelections_MagicSelectionBrush_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSBtnSmartSelections_MagicSelectionBrush.Click
 
         UncheckAllTools()
+        If SoftwareVersionType = PosIpCtl_2010.MdlMain.PhotoPosProVersionType.PhotoPosProFreeWare And FreewareEnable_MagicSelectionBrush = 0 Then
+            FreewareUser_PremiumFeatureRequested("MagicSelectionBrush")
+            Exit Sub
+        End If
         Dim lMenu_Sender As RadMenuItem = sender
 
         TSBtnSmartSelections.DefaultItem = lMenu_Sender

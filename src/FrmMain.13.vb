@@ -200,7 +200,7 @@ Partial Public Class FrmMain
 
                 ' Super wand shows only the super wand and flood fill items. Like FloodFill, it
                 ' adds the objects strip on the second row and no selections-common strip.
-                Case CtlPPPImager.EditingToolType.SuperWand
+                Case CtlPPPImager.EditingToolType.SuperWand, CtlPPPImager.EditingToolType.AutoFillRegion
 
                     CommandBarStripMagicWandSelection.Visibility = Telerik.WinControls.ElementVisibility.Visible
                     CommandBarStripMagicWandSelection.DesiredLocation = New PointF(0, (30 + l_DefTbrTopDelta))
@@ -544,7 +544,7 @@ Partial Public Class FrmMain
 
                 ' The pattern brush hides the pattern-fill button and keeps the dynamics button
                 ' from the defaults.
-                Case CtlPPPImager.EditingToolType.PatternBrush
+                Case CtlPPPImager.EditingToolType.PatternBrush, CtlPPPImager.EditingToolType.EditingToolCloneBrush
                     SyncPaintBrushToolbarInterface()
                     SyncObjectsToolbarInterface()
                     HideIRPaintbrushOptions(True)
@@ -565,7 +565,7 @@ Partial Public Class FrmMain
 
                 ' The three particle brushes set up the strip the same way. Each hides both the
                 ' pattern-fill and dynamics buttons.
-                Case CtlPPPImager.EditingToolType.ParticleBrush1
+                Case CtlPPPImager.EditingToolType.ParticleBrush1, CtlPPPImager.EditingToolType.EditingToolSpecialBrushes, CtlPPPImager.EditingToolType.EditingToolMagicRecoveryBrush, CtlPPPImager.EditingToolType.EditingToolFacialRecoveryBrush
                     SyncPaintBrushToolbarInterface()
                     SyncObjectsToolbarInterface()
                     HideIRPaintbrushOptions(True)
@@ -627,7 +627,7 @@ Partial Public Class FrmMain
 
                 ' InpaintingBrush sets up the brush strip like the particle brushes. It also shows
                 ' the refiner parameters.
-                Case CtlPPPImager.EditingToolType.InpaintingBrush
+                Case CtlPPPImager.EditingToolType.InpaintingBrush, CtlPPPImager.EditingToolType.EditingToolRetouchBrushes
                     SyncPaintBrushToolbarInterface()
                     SyncObjectsToolbarInterface()
                     HideIRPaintbrushOptions(True)

@@ -39,14 +39,14 @@ Partial Public Class FrmMain
     End Sub
 
 #Region "Blur Actions"
-    Private Sub MenuSoftenMore_Click(sender As Object, e As EventArgs) Handles MenuSoften.Click
+    Private Sub MenuSoftenMore_Click(sender As Object, e As EventArgs) Handles MenuSoftenMore.Click
 
         ApplyRatasterAction_WithoutUserInterface_ToActiveImage(CtlPPPImager.RasterActionType.L_NET_BlurPreset_SoftenMore)
 
     End Sub
-    Private Sub MenuSoften_Click(sender As Object, e As EventArgs) Handles MenuSoftenMore.Click
+    Private Sub MenuSoften_Click(sender As Object, e As EventArgs) Handles MenuSoften.Click
 
-        ApplyRatasterAction_WithoutUserInterface_ToActiveImage(CtlPPPImager.RasterActionType.L_NET_BlurPreset_SoftenMore)
+        ApplyRatasterAction_WithoutUserInterface_ToActiveImage(CtlPPPImager.RasterActionType.L_NET_BlurPreset_Soften)
 
     End Sub
     Private Sub MenuLightBlur_Click(sender As Object, e As EventArgs) Handles MenuLightBlur.Click

@@ -227,17 +227,17 @@ Partial Public Class FrmMain
                 Case SelectionObjectType_Extended.NoObjectSelected
                     Exit Sub
                 Case SelectionObjectType_Extended.LineSelected
-                    AutoSelectWorkingTool(EditingToolType.ToolSelectObjects, ExtraVObjectInterfaceType.None)
-                Case SelectionObjectType_Extended.TextSelected
-                    AutoSelectWorkingTool(EditingToolType.ToolSelectObjects, ExtraVObjectInterfaceType.VObjectText)
-                Case SelectionObjectType_Extended.CurveSelected
                     AutoSelectWorkingTool(EditingToolType.ToolSelectObjectLine0, ExtraVObjectInterfaceType.None)
+                Case SelectionObjectType_Extended.TextSelected
+                    AutoSelectWorkingTool(EditingToolType.ToolSelectObjectClosedText, ExtraVObjectInterfaceType.VObjectText)
+                Case SelectionObjectType_Extended.CurveSelected
+                    AutoSelectWorkingTool(EditingToolType.ToolSelectObjectCurve, ExtraVObjectInterfaceType.None)
                 Case SelectionObjectType_Extended.MultipleSelectionNoObjectSelected
                     AutoSelectWorkingTool(EditingToolType.ToolSelectObjects, ExtraVObjectInterfaceType.None)
                 Case SelectionObjectType_Extended.ShapeSelected
-                    AutoSelectWorkingTool(EditingToolType.ToolSelectObjectClosedText, ExtraVObjectInterfaceType.None)
-                Case SelectionObjectType_Extended.ImageSelected
                     AutoSelectWorkingTool(EditingToolType.ToolSelectObjectShape, ExtraVObjectInterfaceType.None)
+                Case SelectionObjectType_Extended.ImageSelected
+                    AutoSelectWorkingTool(EditingToolType.ToolSelectObjects, ExtraVObjectInterfaceType.None)
                 Case SelectionObjectType_Extended.TextureFillPattern
                     AutoSelectWorkingTool(EditingToolType.ToolObjectTexturePattern, ExtraVObjectInterfaceType.None)
                 Case SelectionObjectType_Extended.Retouching

@@ -85,11 +85,11 @@ Partial Public Class FrmMain
 
                 Case PosIpCtl_2010.CtlPPPImager.EditingToolType.PaintBrushTool
                     LocalVObjRef = IdlBfr_VOBJPaintBrush
-                Case PosIpCtl_2010.CtlPPPImager.EditingToolType.ObjectFloodFill, PosIpCtl_2010.CtlPPPImager.EditingToolType.CloneBrushTool
+                Case PosIpCtl_2010.CtlPPPImager.EditingToolType.ObjectFloodFill
                     LocalVObjRef = IdlBfr_VOBJFloodFill
                 Case PosIpCtl_2010.CtlPPPImager.EditingToolType.EraserBrushTool
                     LocalVObjRef = IdlBfr_VOBJEraserBrush
-                Case PosIpCtl_2010.CtlPPPImager.EditingToolType.PaintSponge
+                Case PosIpCtl_2010.CtlPPPImager.EditingToolType.PaintSponge, PosIpCtl_2010.CtlPPPImager.EditingToolType.CloneBrushTool
                     LocalVObjRef = IdlBfr_VOBJCloneBrush
                 Case PosIpCtl_2010.CtlPPPImager.EditingToolType.RecoveryBrush
                     LocalVObjRef = IdlBfr_VOBJRecoveryBrush
@@ -129,7 +129,7 @@ Partial Public Class FrmMain
             If CurrentMainWorkingTool = EditingToolType.PaintBrushTool Or CurrentMainWorkingTool = EditingToolType.EraserBrushTool _
                 Or CurrentMainWorkingTool = EditingToolType.PaintSponge Or CurrentMainWorkingTool = EditingToolType.RecoveryBrush _
                 Or CurrentMainWorkingTool = EditingToolType.MagicRecoveryBrush Or CurrentMainWorkingTool = EditingToolType.FacialRecoveryBrush _
-                Or CurrentMainWorkingTool = EditingToolType.RefinerBrush Then
+                Or CurrentMainWorkingTool = EditingToolType.RefinerBrush Or CurrentMainWorkingTool = EditingToolType.CloneBrushTool Then
                 ' Switching the timer off and on restarts its interval. A run of quick changes
                 ' then gives one brush refresh after the last change, not one refresh per change.
                 Me.TimerRefreshBrush.Enabled = False
@@ -367,11 +367,11 @@ Partial Public Class FrmMain
 
 
                 If PropertyToChange = PosIpCtl_2010.LineObjectProperyName.ActivateAntiAliasing Then
-                    LocalLineCurveVobj.AntiAlias = 0
+                    LocalLineCurveVobj.AntiAlias = 1
                 End If
 
                 If PropertyToChange = PosIpCtl_2010.LineObjectProperyName.DeActivateAntiAliasing Then
-                    LocalLineCurveVobj.AntiAlias = 1
+                    LocalLineCurveVobj.AntiAlias = 0
                 End If
 
                 LocalLineCurveVobj.CurveTensValue = CtlCurveTens.Value

@@ -343,6 +343,7 @@ UnknownSetShape:
                 If ForeBrush.InvertBrush = True Then
                     Dim TempInvBmp As Bitmap = Nothing
                     PosIpCtl_2010.MdlBitmapFunctions.ApplyNegative(MiscBrushBitmap, TempInvBmp, 0, 0, PosIpCtl_2010.VObj_BlendMode.BlendMode_Normal, 255, 1)
+                    If TempInvBmp IsNot Nothing Then MiscBrushBitmap = TempInvBmp
                 End If
 
                 If RefreshMode = RefreshBrushMode.RefreshBothBrushes Or RefreshMode = RefreshBrushMode.RefreshForeBrushONLY Then

@@ -142,11 +142,13 @@ Partial Public Class FrmMain
     End Sub
 
     Public Sub SaveImageAs()
-        If ActiveCtlPPPImage Is Nothing Then Exit Sub
+        ' Kept: the dialog's activation changes may clear ActiveCtlPPPImage meanwhile.
+        Dim l_Imager As CtlPPPImager = ActiveCtlPPPImage
+        If l_Imager Is Nothing Then Exit Sub
         Dim l_Dlg As New SaveFileDialog With {.InitialDirectory = LastSaveImageDialogPath, .Filter = "PNG|*.png|JPEG|*.jpg|Bitmap|*.bmp|GIF|*.gif|TIFF|*.tif"}
-        If ActiveCtlPPPImage.InEditFilePath <> "" Then l_Dlg.FileName = FileIO.FileSystem.GetName(ActiveCtlPPPImage.InEditFilePath)
+        If l_Imager.InEditFilePath <> "" Then l_Dlg.FileName = FileIO.FileSystem.GetName(l_Imager.InEditFilePath)
         If l_Dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
-        If ActiveCtlPPPImage.SaveImageFile(l_Dlg.FileName) Then
+        If l_Imager.SaveImageFile(l_Dlg.FileName) Then
             LastSaveImageDialogPath = FileIO.FileSystem.GetParentPath(l_Dlg.FileName)
             PPPSettings.AddRecentFile(l_Dlg.FileName)
         Else

@@ -439,7 +439,7 @@ Dont_Copy_Default_Dock_Layout:
 
             ' The MDI child is activated before the active-image fields are updated. The fields
             ' then point at the window that was just activated.
-            Me.ActivateMdiChild(l_FrmImage)
+            If l_FrmImage.IsMdiChild Then Me.ActivateMdiChild(l_FrmImage)
             pActiveImgFrm = l_FrmImage
             ActiveCtlPPPImage = pActiveImgFrm.CtlPPPImager1
 

@@ -30,14 +30,23 @@ Public Class FrmMsgFreewareFilesizeLimit
     ''' control.
     ''' </summary>
     Private Sub BtnUpgradeNow_Click(sender As System.Object, e As System.EventArgs) Handles BtnUpgradeNow.Click, PictureBox1.Click
-        Process.Start(ProductBuyNowDirectURL.LinkURL & "&Param1=FrmMsgFreewareFilesizeLimit_" & sender.name)
+        OpenLink(ProductBuyNowDirectURL.LinkURL & "&Param1=FrmMsgFreewareFilesizeLimit_" & sender.name)
         Me.Close()
     End Sub
 
     Private Sub BtnGetFreeSaveKey_Click(sender As System.Object, e As System.EventArgs) Handles BtnGetFreeSaveKey.Click
-        Process.Start(FreewareSaveLimitGetFreeKey.LinkURL & "&Param1=FrmMsgFreewareFilesizeLimit_" & sender.name)
+        OpenLink(FreewareSaveLimitGetFreeKey.LinkURL & "&Param1=FrmMsgFreewareFilesizeLimit_" & sender.name)
         Res = "PromptForKey"
         Me.Close()
+    End Sub
+
+    ''' <summary>Where no web browser opens the page, its address is shown instead.</summary>
+    Private Sub OpenLink(ByVal l_URL As String)
+        Try
+            Process.Start(l_URL)
+        Catch ex As Exception
+            MsgBox("Please open this address in your web browser:" & vbCrLf & l_URL)
+        End Try
     End Sub
 
     Private Sub CtlPosCancelBtn1_Click(sender As System.Object, e As System.EventArgs) Handles CtlPosCancelBtn1.Click

@@ -169,6 +169,8 @@ Public Module MdlMain
             Case Else
                 If Screen.PrimaryScreen.Bounds.Width > 2000 Then AppIconSize = AppIconsSize.IconsSize_24x24 Else AppIconSize = AppIconsSize.IconsSize_16x16
         End Select
+        ' The theme both editors are drawn with, by the names FrmPPPStarterInterface's Load gives them.
+        If EditorTheme >= ThemeStyle.Classic And EditorTheme <= ThemeStyle.Silver Then Telerik.WinControls.ThemeResolutionService.ApplicationThemeName = {"Office2010Silver", "VisualStudio2012Dark", "Office2010Black"}(EditorTheme)
         AppInterfaceType = AppInterfacesType.SingleWinAndDockFloats
         WatchDogInitPPPRootURL()
 

@@ -23,6 +23,20 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub AnOpenImageDocksTheFourPanelsEachWithRoomToShow()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 OpenImage(MakeImageFile(Color.Green))
+                 Pump(300)
+                 For Each l_Panel As Control In {l_Main.PanelStylesPickers, l_Main.CtlHistoryManage1, l_Main.CtlLayersManage1}
+                     Assert.Equal(DockState.Docked, CType(l_Panel.Parent, DockWindow).DockState)
+                     Assert.True(l_Panel.Visible AndAlso l_Panel.Height >= 60, l_Panel.Name & " " & l_Panel.Height)
+                 Next
+                 CloseAllImages()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExitSavesTheWindowStateAndTheNextStartReadsItBack()
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()
@@ -36,6 +50,34 @@ Public Class StartTests
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()
                  Assert.Equal(New Size(900, 640), l_Main.Size)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoviceSwitchTakesTheImageThereAndTheProButtonBringsItBack()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Dim l_Path As String = MakeImageFile(Color.Blue)
+                 OpenImage(l_Path)
+                 Pump(300)
+                 l_Main.TSBtnSwitchToNOVICEInterface.PerformClick()
+                 Pump(300)
+                 Dim l_Novice As FrmPPPStarterInterface = PPPNoviceEditorFrm
+                 Assert.False(l_Main.Visible)
+                 Assert.True(l_Novice.Visible)
+                 Assert.Contains(IO.Path.GetFileName(l_Path), l_Novice.Text)
+                 Dim l_TopBar As Telerik.WinControls.UI.RadCommandBar = l_Novice.CtlPPPPStarterInterface1.Controls.OfType(Of Telerik.WinControls.UI.RadCommandBar).First(Function(b) b IsNot l_Novice.CtlPPPPStarterInterface1.RadCommandBarLeftReference)
+                 l_TopBar.Rows(0).Strips(0).Items("TSBtnProInterface").PerformClick()
+                 Assert.True(l_Main.Visible)
+                 Assert.False(l_Novice.Visible)
+                 Assert.NotNull(WaitForActiveImage(Function(i) i.InEditFilePath = l_Path))
+                 ' The switch took the home page away too: it is put back as the start does, for the next tests.
+                 Dim l_Home As New FrmHomeScreen With {.MdiParent = l_Main}
+                 l_Home.LoadHomeScreen(l_Main)
+                 l_Home.Show()
+                 Pump(300)
+                 CloseAllImages()
              End Sub)
     End Sub
 

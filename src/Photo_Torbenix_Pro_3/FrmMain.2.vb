@@ -108,6 +108,9 @@ Partial Public Class FrmMain
             Case PaintBrushRefineEffect.NotDef
             Case PaintBrushRefineEffect.SmartSmudge_FreeHand
                 '---- this case do not select a valid brush
+            ' The refiner and effect presets of the tool buttons (TAM_*) take the standard refiner shape.
+            Case Else : _
+                idlBfr_VobjRefinerBrush.CreateVShape(50, 50, 1, 100, 10, 30, 100, 1, 2, 0, 3, Nothing, Nothing, 0, System.Drawing.Drawing2D.DashStyle.Solid, System.Drawing.Drawing2D.DashCap.Flat)
         End Select
         ' Assigned after the Select, so the effect and tag are set for every case, including the
         ' two that create no shape.

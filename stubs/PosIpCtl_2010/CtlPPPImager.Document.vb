@@ -1,5 +1,5 @@
 ' Stand-in for the imaging engine's main control CtlPPPImager: layers and masks, flip, rotate, resize, canvas size and crop,
-' and the object and text members (this stand-in holds no vector objects, so those find nothing selected).
+' and the object and text members (the active layer is the selected object; a line, shape or text layer keeps its object).
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 
@@ -217,15 +217,33 @@ Partial Public Class CtlPPPImager
         EndStep()
     End Sub
 
+    ''' <summary>A turned or mirrored copy, made on the pixels (Mono's Bitmap.RotateFlip leaves a bitmap that Graphics has drawn on unchanged).</summary>
+    Private Shared Function RotateFlipped(ByVal l_Src As Bitmap, ByVal l_Type As RotateFlipType) As Bitmap
+        Dim w As Integer = l_Src.Width, h As Integer = l_Src.Height, l_Px() As Integer = PixelsOf(l_Src)
+        Dim l_Turn As Boolean = (l_Type = RotateFlipType.Rotate90FlipNone OrElse l_Type = RotateFlipType.Rotate270FlipNone)
+        Dim l_Dst As New Bitmap(If(l_Turn, h, w), If(l_Turn, w, h), PixelFormat.Format32bppArgb)
+        MapPixels(l_Dst, Nothing, Function(x, y, c)
+                                      Select Case l_Type
+                                          Case RotateFlipType.RotateNoneFlipX : Return Color.FromArgb(l_Px(y * w + w - 1 - x))
+                                          Case RotateFlipType.RotateNoneFlipY : Return Color.FromArgb(l_Px((h - 1 - y) * w + x))
+                                          Case RotateFlipType.Rotate90FlipNone : Return Color.FromArgb(l_Px((h - 1 - x) * w + y))
+                                          Case RotateFlipType.Rotate270FlipNone : Return Color.FromArgb(l_Px(x * w + w - 1 - y))
+                                      End Select
+                                      Return Color.FromArgb(l_Px((h - 1 - y) * w + w - 1 - x))
+                                  End Function)
+        Return l_Dst
+    End Function
+
     Private Sub RotateFlipLayers(ByVal l_Description As String, ByVal l_Type As RotateFlipType, ByVal l_ActiveOnly As Boolean)
         BeginStep(l_Description)
         For Each l_Layer As ImagerLayer In l_Layers
             If l_ActiveOnly AndAlso l_Layer IsNot ActiveLayer Then Continue For
-            l_Layer.Bmp.RotateFlip(l_Type)
+            Dim l_Old As Bitmap = l_Layer.Bmp
+            l_Layer.Bmp = RotateFlipped(l_Old, l_Type)
+            l_Old.Dispose()
             If l_Layer.Mask IsNot Nothing Then
-                Using l_M As Bitmap = MaskToBitmap(l_Layer.Mask)
-                    l_M.RotateFlip(l_Type)
-                    l_Layer.Mask = AlphaOf(l_M)
+                Using l_M As Bitmap = MaskToBitmap(l_Layer.Mask), l_M2 As Bitmap = RotateFlipped(l_M, l_Type)
+                    l_Layer.Mask = AlphaOf(l_M2)
                 End Using
             End If
         Next
@@ -242,8 +260,7 @@ Partial Public Class CtlPPPImager
             Dim l_Box As Rectangle = SelectionBounds()
             If l_Box.IsEmpty Then Return
             BeginStep("Flip Selected Area")
-            Using l_Part As Bitmap = SelectedPixels(False)
-                l_Part.RotateFlip(l_Type)
+            Using l_Sel As Bitmap = SelectedPixels(False), l_Part As Bitmap = RotateFlipped(l_Sel, l_Type)
                 MapPixels(ActiveLayer.Bmp, l_SelMask, Function(x, y, c) Color.Transparent)
                 Using g As Graphics = Graphics.FromImage(ActiveLayer.Bmp)
                     g.DrawImageUnscaled(l_Part, l_Box.X, l_Box.Y)
@@ -377,30 +394,35 @@ Partial Public Class CtlPPPImager
     End Property
 #End Region
 
-#Region "Vector objects and texts (none are held: nothing is selected)"
+#Region "Vector objects and texts (the active layer is the selected object)"
     Public ReadOnly Property SelectedObjectsCount As Integer
         Get
-            Return 0
+            Return If(l_Layers.Count > 0 AndAlso ActiveLayer.Obj IsNot Nothing, 1, 0)
         End Get
     End Property
 
     Public ReadOnly Property ActiveVObjRef As Cls2010VectorialObject
         Get
-            Return Nothing
+            Return If(l_Layers.Count > 0, ActiveLayer.Obj, Nothing)
         End Get
     End Property
 
     Public Function GetActiveSelectedObjectType() As SelectionObjectType
-        Return SelectionObjectType.NoObject
+        If SelectedObjectsCount = 0 Then Return SelectionObjectType.NoObject
+        Select Case ActiveLayer.ObjKind
+            Case SelectionObjectType_Extended.ShapeSelected : Return SelectionObjectType.SelectedIsVectorial
+            Case SelectionObjectType_Extended.TextSelected : Return If(ActiveLayer.Obj.TextPath <> "", SelectionObjectType.TextOverPathObject, SelectionObjectType.RFTTextObject)
+            Case Else : Return If(ActiveLayer.ObjClosed, SelectionObjectType.ClosedCurveObjectType, SelectionObjectType.CurveObjectType)
+        End Select
     End Function
 
     Public Function DoesSelectedObjectsContainsSpecificObjectType(ByVal l_Type As SelectionObjectType) As Boolean
-        Return False
+        Return SelectedObjectsCount > 0 AndAlso GetActiveSelectedObjectType() = l_Type
     End Function
 
     Public ReadOnly Property DoesAllSelectedObjectAreFromTheSameType As SelectionObjectType_Extended
         Get
-            Return SelectionObjectType_Extended.NoObjectSelected
+            Return If(SelectedObjectsCount > 0, ActiveLayer.ObjKind, SelectionObjectType_Extended.NoObjectSelected)
         End Get
     End Property
 
@@ -412,22 +434,83 @@ Partial Public Class CtlPPPImager
     End Sub
 
     Public Sub SetObjectBlendMode(ByVal l_BlendMode As VObj_BlendMode, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        BeginStep("Blend Mode")
+        ActiveLayer.BlendMode = l_BlendMode
+        EndStep()
     End Sub
 
+    ''' <summary>Density and feather of the active object (on a plain layer: density is its opacity, feather softens it).</summary>
     Public Sub SetObjectCommonProperties(ByVal l_Property As ClsChangeObjectPropertiesActionCommand.ObjectPropertyType, Optional ByVal l_Value As Single = 0, Optional ByVal l_AddToHistory As Boolean = True, Optional ByVal l_RefreshView As Boolean = True)
-        If l_Property = ClsChangeObjectPropertiesActionCommand.ObjectPropertyType.ObjectOpacity AndAlso l_Value > 0 Then SetObjectOpacity(l_Value, l_AddToHistory, l_RefreshView)
+        If l_Property = ClsChangeObjectPropertiesActionCommand.ObjectPropertyType.ObjectOpacity Then
+            If l_Value > 0 Then SetObjectOpacity(l_Value, l_AddToHistory, l_RefreshView)
+            Return
+        End If
+        If ChangeActiveObject(l_Property.ToString(), Sub(l)
+                                                         Select Case l_Property
+                                                             Case ClsChangeObjectPropertiesActionCommand.ObjectPropertyType.Density : l.Obj.Density = l_Value
+                                                             Case ClsChangeObjectPropertiesActionCommand.ObjectPropertyType.Feather : l.Obj.Feather = l_Value
+                                                             Case ClsChangeObjectPropertiesActionCommand.ObjectPropertyType.SharpFeather : l.Obj.SharpFeather = 1
+                                                             Case ClsChangeObjectPropertiesActionCommand.ObjectPropertyType.FlatFeather : l.Obj.SharpFeather = 0
+                                                         End Select
+                                                     End Sub) Then Return
+        If l_Property = ClsChangeObjectPropertiesActionCommand.ObjectPropertyType.Density AndAlso l_Value > 0 Then SetObjectOpacity(l_Value, l_AddToHistory, l_RefreshView)
+        If l_Property = ClsChangeObjectPropertiesActionCommand.ObjectPropertyType.Feather AndAlso l_Value > 0 Then
+            BeginStep("Feather")
+            BoxBlur(ActiveLayer.Bmp, Nothing, Math.Max(1, CInt(l_Value / 10)))
+            EndStep()
+        End If
     End Sub
 
     Public Sub SetObjectLineProperties(ByVal l_Property As LineObjectProperyName, ByVal l_Value As Object, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        ChangeActiveObject(l_Property.ToString(), Sub(l)
+                                                      Select Case l_Property
+                                                          Case LineObjectProperyName.LWidth : l.Obj.LineW = CSng(l_Value)
+                                                          Case LineObjectProperyName.SCap : l.Obj.LineSCap = CType(l_Value, LineCap)
+                                                          Case LineObjectProperyName.ECap : l.Obj.LineECap = CType(l_Value, LineCap)
+                                                          Case LineObjectProperyName.DashStyle : l.Obj.LineBOTHDashStyleAndCap = CInt(l_Value)
+                                                          Case LineObjectProperyName.CurveTens : l.Obj.CurveTensValue = CSng(l_Value)
+                                                          Case LineObjectProperyName.CurveJoinMode : l.Obj.LineJoinMode = CType(l_Value, LineJoin)
+                                                          Case LineObjectProperyName.ClosedCurveDrawStyle : l.Obj.ShapeDrawStyle = CType(l_Value, ShapeDrawStyle)
+                                                          Case LineObjectProperyName.ActivateAntiAliasing : l.Obj.AntiAlias = 1
+                                                          Case LineObjectProperyName.DeActivateAntiAliasing : l.Obj.AntiAlias = 0
+                                                      End Select
+                                                  End Sub)
     End Sub
 
     Public Sub SetObjectShapeProperties(ByVal l_Property As ShapeObjectProperyName, ByVal l_Value1 As Object, ByVal l_Value2 As Object, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        ChangeActiveObject(l_Property.ToString(), Sub(l)
+                                                      Select Case l_Property
+                                                          Case ShapeObjectProperyName.ShapePro_ShapeLibraryAndID : l.Obj.ShapeLibrary = CType(l_Value1, MdlPaths.pathType) : l.Obj.ShapeID = CInt(l_Value2)
+                                                          Case ShapeObjectProperyName.ShapePro_DrawStyle : l.Obj.ShapeDrawStyle = CType(l_Value1, ShapeDrawStyle)
+                                                          Case ShapeObjectProperyName.ShapePro_ShapeOutlineThickness : l.Obj.ShapeOutlineW = CSng(l_Value1)
+                                                          Case ShapeObjectProperyName.ShapePro_ShapeOutlineDashStyle : l.Obj.LineBOTHDashStyleAndCap = CInt(l_Value1)
+                                                          Case ShapeObjectProperyName.ShapePro_AntiAlias_ON : l.Obj.AntiAlias = 1
+                                                          Case ShapeObjectProperyName.ShapePro_AntiAlias_OFF : l.Obj.AntiAlias = 0
+                                                      End Select
+                                                  End Sub)
     End Sub
 
     Public Sub SetObjectRTFTextProperties(ByVal l_Property As RTFObjectPropertyName, ByVal l_Value1 As Object, ByVal l_Value2 As Object, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        ChangeActiveObject(l_Property.ToString(), Sub(l) l.Obj.AntiAlias = If(l_Property = RTFObjectPropertyName.RFTTextObjectAntiAliasOFF, 0, 1))
     End Sub
 
+    ''' <summary>Font, style and anti-alias of the active text over a path.</summary>
     Public Sub SetObjectTextOverPathProperties(ByVal l_Property As TextOverPathObjectPropertyName, ByVal l_Value1 As String, ByVal l_Value2 As Long, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
+        ChangeActiveObject(l_Property.ToString(), Sub(l)
+                                                      Dim l_F As Font = l.ObjFont
+                                                      Dim l_Flag As FontStyle = FontStyle.Regular
+                                                      Select Case l_Property
+                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectFontName : l.ObjFont = New Font(l_Value1, l_F.Size, l_F.Style)
+                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectFontSize : If Val(l_Value1) > 0 Then l.ObjFont = New Font(l_F.FontFamily, CSng(Val(l_Value1)), l_F.Style)
+                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectFontBoldONOFF : l_Flag = FontStyle.Bold
+                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectFontItalicONOFF : l_Flag = FontStyle.Italic
+                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectFontUnderlineONOFF : l_Flag = FontStyle.Underline
+                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectFontStrikeoutONOFF : l_Flag = FontStyle.Strikeout
+                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectAntiAliasON : l.Obj.AntiAlias = 1
+                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectAntiAliasOFF : l.Obj.AntiAlias = 0
+                                                      End Select
+                                                      If l_Flag <> FontStyle.Regular Then l.ObjFont = New Font(l_F, If(l_Value2 <> 0, l_F.Style Or l_Flag, l_F.Style And Not l_Flag))
+                                                  End Sub)
     End Sub
 
     Public Sub EnableTextOverPathEdit()
@@ -441,37 +524,44 @@ Partial Public Class CtlPPPImager
         Return ""
     End Function
 
+    ''' <summary>The active layer when it is a text object.</summary>
+    Private ReadOnly Property ActiveTextLayer As ImagerLayer
+        Get
+            Return If(SelectedObjectsCount > 0 AndAlso ActiveLayer.ObjKind = SelectionObjectType_Extended.TextSelected, ActiveLayer, Nothing)
+        End Get
+    End Property
+
     Public ReadOnly Property RTFGetSelectedTextAlignment As HorizontalAlignment
         Get
-            Return l_RtfAlignment
+            Return If(ActiveTextLayer Is Nothing, l_RtfAlignment, ActiveTextLayer.ObjAlign)
         End Get
     End Property
 
     Public ReadOnly Property RTFGetSelectedTextStyle As FontStyle
         Get
-            Return l_RtfFontStyle
+            Return If(ActiveTextLayer Is Nothing, l_RtfFontStyle, ActiveTextLayer.ObjFont.Style)
         End Get
     End Property
 
     Public ReadOnly Property RTFGetSelectedFontName As String
         Get
-            Return l_RtfFontName
+            Return If(ActiveTextLayer Is Nothing, l_RtfFontName, ActiveTextLayer.ObjFont.Name)
         End Get
     End Property
 
     Public ReadOnly Property RTFGetSelectedFontSize As Single
         Get
-            Return l_RtfFontSize
+            Return If(ActiveTextLayer Is Nothing, l_RtfFontSize, ActiveTextLayer.ObjFont.SizeInPoints)
         End Get
     End Property
 
     Public ReadOnly Property RTFGetSelectedFontCharSet As Byte
         Get
-            Return l_RtfCharSet
+            Return If(ActiveTextLayer Is Nothing, l_RtfCharSet, ActiveTextLayer.ObjFont.GdiCharSet)
         End Get
     End Property
 
-    ''' <summary>Sets the alignment or a style flag of the text in edit.</summary>
+    ''' <summary>Sets the alignment or a style flag of the text in edit and of the next text.</summary>
     Public Sub RTFSetSelectedTextStyle(ByVal l_Property As RTFObjectPropertyName, ByVal l_On As Boolean)
         Dim l_Flag As FontStyle = FontStyle.Regular
         Select Case l_Property
@@ -484,18 +574,36 @@ Partial Public Class CtlPPPImager
             Case RTFObjectPropertyName.RFTTextObjectStrikeoutON : l_Flag = FontStyle.Strikeout
         End Select
         If l_Flag <> FontStyle.Regular Then l_RtfFontStyle = If(l_On, l_RtfFontStyle Or l_Flag, l_RtfFontStyle And Not l_Flag)
+        Dim l_Text As ImagerLayer = ActiveTextLayer
+        If l_Text Is Nothing Then Return
+        Dim l_Style As FontStyle = If(l_On, l_Text.ObjFont.Style Or l_Flag, l_Text.ObjFont.Style And Not l_Flag)
+        ChangeText(l_Property.ToString(), l_Text.ObjFont.Name, l_Text.ObjFont.SizeInPoints, l_Style, l_Text.ObjFont.GdiCharSet, If(l_Flag = FontStyle.Regular, l_RtfAlignment, l_Text.ObjAlign))
     End Sub
 
     Public Sub RTFSetSelectedFontName(ByVal l_FontName As String)
         l_RtfFontName = l_FontName
+        Dim l_Text As ImagerLayer = ActiveTextLayer
+        If l_Text IsNot Nothing Then ChangeText("Font", l_FontName, l_Text.ObjFont.SizeInPoints, l_Text.ObjFont.Style, l_Text.ObjFont.GdiCharSet, l_Text.ObjAlign)
     End Sub
 
     Public Sub RTFSetSelectedFontSize(ByVal l_FontSize As Single)
+        If l_FontSize <= 0 Then Return
         l_RtfFontSize = l_FontSize
+        Dim l_Text As ImagerLayer = ActiveTextLayer
+        If l_Text IsNot Nothing Then ChangeText("Font Size", l_Text.ObjFont.Name, l_FontSize, l_Text.ObjFont.Style, l_Text.ObjFont.GdiCharSet, l_Text.ObjAlign)
     End Sub
 
     Public Sub RTFSetSelectedFontCharset(ByVal l_CharSet As Byte)
         l_RtfCharSet = l_CharSet
+        Dim l_Text As ImagerLayer = ActiveTextLayer
+        If l_Text IsNot Nothing Then ChangeText("Charset", l_Text.ObjFont.Name, l_Text.ObjFont.SizeInPoints, l_Text.ObjFont.Style, l_CharSet, l_Text.ObjAlign)
+    End Sub
+
+    Private Sub ChangeText(ByVal l_Description As String, ByVal l_Name As String, ByVal l_Size As Single, ByVal l_Style As FontStyle, ByVal l_CharSet As Byte, ByVal l_Align As HorizontalAlignment)
+        ChangeActiveObject(l_Description, Sub(l)
+                                              l.ObjFont = New Font(l_Name, l_Size, l_Style, GraphicsUnit.Point, l_CharSet)
+                                              l.ObjAlign = l_Align
+                                          End Sub)
     End Sub
 #End Region
 

@@ -75,12 +75,13 @@ Partial Public Class CtlPPPImager
         LineTool = Lines
         EditingToolLine = Lines
         ToolSelectObjectLine0 = Lines
-        ToolSelectObjectLine = Lines
 
         ContinousLines = 14
         CurveFree = ContinousLines
         DrawTools_ContinuesLines = ContinousLines
         EditingToolPolyLine = ContinousLines
+        LineCurveDirectDraw = ContinousLines
+        ToolSelectObjectLine = ContinousLines
 
         Curves = 15
         Curve3Points = Curves
@@ -93,7 +94,6 @@ Partial Public Class CtlPPPImager
         FilledClosedCurves = ClosedCurveTool
         ToolSelectObjectClosedCurve = ClosedCurveTool
 
-        LineCurveDirectDraw = 17
 
         Shapes = 18
         ShapesAndLines = Shapes
@@ -104,8 +104,7 @@ Partial Public Class CtlPPPImager
         CustomShapes = Shapes
         DrawTools_CustomShapes = Shapes
         EditingToolShapeCustom = Shapes
-
-        ShapeDirectDraw = 19
+        ShapeDirectDraw = Shapes
 
         CropRotate = 20
         CropSelection = CropRotate
@@ -333,6 +332,7 @@ Partial Public Class CtlPPPImager
         UnSharpMask
         L_NET_SuperSharp
         L_NET_MacroEnhance
+        L_NET_BlurPreset_Soften
         L_NET_BlurPreset_SoftenMore
         L_NET_BlurPreset_LightBlur
         L_NET_BlurPreset_MediumBlur
@@ -480,10 +480,19 @@ Partial Public Class CtlPPPImager
         Public Opacity As Integer = 255
         Public Bmp As Bitmap
         Public Mask As Byte()
+        Public BlendMode As VObj_BlendMode = VObj_BlendMode.BlendMode_Normal
+        ''' <summary>A layer made by a line, shape or text tool keeps its object and re-renders from it.</summary>
+        Public Obj As Cls2010VectorialObject
+        Public ObjKind As SelectionObjectType_Extended
+        Public ObjPts As PointF()
+        Public ObjFont As Font
+        Public ObjAlign As HorizontalAlignment
+        Public ObjClosed, ObjSmooth As Boolean
 
         Public Function Clone() As ImagerLayer
             Dim l_New As ImagerLayer = DirectCast(MemberwiseClone(), ImagerLayer)
             l_New.Bmp = New Bitmap(Bmp)
+            If Obj IsNot Nothing Then l_New.Obj = Nothing : Obj.CloneTo(l_New.Obj)
             If Mask IsNot Nothing Then l_New.Mask = DirectCast(Mask.Clone(), Byte())
             Return l_New
         End Function

@@ -132,11 +132,13 @@ Partial Public Class CtlPPPImager
     Public Function OpenImageFile(ByVal l_FilePath As String) As Boolean
         RaiseEvent LoadFileStarted()
         RaiseEvent Progress(2, 1)
-        Dim l_Bmp As Bitmap = LoadBitmapFile(l_FilePath)
+        Dim l_Password As String = ""
+        Dim l_Bmp As Bitmap = LoadBitmapFile(l_FilePath, l_Password)
         If l_Bmp IsNot Nothing Then
             Dim l_FileDpi As Single = l_Bmp.HorizontalResolution
             SetDocument(To32(l_Bmp), If(l_FileDpi > 0, l_FileDpi, 96), l_FilePath)
             l_Bmp.Dispose()
+            l_FilePassword = l_Password
             AutoFit(False)
         End If
         RaiseEvent Progress(2, 2)
@@ -166,7 +168,10 @@ Partial Public Class CtlPPPImager
                     End Using
                 End If
                 l_Out.SetResolution(l_Dpi, l_Dpi)
-                l_Out.Save(l_FilePath, l_Format)
+                Using l_Mem As New IO.MemoryStream
+                    l_Out.Save(l_Mem, l_Format)
+                    IO.File.WriteAllBytes(l_FilePath, If(l_FilePassword = "", l_Mem.ToArray, CryptFileBytes(l_Mem.ToArray, l_FilePassword, True)))
+                End Using
                 If l_Out IsNot l_Flat Then l_Out.Dispose()
             End Using
         Catch ex As Exception
@@ -179,9 +184,43 @@ Partial Public Class CtlPPPImager
         Return True
     End Function
 
-    Private Shared Function LoadBitmapFile(ByVal l_FilePath As String) As Bitmap
+    ''' <summary>
+    ''' With a password the next saves write the file encrypted (AES): a mark, the salt, then the
+    ''' image file's bytes. Opening such a file asks for the password.
+    ''' </summary>
+    Public Property FilePassword As String
+        Get
+            Return l_FilePassword
+        End Get
+        Set(value As String)
+            l_FilePassword = value
+            l_Changed = True
+            RaiseEvent TitleTextChanged(ImageTitleText)
+        End Set
+    End Property
+    Private l_FilePassword As String = ""
+    Private Const ProtectedFileMark As String = "PPPLOCK1"
+
+    Private Shared Function CryptFileBytes(ByVal l_Bytes() As Byte, ByVal l_Password As String, ByVal l_Encrypt As Boolean) As Byte()
+        Dim l_Salt(15) As Byte
+        If l_Encrypt Then Security.Cryptography.RandomNumberGenerator.Create().GetBytes(l_Salt) Else Array.Copy(l_Bytes, 8, l_Salt, 0, 16)
+        Using l_Key As New Security.Cryptography.Rfc2898DeriveBytes(l_Password, l_Salt, 10000), l_Aes As Security.Cryptography.Aes = Security.Cryptography.Aes.Create()
+            l_Aes.Key = l_Key.GetBytes(32)
+            l_Aes.IV = l_Key.GetBytes(16)
+            If Not l_Encrypt Then Return l_Aes.CreateDecryptor().TransformFinalBlock(l_Bytes, 24, l_Bytes.Length - 24)
+            Return System.Text.Encoding.ASCII.GetBytes(ProtectedFileMark).Concat(l_Salt).Concat(l_Aes.CreateEncryptor().TransformFinalBlock(l_Bytes, 0, l_Bytes.Length)).ToArray
+        End Using
+    End Function
+
+    ''' <summary>A password-protected file asks for its password (returned in l_Password); a wrong one gives Nothing.</summary>
+    Private Shared Function LoadBitmapFile(ByVal l_FilePath As String, Optional ByRef l_Password As String = Nothing) As Bitmap
         Try
-            Using l_Stream As New IO.MemoryStream(IO.File.ReadAllBytes(l_FilePath))
+            Dim l_Bytes() As Byte = IO.File.ReadAllBytes(l_FilePath)
+            If l_Password IsNot Nothing AndAlso l_Bytes.Length > 24 AndAlso System.Text.Encoding.ASCII.GetString(l_Bytes, 0, 8) = ProtectedFileMark Then
+                l_Password = InputBox(IO.Path.GetFileName(l_FilePath) & " is protected by a password." & vbCrLf & "Password:", "Open Protected File")
+                l_Bytes = CryptFileBytes(l_Bytes, l_Password, False)
+            End If
+            Using l_Stream As New IO.MemoryStream(l_Bytes)
                 Using l_Img As Image = Image.FromStream(l_Stream)
                     Dim l_Bmp As New Bitmap(l_Img)
                     l_Bmp.SetResolution(l_Img.HorizontalResolution, l_Img.VerticalResolution)
@@ -209,6 +248,7 @@ Partial Public Class CtlPPPImager
         l_ActiveLayer = 0
         l_Changed = False
         l_SaveFilePath = ""
+        l_FilePassword = ""
         l_CropRect = Rectangle.Empty
         SetInEditFilePath(l_FilePath)
         DocumentChanged()
@@ -292,19 +332,23 @@ Partial Public Class CtlPPPImager
         Dim l_Bmp As New Bitmap(l_W, l_H, PixelFormat.Format32bppArgb)
         Using g As Graphics = Graphics.FromImage(l_Bmp)
             For Each l_Layer As ImagerLayer In l_Layers
-                If l_Layer.Visible Then DrawLayer(g, l_Layer)
+                If l_Layer.Visible Then DrawLayer(g, l_Layer, l_Bmp)
             Next
         End Using
         l_Bmp.SetResolution(l_Dpi, l_Dpi)
         Return l_Bmp
     End Function
 
-    Private Sub DrawLayer(ByVal g As Graphics, ByVal l_Layer As ImagerLayer)
+    Private Sub DrawLayer(ByVal g As Graphics, ByVal l_Layer As ImagerLayer, ByVal l_Below As Bitmap)
         Dim l_Src As Bitmap = l_Layer.Bmp
         If l_Layer.Mask IsNot Nothing Then
             l_Src = New Bitmap(l_Layer.Bmp)
             Dim l_Mask As Byte() = l_Layer.Mask
             MapPixels(l_Src, Nothing, Function(x, y, c) Color.FromArgb(CInt(c.A) * l_Mask(y * l_W + x) \ 255, c))
+        End If
+        If l_Layer.BlendMode <> VObj_BlendMode.BlendMode_Normal Then
+            If l_Src Is l_Layer.Bmp Then l_Src = New Bitmap(l_Layer.Bmp)
+            BlendWith(l_Src, PixelsOf(l_Below), l_Layer.BlendMode)
         End If
         Using l_Attr As New ImageAttributes
             l_Attr.SetColorMatrix(New ColorMatrix With {.Matrix33 = l_Layer.Opacity / 255.0F})
@@ -601,21 +645,13 @@ Partial Public Class CtlPPPImager
     ''' <summary>True while a tool that paints on the layer's pixels is active.</summary>
     Public ReadOnly Property RasterDrawingToolIsActive As Boolean
         Get
-            Select Case l_ActiveTool
-                Case EditingToolType.PaintBrush, EditingToolType.Painting_Brush_Advanced, EditingToolType.Painting_Brush_Eyes, EditingToolType.EditingToolErasers,
-                     EditingToolType.EditingToolCloneBrush, EditingToolType.EditingToolSpecialBrushes, EditingToolType.EditingToolMagicRecoveryBrush,
-                     EditingToolType.EditingToolFacialRecoveryBrush, EditingToolType.EditingToolRetouchBrushes, EditingToolType.PaintSponge,
-                     EditingToolType.PatternBrush, EditingToolType.ParticleBrush1, EditingToolType.ParticleBrush2, EditingToolType.ParticleBrush3,
-                     EditingToolType.InpaintingBrush, EditingToolType.LineCurveDirectDraw, EditingToolType.ShapeDirectDraw
-                    Return True
-            End Select
-            Return False
+            Return FamilyOf(l_ActiveTool) >= ToolFamily.Paint
         End Get
     End Property
 
     Public Property ToolMoveRotateResizeTool_ExtraInterface As ExtraVObjectInterfaceType
-    Public Property Switch_DrawLinesCuvesMode As DrawToolMode
-    Public Property Switch_DrawShapesMode As DrawToolMode
+    Public Property Switch_DrawLinesCuvesMode As DrawToolMode = DrawToolMode.DrawModePoints
+    Public Property Switch_DrawShapesMode As DrawToolMode = DrawToolMode.DrawModePoints
     Public Property Switch_StyleTransformViaInterfaceMode As TransformStyleViaInterfaceMode
     Public Property Switch_RenderEffectsDuringStyleTransform As Boolean
     Public Property Switch_DragOnNoneEmptyControlMode As DragIntoNoneEmptyControlMode
@@ -634,62 +670,7 @@ Partial Public Class CtlPPPImager
     Public Property Tool_Sampler_Properties As SamplerToolProperties
 #End Region
 
-#Region "Mouse and drag-and-drop"
-    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-        MyBase.OnMouseDown(e)
-        Focus()
-        Dim l_Pt As Point = ToImage(e.Location)
-        Select Case l_ActiveTool
-            Case EditingToolType.Zoom
-                If e.Button = MouseButtons.Left Then ZoomIn(l_Pt.X, l_Pt.Y) Else ZoomOut(l_Pt.X, l_Pt.Y)
-                Return
-            Case EditingToolType.ColorSelection
-                If l_Pt.X >= 0 AndAlso l_Pt.Y >= 0 AndAlso l_Pt.X < l_W AndAlso l_Pt.Y < l_H Then
-                    If l_FlatCache Is Nothing Then l_FlatCache = GetEntireImageFlatView()
-                    RaiseEvent ColorSamplerPicked(l_FlatCache.GetPixel(l_Pt.X, l_Pt.Y), e.Button = MouseButtons.Right)
-                End If
-                Return
-        End Select
-        If e.Button = MouseButtons.Right Then
-            RaiseEvent PopupContextMenuGeneral(PointToScreen(e.Location), If(SelectedArea, PopupMenuType.SelectionMenu, PopupMenuType.GeneralMenu))
-        ElseIf e.Button = MouseButtons.Left AndAlso (IsCropTool(l_ActiveTool) OrElse l_ActiveTool = EditingToolType.MainSelection OrElse l_ActiveTool = EditingToolType.FreeSelection OrElse l_ActiveTool = EditingToolType.CustomAreaSelection) Then
-            l_DragStart = l_Pt
-            l_DragRect = Rectangle.Empty
-            l_Dragging = True
-        End If
-    End Sub
-
-    Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
-        MyBase.OnMouseMove(e)
-        Dim l_Pt As Point = ToImage(e.Location)
-        If l_Dragging Then
-            l_DragRect = Rectangle.FromLTRB(Math.Min(l_DragStart.X, l_Pt.X), Math.Min(l_DragStart.Y, l_Pt.Y), Math.Max(l_DragStart.X, l_Pt.X), Math.Max(l_DragStart.Y, l_Pt.Y))
-            l_DragRect.Intersect(New Rectangle(0, 0, l_W, l_H))
-            Invalidate()
-        ElseIf l_ActiveTool = EditingToolType.ColorSelection AndAlso l_Pt.X >= 0 AndAlso l_Pt.Y >= 0 AndAlso l_Pt.X < l_W AndAlso l_Pt.Y < l_H Then
-            If l_FlatCache Is Nothing Then l_FlatCache = GetEntireImageFlatView()
-            RaiseEvent ColorSamplerPreview(l_FlatCache.GetPixel(l_Pt.X, l_Pt.Y))
-        End If
-    End Sub
-
-    Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
-        MyBase.OnMouseUp(e)
-        If Not l_Dragging Then Return
-        l_Dragging = False
-        If IsCropTool(l_ActiveTool) Then
-            If l_DragRect.Width > 1 AndAlso l_DragRect.Height > 1 Then l_CropRect = l_DragRect
-            RaiseEvent RefeshParentToolbars()
-        ElseIf l_DragRect.Width < 2 OrElse l_DragRect.Height < 2 Then
-            SelectNoneArea(True, True)
-        Else
-            Using l_Path As New GraphicsPath
-                If l_ActiveTool = EditingToolType.MainSelection AndAlso Tool_StandardSelection_Propetries.SelectionShapeID = 1 Then l_Path.AddEllipse(l_DragRect) Else l_Path.AddRectangle(l_DragRect)
-                ChangeSelection("Select Area", PathToMask(l_Path))
-            End Using
-        End If
-        Invalidate()
-    End Sub
-
+#Region "Drag-and-drop"
     Protected Overrides Sub OnDragEnter(ByVal e As DragEventArgs)
         MyBase.OnDragEnter(e)
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy

@@ -320,9 +320,6 @@ Namespace Telerik.WinControls.UI.Docking
         ''' <summary>Writes each window's name, state, zone and size, and the side width.</summary>
         Public Sub SaveToXml(ByVal pPath As String)
             Dim l_Root As New XElement("DockLayout", New XAttribute("SideWidth", m_Side.Width))
-            For Each l_Strip As Control In m_Side.Controls
-                If TypeOf l_Strip Is DockTabStrip Then m_ZoneHeights(CInt(l_Strip.Tag)) = l_Strip.Height
-            Next
             For Each l_Window As DockWindow In m_Windows
                 Dim l_Bounds As Rectangle = If(l_Window.FindForm() IsNot Nothing AndAlso TypeOf l_Window.FindForm() Is FloatingWindow, l_Window.FindForm().Bounds, Rectangle.Empty)
                 Dim l_Height As Integer = 0
@@ -400,8 +397,8 @@ Namespace Telerik.WinControls.UI.Docking
                 l_Float.Size = New Size(Math.Max(pWindow.Width, 250) + 16, Math.Max(pWindow.Height, 200) + 40)
                 l_Float.Location = Cursor.Position
                 l_Float.Strip.ContextMenuStrip = m_Menu
-                l_Float.Strip.TabPages.Add(pWindow)
                 l_Float.Show(FindForm())
+                l_Float.Strip.TabPages.Add(pWindow)
                 RaiseEvent FloatingWindowCreated(Me, New FloatingWindowEventArgs(l_Float))
             End If
             Relayout()
@@ -420,37 +417,63 @@ Namespace Telerik.WinControls.UI.Docking
         Private Sub Relayout()
             SuspendLayout()
             For Each l_Old As Control In m_Side.Controls
-                If TypeOf l_Old Is DockTabStrip Then
-                    m_ZoneHeights(CInt(l_Old.Tag)) = l_Old.Height
-                    CType(l_Old, DockTabStrip).TabPages.Clear()
-                End If
+                If TypeOf l_Old Is DockTabStrip Then CType(l_Old, DockTabStrip).TabPages.Clear()
             Next
             m_Side.Controls.Clear()
             Dim l_Zones As New List(Of Control)
             For Each l_Zone As Integer In m_ZoneOrder
                 Dim l_Docked As List(Of DockWindow) = m_Windows.FindAll(Function(w) w.Zone = l_Zone AndAlso w.State = DockState.Docked)
                 If l_Docked.Count = 0 Then Continue For
-                Dim l_Height As Integer = 200
-                m_ZoneHeights.TryGetValue(l_Zone, l_Height)
-                Dim l_Strip As New DockTabStrip With {.Tag = l_Zone, .Dock = DockStyle.Top, .Height = l_Height, .ContextMenuStrip = m_Menu}
-                l_Strip.TabPages.AddRange(l_Docked.ToArray())
+                Dim l_Strip As New DockTabStrip With {.Tag = l_Zone, .Dock = DockStyle.Top, .ContextMenuStrip = m_Menu}
                 AddHandler l_Strip.SelectedIndexChanged, AddressOf Strip_SelectedIndexChanged
-                If l_Zones.Count > 0 Then l_Zones.Add(New Splitter With {.Dock = DockStyle.Top})
+                If l_Zones.Count > 0 Then
+                    ' A splitter resizes the zone above it: the height the user gives it is kept.
+                    Dim l_Above As Control = l_Zones(l_Zones.Count - 1)
+                    Dim l_Splitter As New Splitter With {.Dock = DockStyle.Top}
+                    AddHandler l_Splitter.SplitterMoved, Sub() m_ZoneHeights(CInt(l_Above.Tag)) = l_Above.Height
+                    l_Zones.Add(l_Splitter)
+                End If
                 l_Zones.Add(l_Strip)
             Next
             If l_Zones.Count > 0 Then l_Zones(l_Zones.Count - 1).Dock = DockStyle.Fill
             l_Zones.Reverse()
             m_Side.Controls.AddRange(l_Zones.ToArray())
+            ' The windows go in once their strip is on the side (Mono draws nothing of a page moved into a strip not yet placed).
+            For Each l_Strip As DockTabStrip In m_Side.Controls.OfType(Of DockTabStrip)()
+                l_Strip.TabPages.AddRange(m_Windows.FindAll(Function(w) w.Zone = CInt(l_Strip.Tag) AndAlso w.State = DockState.Docked).ToArray())
+            Next
             m_Side.Visible = (l_Zones.Count > 0)
+            FitZoneHeights()
             m_Splitter.Visible = m_Side.Visible AndAlso m_MainDocumentContainerVisible
 
             m_AutoHideStrip.Items.Clear()
             For Each l_Window As DockWindow In m_Windows.FindAll(Function(w) w.State = DockState.AutoHide)
-                m_AutoHideStrip.Items.Add(l_Window.Text.Replace("&&", "&"), Nothing, AddressOf AutoHideTab_Click).Tag = l_Window
+                m_AutoHideStrip.Items.Add(l_Window.Text, Nothing, AddressOf AutoHideTab_Click).Tag = l_Window
             Next
             m_AutoHideStrip.Visible = (m_AutoHideStrip.Items.Count > 0)
             m_DocTabs.Visible = (m_DocTabs.TabPages.Count > 0)
             ResumeLayout(True)
+        End Sub
+
+        ''' <summary>
+        ''' Gives each zone but the last (which fills the rest) its kept height (200 if none), cut
+        ''' down so that every zone under it keeps at least 80 pixels of the dock's height.
+        ''' </summary>
+        Private Sub FitZoneHeights()
+            Dim l_Strips As List(Of DockTabStrip) = m_Side.Controls.OfType(Of DockTabStrip)().Reverse().ToList()
+            Dim l_Left As Integer = ClientSize.Height
+            For l_Index As Integer = 0 To l_Strips.Count - 2
+                Dim l_Height As Integer = 0
+                If Not m_ZoneHeights.TryGetValue(CInt(l_Strips(l_Index).Tag), l_Height) OrElse l_Height <= 0 Then l_Height = 200
+                l_Height = Math.Max(40, Math.Min(l_Height, l_Left - 83 * (l_Strips.Count - 1 - l_Index)))
+                l_Strips(l_Index).Height = l_Height
+                l_Left -= l_Height + 3
+            Next
+        End Sub
+
+        Protected Overrides Sub OnResize(ByVal e As EventArgs)
+            MyBase.OnResize(e)
+            FitZoneHeights()
         End Sub
 
         Private Sub Strip_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
@@ -465,11 +488,11 @@ Namespace Telerik.WinControls.UI.Docking
             HideAutoHidePopup()
             If l_Shown Then Exit Sub
             Dim l_Strip As New DockTabStrip With {.Dock = DockStyle.Fill, .ContextMenuStrip = m_Menu}
-            l_Strip.TabPages.Add(l_Window)
-            m_AutoHidePopup.Controls.Add(l_Strip)
             m_AutoHidePopup.Bounds = New Rectangle(m_AutoHideStrip.Left - m_Side.Width, 0, m_Side.Width, ClientSize.Height)
             m_AutoHidePopup.Visible = True
             m_AutoHidePopup.BringToFront()
+            m_AutoHidePopup.Controls.Add(l_Strip)
+            l_Strip.TabPages.Add(l_Window)
             ActiveWindow = l_Window
         End Sub
 

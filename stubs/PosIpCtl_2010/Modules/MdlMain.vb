@@ -181,7 +181,8 @@ Public Module MdlMain
     End Sub
 
     ''' <summary>
-    ''' Restores what SaveFormSizeAndLocation stored. A location that lies on no screen is skipped.
+    ''' Restores what SaveFormSizeAndLocation stored. A location that lies on no screen is skipped;
+    ''' a window larger than its screen's working area is cut to it and moved onto it.
     ''' </summary>
     Public Sub LoadFormSizeAndLocation(ByVal l_Form As Form, Optional ByVal l_LoadSize As Boolean = True, Optional ByVal l_LoadLocation As Boolean = True)
         If l_Form Is Nothing Then Exit Sub
@@ -195,6 +196,11 @@ Public Module MdlMain
             l_Form.Location = New Point(l_Left, l_Top)
         End If
         l_Form.WindowState = CType(Val(GetSetting(FormKey, l_Form.Name, "WindowState", CStr(CInt(l_Form.WindowState)))), FormWindowState)
+        Dim l_Area As Rectangle = Screen.FromPoint(l_Form.Location).WorkingArea
+        If l_Area.Contains(l_Form.Bounds) Then Exit Sub
+        Dim l_Size As New Size(Math.Min(l_Form.Width, l_Area.Width), Math.Min(l_Form.Height, l_Area.Height))
+        l_Form.StartPosition = FormStartPosition.Manual
+        l_Form.Bounds = New Rectangle(Math.Max(l_Area.Left, Math.Min(l_Form.Left, l_Area.Right - l_Size.Width)), Math.Max(l_Area.Top, Math.Min(l_Form.Top, l_Area.Bottom - l_Size.Height)), l_Size.Width, l_Size.Height)
     End Sub
 
     ''' <summary>

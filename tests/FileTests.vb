@@ -1,0 +1,188 @@
+Imports Photo_Pos_Pro_3
+Imports PosIpCtl_2010
+Imports Xunit
+
+''' <summary>The file jobs joined to the menus (issue: file jobs) and the freeware save-size rule.</summary>
+Public Class FileTests
+
+    ''' <summary>
+    ''' Runs the action while each modal dialog that opens takes the next step: a button's name or
+    ''' text is clicked; "=text" fills the dialog's text boxes and confirms (Open/Save/OK). A dialog
+    ''' the step does not fit is answered OK; with no step left, Cancel. Returns the dialogs' texts.
+    ''' </summary>
+    Private Function Driving(ByVal l_Action As Action, ByVal ParamArray l_Steps() As String) As List(Of String)
+        Dim l_Queue As New Queue(Of String)(l_Steps)
+        Dim l_Texts As New List(Of String)
+        Dim l_Timer As New Timer With {.Interval = 150}
+        AddHandler l_Timer.Tick, Sub()
+                                     For Each l_Form As Form In Application.OpenForms.Cast(Of Form).ToList
+                                         If Not (l_Form.Modal AndAlso l_Form.Visible) Then Continue For
+                                         Dim l_Field = l_Form.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                         l_Texts.Add(l_Form.Text & ": " & If(l_Field Is Nothing, "", CStr(l_Field.GetValue(l_Form))))
+                                         Dim l_Step As String = If(l_Queue.Count > 0, l_Queue.Peek, "")
+                                         Dim l_Controls As List(Of Control) = AllOf(l_Form)
+                                         Dim l_Fits As Boolean = l_Step <> "" AndAlso If(l_Step.StartsWith("="), l_Controls.Any(Function(c) TypeOf c Is TextBox Or TypeOf c Is ComboBox), l_Controls.Any(Function(c) c.Name = l_Step Or c.Text.Replace("&", "").Trim = l_Step))
+                                         If l_Fits Then l_Queue.Dequeue() Else If l_Step <> "" Then l_Step = "OK"
+                                         If l_Step.StartsWith("=") Then
+                                             For Each l_Box As Control In l_Controls.Where(Function(c) TypeOf c Is TextBox Or TypeOf c Is ComboBox)
+                                                 l_Box.Text = l_Step.Substring(1)
+                                             Next
+                                             l_Step = "Open|Save|OK"
+                                         End If
+                                         Dim l_Button As Button = l_Controls.OfType(Of Button).FirstOrDefault(Function(b) l_Step <> "" And (b.Name = l_Step Or l_Step.Split("|"c).Contains(b.Text.Replace("&", "").Trim)))
+                                         If l_Button IsNot Nothing Then l_Button.PerformClick() Else l_Form.DialogResult = If(l_Step = "", DialogResult.Cancel, DialogResult.OK)
+                                     Next
+                                 End Sub
+        l_Timer.Start()
+        Try
+            l_Action()
+            Pump(300)
+        Finally
+            l_Timer.Dispose()
+        End Try
+        Return l_Texts
+    End Function
+
+    Private Function AllOf(ByVal l_Parent As Control) As List(Of Control)
+        Dim l_List As New List(Of Control)
+        For Each l_Control As Control In l_Parent.Controls
+            l_List.Add(l_Control)
+            l_List.AddRange(AllOf(l_Control))
+        Next
+        Return l_List
+    End Function
+
+    Private Function PixelOf(ByVal l_Imager As CtlPPPImager) As Color
+        Using l_Flat As Bitmap = l_Imager.GetEntireImageFlatView
+            Return l_Flat.GetPixel(l_Flat.Width \ 2, l_Flat.Height \ 2)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub DroppedFilesOpenAsDocumentsAndRecentFilesAndAMissingOneIsReported()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Dim l_Path As String = MakeImageFile(Color.Blue, ".bmp")
+                 Dim l_Drop As Reflection.MethodInfo = GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                 Dim l_Missing As String = IO.Path.Combine(IO.Path.GetTempPath(), "ppptest_missing.png")
+                 l_Drop.Invoke(l_Main, {New DragEventArgs(New DataObject(DataFormats.FileDrop, {l_Path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+                 Dim l_Imager As CtlPPPImager = WaitForActiveImage(Function(i) i.InEditFilePath = l_Path)
+                 Assert.NotNull(l_Imager)
+                 Assert.Equal(Color.Blue.ToArgb, PixelOf(l_Imager).ToArgb)
+                 Assert.Equal(l_Path, PPPSettings.RecentFilesClc(PPPSettings.RecentFilesClc.Count))
+                 Dim l_Texts As List(Of String) = Driving(Sub() l_Drop.Invoke(l_Main, {New DragEventArgs(New DataObject(DataFormats.FileDrop, {l_Missing}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)}))
+                 Assert.Contains(l_Texts, Function(t) t.Contains("File not found: " & l_Missing))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsWritesTheImageToTheChosenFile()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Imager As CtlPPPImager = OpenImage(MakeImageFile(Color.Lime, ".png"))
+                 Dim l_Target As String = IO.Path.Combine(IO.Path.GetTempPath(), "ppptest_saveas_" & Guid.NewGuid.ToString("N") & ".jpg")
+                 Driving(Sub() l_Main.MenuSaveAs.PerformClick(), "=" & l_Target)
+                 Assert.Equal(l_Target, l_Imager.InEditFilePath)
+                 Using l_Saved As New Bitmap(l_Target)
+                     Assert.True(l_Saved.GetPixel(20, 15).G > 240 And l_Saved.GetPixel(20, 15).R < 20)
+                 End Using
+                 Assert.Equal(l_Target, PPPSettings.RecentFilesClc(PPPSettings.RecentFilesClc.Count))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RecentFilesMenuListsTheNewestFirstAndOpensIt()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Dim l_Older As String = MakeImageFile(Color.Red, ".jpg")
+                 Dim l_Newest As String = MakeImageFile(Color.Yellow, ".png")
+                 PPPSettings.AddRecentFile(l_Older)
+                 PPPSettings.AddRecentFile(l_Newest)
+                 l_Main.MenuFile.ShowDropDown()
+                 l_Main.MenuFile.HideDropDown()
+                 Assert.Equal(l_Newest, l_Main.MenuRecent1.Tag)
+                 Assert.Equal(l_Older, l_Main.MenuRecent2.Tag)
+                 l_Main.MenuRecent1.PerformClick()
+                 Assert.NotNull(WaitForActiveImage(Function(i) i.InEditFilePath = l_Newest))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PasteAsNewImageOpensTheClipboardImageOrSaysItHasNone()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Clipboard.Clear()
+                 l_Main.ClipBoardChanged()
+                 Assert.False(l_Main.MenuPasteAsNewImage.Enabled)
+                 Assert.Contains(Driving(Sub() l_Main.CreateNewPasteBasedImageFile()), Function(t) t.Contains("The clipboard holds no image."))
+                 Dim l_Bmp As New Bitmap(33, 22)
+                 Using g As Graphics = Graphics.FromImage(l_Bmp)
+                     g.Clear(Color.Magenta)
+                 End Using
+                 Clipboard.SetImage(l_Bmp)
+                 l_Main.ClipBoardChanged()
+                 l_Main.MenuPasteAsNewImage.PerformClick()
+                 Dim l_Imager As CtlPPPImager = WaitForActiveImage(Function(i) i.ActiveFrameWidthPx = 33 And i.ActiveFrameHeightPx = 22)
+                 Assert.NotNull(l_Imager)
+                 Assert.Equal(Color.Magenta.ToArgb, PixelOf(l_Imager).ToArgb)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SplitToRGBThenCombineGivesTheColourBack()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Dim l_Color As Color = Color.FromArgb(200, 100, 50)
+                 Dim l_Imager As CtlPPPImager = OpenImage(MakeImageFile(l_Color, ".png", 12, 8))
+                 l_Main.MenuSplittoRGB.PerformClick()
+                 Dim l_Blue As CtlPPPImager = WaitForActiveImage(Function(i) i IsNot l_Imager AndAlso PixelOf(i).R = 50)
+                 Assert.NotNull(l_Blue)
+                 Assert.Equal(Color.FromArgb(50, 50, 50).ToArgb, PixelOf(l_Blue).ToArgb)
+                 l_Main.MenuCombineFromRGB.PerformClick()
+                 Dim l_Combined As CtlPPPImager = WaitForActiveImage(Function(i) i IsNot l_Blue)
+                 Assert.Equal(l_Color.ToArgb, PixelOf(l_Combined).ToArgb)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveOfAnImageOverTheFreewareLimitIsBlockedWhenTheDialogIsCancelled()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Path As String = MakeImageFile(Color.White, ".png", Freeware_MaxSaveWiHe + 10, 20)
+                 Dim l_Imager As CtlPPPImager = OpenImage(l_Path)
+                 l_Main.MenuFlipH_AllLayers.PerformClick()
+                 Dim l_Written As Date = IO.File.GetLastWriteTime(l_Path)
+                 Assert.Contains(Driving(Sub() l_Main.MenuSave.PerformClick(), "CtlPosCancelBtn1"), Function(t) t.StartsWith("File Size Limit Exceeded"))
+                 Assert.True(l_Imager.ImageChangedSinceLastSave)
+                 Assert.Equal(l_Written, IO.File.GetLastWriteTime(l_Path))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FreewareSizeRuleAllowsSmallImagesResizesOnRequestAndRefusesTheKey()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Assert.Equal(PosIpCtl_2010.MdlMain.PhotoPosProVersionType.Freeware, SoftwareVersionType)
+                 OpenImage(MakeImageFile(Color.Gray, ".png", Freeware_MaxSaveWiHe, 10))
+                 Dim l_Result As Boolean = True
+                 Assert.Empty(Driving(Sub() l_Result = l_Main.FreewareFileSizeLimitExceed(True)))
+                 Assert.False(l_Result)
+
+                 Dim l_Imager As CtlPPPImager = OpenImage(MakeImageFile(Color.Gray, ".png", Freeware_MaxSaveWiHe * 2, 100))
+                 ' A key is asked for, the server refuses it (its reply is shown) and the dialog comes back; Cancel then blocks.
+                 Dim l_Texts As List(Of String) = Driving(Sub() l_Result = l_Main.FreewareFileSizeLimitExceed(True), "BtnGetFreeSaveKey", "=12ab345", "CtlPosCancelBtn1")
+                 Assert.True(l_Result)
+                 Assert.Equal(2, l_Texts.Where(Function(t) t.StartsWith("File Size Limit Exceeded")).Count)
+                 Assert.Equal(Freeware_MaxSaveWiHe * 2, l_Imager.ActiveFrameWidthPx)
+
+                 Driving(Sub() l_Result = l_Main.FreewareFileSizeLimitExceed(True), "BtnResizeAndSave")
+                 Assert.False(l_Result)
+                 Assert.Equal(New Size(Freeware_MaxSaveWiHe, 50), New Size(l_Imager.ActiveFrameWidthPx, l_Imager.ActiveFrameHeightPx))
+                 Assert.StartsWith("resized_", IO.Path.GetFileName(l_Imager.PPPImgActiveFilePath))
+             End Sub)
+    End Sub
+
+End Class

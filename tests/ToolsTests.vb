@@ -1,0 +1,237 @@
+Imports Photo_Pos_Pro_3
+Imports PosIpCtl_2010
+Imports Telerik.WinControls
+Imports Xunit
+
+''' <summary>Tools, selections, layers, objects and text (issue 7): each tool family through FrmMain's buttons and a drag on the canvas.</summary>
+Public Class ToolsTests
+
+    ''' <summary>Presses, moves and releases the left button over the image points (image coordinates).</summary>
+    Private Shared Sub Drag(ByVal l_Img As CtlPPPImager, ParamArray l_Pts As Point())
+        Dim l_O As Point = CType(GetType(CtlPPPImager).GetMethod("ImageOrigin", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Img, Nothing), Point)
+        Dim l_Z As Single = l_Img.Zoom / 100
+        Dim l_Ev As Func(Of Point, MouseEventArgs) = Function(p) New MouseEventArgs(MouseButtons.Left, 1, l_O.X + CInt(p.X * l_Z + l_Z / 2), l_O.Y + CInt(p.Y * l_Z + l_Z / 2), 0)
+        Dim l_Call As Action(Of String, Point) = Sub(n, p) GetType(Control).GetMethod(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Img, {l_Ev(p)})
+        l_Call("OnMouseDown", l_Pts(0))
+        For Each l_Pt As Point In l_Pts.Skip(1) : l_Call("OnMouseMove", l_Pt) : Next
+        l_Call("OnMouseUp", l_Pts(l_Pts.Length - 1))
+    End Sub
+
+    Private Shared Function Pixel(ByVal l_Img As CtlPPPImager, ByVal x As Integer, ByVal y As Integer) As Color
+        Using l_Flat As Bitmap = l_Img.GetEntireImageFlatView()
+            Return l_Flat.GetPixel(x, y)
+        End Using
+    End Function
+
+    Private Shared Function Shown(ByVal l_Strip As Telerik.WinControls.UI.CommandBarStripElement) As Boolean
+        Return l_Strip.Visibility = ElementVisibility.Visible
+    End Function
+
+    Private Shared Function Start(ByRef l_Main As FrmMain, Optional ByVal l_Color As Color = Nothing) As CtlPPPImager
+        l_Main = MainForm()
+        CloseAllImages()
+        Dim l_Img As CtlPPPImager = OpenImage(MakeImageFile(If(l_Color.IsEmpty, Color.Red, l_Color), ".png", 120, 90))
+        l_Img.SetCustomZoom(100, -1, -1)
+        l_Main.CtlStyleForePicker.ActiveStyle.PosStyleType_m_SolidColor = Color.Blue
+        Return l_Img
+    End Function
+
+    <Fact>
+    Public Sub PaintBrushStrokesTheForeColourAsOneHistoryStep()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnPaintBrushesGeo.PerformClick()
+                 Assert.Equal(CtlPPPImager.EditingToolType.PaintBrush, l_Img.ActiveEditingTool)
+                 Assert.True(Shown(l_Main.CommandBarStripPaintBrush))
+                 Dim l_Steps As Integer = l_Img.HistoryStepsNames.Length
+                 Drag(l_Img, New Point(2, 45), New Point(60, 45), New Point(118, 45))
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 60, 45).ToArgb())
+                 Assert.Equal(Color.Red.ToArgb(), Pixel(l_Img, 60, 2).ToArgb())
+                 Assert.Equal(l_Steps + 1, l_Img.HistoryStepsNames.Length)
+                 l_Main.MenuUndo.PerformClick()
+                 Assert.Equal(Color.Red.ToArgb(), Pixel(l_Img, 60, 45).ToArgb())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EraserClearsAndTheRecoveryBrushBringsTheOriginalBack()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnErasersGeo.PerformClick()
+                 Drag(l_Img, New Point(2, 15), New Point(38, 15))
+                 Assert.Equal(0, Pixel(l_Img, 20, 15).A)
+                 l_Main.TSBtnRecoveryBrush.PerformClick()
+                 Assert.True(Shown(l_Main.CommandBarStripPaintBrush))
+                 Drag(l_Img, New Point(2, 15), New Point(38, 15))
+                 Assert.Equal(Color.Red.ToArgb(), Pixel(l_Img, 20, 15).ToArgb())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RefinerBrushBrightensUnderTheStroke()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main, Color.FromArgb(100, 100, 100))
+                 l_Main.TSBtnRefinersBrushe_RefineBrightness.PerformClick()
+                 Assert.Equal(CtlPPPImager.EditingToolType.EditingToolRetouchBrushes, l_Img.ActiveEditingTool)
+                 Assert.True(l_Main.CommandBarHostItemRefinerParam1.Visibility = ElementVisibility.Visible)
+                 Drag(l_Img, New Point(2, 45), New Point(118, 45))
+                 Assert.True(Pixel(l_Img, 60, 45).R > 100)
+                 Assert.Equal(100, CInt(Pixel(l_Img, 60, 2).R))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SelectionToolsMakeTheirSelections()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnManualSelections_Standard.PerformClick()
+                 Assert.True(Shown(l_Main.CommandBarStripStandardSelection))
+                 Drag(l_Img, New Point(5, 5), New Point(15, 15))
+                 Assert.True(l_Img.SelectedArea)
+                 l_Main.TSBtnSelectNone.PerformClick()
+                 l_Main.TSBtnManualSelections_Free.PerformClick()
+                 Drag(l_Img, New Point(5, 5), New Point(30, 5), New Point(30, 25))
+                 Assert.True(l_Img.SelectedArea)
+                 ' The magic wand takes the joined area of the clicked colour only.
+                 l_Main.TSBtnPaintBrushesGeo.PerformClick()
+                 Drag(l_Img, New Point(60, 0), New Point(60, 89))
+                 l_Main.TSBtnSmartSelections_MagicWand.PerformClick()
+                 Assert.True(Shown(l_Main.CommandBarStripMagicWandSelection))
+                 Drag(l_Img, New Point(2, 2))
+                 l_Main.MenuCropSelection.PerformClick()
+                 Assert.InRange(l_Img.ActiveFrameWidthPx, 20, 50)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FloodFillSamplerAndCropWork()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnFloodFill.PerformClick()
+                 Drag(l_Img, New Point(3, 3))
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 100, 80).ToArgb())
+                 l_Main.CtlStyleForePicker.ActiveStyle.PosStyleType_m_SolidColor = Color.Green
+                 l_Main.TSBtnColorSampler1.PerformClick()
+                 Assert.True(Shown(l_Main.CommandBarStripSampler))
+                 Drag(l_Img, New Point(3, 3))
+                 Assert.Equal(Color.Blue.ToArgb(), l_Main.CtlStyleForePicker.ActiveStyle.PosStyleType_m_SolidColor.ToArgb())
+                 l_Main.TSBtnCropManual.PerformClick()
+                 Assert.True(Shown(l_Main.CommandBarStripCrop))
+                 Drag(l_Img, New Point(5, 5), New Point(25, 15))
+                 l_Main.TSBtnCropApplyCrop.PerformClick()
+                 Assert.Equal(New Size(20, 10), New Size(l_Img.ActiveFrameWidthPx, l_Img.ActiveFrameHeightPx))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ShapeAndLineAreObjectsTheStripsFollow()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnCommonShapes.PerformClick()
+                 Assert.True(Shown(l_Main.CommandBarStripShapes))
+                 Drag(l_Img, New Point(5, 5), New Point(30, 25))
+                 Assert.Equal(2, l_Img.Layers.Count)
+                 Assert.Equal(1, l_Img.SelectedObjectsCount)
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 17, 15).ToArgb())
+                 ' The objects strip acts on the selected object (ObjectStyleFeatherSharp meets SharpFeather).
+                 l_Main.TSMenuObjectSharpFeather.PerformClick()
+                 Assert.Equal(1, l_Img.ActiveVObjRef.SharpFeather)
+                 ' A line drawn after the anti-alias OFF button takes AntiAlias 0.
+                 l_Main.TSBtnLines.PerformClick()
+                 Assert.True(Shown(l_Main.CommandBarStripLines))
+                 l_Main.TSBtnLineAntiAliasOFF.PerformClick()
+                 Drag(l_Img, New Point(0, 2), New Point(39, 2))
+                 Assert.Equal(0, l_Img.ActiveVObjRef.AntiAlias)
+                 Assert.Equal(SelectionObjectType.CurveObjectType, l_Img.GetActiveSelectedObjectType())
+                 ' The strip's thickness reaches the selected line (the slider's handler, as a new value raises it).
+                 l_Main.CtlLineThickness.Value = 3
+                 GetType(FrmMain).GetMethod("CtlLineThickness_PopupNewValueSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {3.0F})
+                 Assert.Equal(3.0F, l_Img.ActiveVObjRef.LineW)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TextToolPlacesTextAndTheFontStripReachesIt()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnTextBlock.PerformClick()
+                 Assert.True(Shown(l_Main.CommandBarStripTexts))
+                 Answering(DialogResult.OK, Sub() Drag(l_Img, New Point(1, 1)), "WW")
+                 Assert.Equal(SelectionObjectType.RFTTextObject, l_Img.GetActiveSelectedObjectType())
+                 Dim l_Count As Func(Of Integer) = Function() Enumerable.Range(0, 120 * 90).Count(Function(i) l_Img.Layers(1).Bmp.GetPixel(i Mod 120, i \ 120).A > 0)
+                 Dim l_Before As Integer = l_Count()
+                 Assert.True(l_Before > 0)
+                 l_Main.TSCmbFontSize.Text = "30"
+                 Assert.Equal(30.0F, l_Img.RTFGetSelectedFontSize)
+                 Assert.True(l_Count() > l_Before)
+                 l_Main.TSBtnTextBold.ToggleState = Enumerations.ToggleState.On
+                 Assert.True(l_Img.RTFGetSelectedTextStyle.HasFlag(FontStyle.Bold))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TransformMovesTheActiveLayer()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.RadToolMenuMRRTransform.PerformClick()
+                 Assert.True(Shown(l_Main.CommandBarStripObjects))
+                 Drag(l_Img, New Point(10, 10), New Point(20, 10))
+                 Assert.Equal(0, Pixel(l_Img, 5, 10).A)
+                 Assert.Equal(Color.Red.ToArgb(), Pixel(l_Img, 15, 10).ToArgb())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LayerCommandsAndThePanelAct()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.MenuCreateNewLayerNewEmptyLayer.PerformClick()
+                 l_Main.MenuCloneLayer.PerformClick()
+                 Assert.Equal(3, l_Img.Layers.Count)
+                 Dim l_All As Func(Of Control, IEnumerable(Of Control)) = Nothing
+                 l_All = Function(c) c.Controls.OfType(Of Control).SelectMany(Function(k) l_All(k)).Concat({c})
+                 Dim l_List As CheckedListBox = l_All(l_Main.CtlLayersManage1).OfType(Of CheckedListBox).First()
+                 Assert.Equal(3, l_List.Items.Count)
+                 l_Main.MenuMoveBottom.PerformClick()
+                 Assert.Equal(0, l_Img.ActiveLayerIndex)
+                 l_Main.MenuDeleteSelectedLayersObjects.PerformClick()
+                 l_Main.MenuMergeLayers.PerformClick()
+                 Assert.Equal(1, l_Img.Layers.Count)
+                 Assert.Equal(Color.Red.ToArgb(), Pixel(l_Img, 3, 3).ToArgb())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EveryToolButtonShowsItsStrip()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 Dim l_Cases As New List(Of Tuple(Of Telerik.WinControls.UI.RadMenuItem, Telerik.WinControls.UI.CommandBarStripElement)) From {
+                     Tuple.Create(l_Main.TSBtnManualSelections_Polygon, l_Main.CommandBarStripSelectionsCommon),
+                     Tuple.Create(l_Main.TSBtnSmartSelections_SuperWand, l_Main.CommandBarStripMagicWandSelection),
+                     Tuple.Create(l_Main.TSBtnMagicFill, l_Main.CommandBarStripMagicWandSelection),
+                     Tuple.Create(l_Main.TsBtnContLines, l_Main.CommandBarStripLines),
+                     Tuple.Create(l_Main.TSBtnShapedText, l_Main.CommandBarStripTexts),
+                     Tuple.Create(l_Main.TSBtnCloneBrush, l_Main.CommandBarStripPaintBrush),
+                     Tuple.Create(l_Main.TSBtnFacialRecoveryBrush, l_Main.CommandBarStripPaintBrush),
+                     Tuple.Create(l_Main.TSBtnEffectBrush_Burn, l_Main.CommandBarStripPaintBrush)}
+                 For Each l_Case In l_Cases
+                     l_Case.Item1.PerformClick()
+                     Assert.True(Shown(l_Case.Item2), l_Case.Item1.Name)
+                 Next
+                 ' The freeware gate of the magic selection brush: the tool is refused.
+                 Record.Exception(Sub() l_Main.TSBtnSmartSelections_MagicSelectionBrush.PerformClick())
+                 Assert.NotEqual(CtlPPPImager.EditingToolType.BrushSelection, l_Img.ActiveEditingTool)
+             End Sub)
+    End Sub
+
+End Class

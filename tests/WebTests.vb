@@ -1,0 +1,166 @@
+Imports System.Reflection
+Imports Photo_Pos_Pro_3
+Imports PosIpCtl_2010
+Imports PPPWebServer
+Imports Xunit
+
+''' <summary>View themes, the server's answers, the home page's links and the licence gates (issue: View, Help, premium, web).</summary>
+Public Class WebTests
+    Private Shared l_Server As ClsPPPWebServer
+    ''' <summary>
+    ''' The stand-in server on a free loopback port, the program's setting pointed at it and the
+    ''' program's links rebuilt from it (InitURLs, as at start).
+    ''' </summary>
+    Private Shared Function Server() As ClsPPPWebServer
+        If l_Server Is Nothing Then
+            Dim l_Port As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            l_Port.Start()
+            Dim l_Address As String = "http://127.0.0.1:" & CType(l_Port.LocalEndpoint, Net.IPEndPoint).Port & "/"
+            l_Port.Stop()
+            l_Server = New ClsPPPWebServer
+            l_Server.Start(l_Address)
+            Photo_Pos_Pro_3.My.MySettings.Default.PPPServerRootURL = l_Address
+        End If
+        Dim l_Main As FrmMain = MainForm()
+        WatchDogInitPPPRootURL()
+        Private_(l_Main, "InitURLs")
+        Return l_Server
+    End Function
+
+    Private Shared Function Private_(ByVal l_Object As Object, ByVal l_Name As String, ParamArray l_Args() As Object) As Object
+        Return l_Object.GetType.GetMethod(l_Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l_Object, l_Args)
+    End Function
+
+    <Fact>
+    Public Sub ThemeIsSavedAndReadBackAtStart()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Novice As FrmPPPStarterInterface = PPPNoviceEditorFrm
+                 Answering(DialogResult.OK, Sub() l_Main.MenuThemeHighContrast.PerformClick())
+                 Try
+                     InitProgram()
+                     Assert.Equal(ThemeStyle.HighContrast, EditorTheme)
+                     Assert.Equal("VisualStudio2012Dark", Telerik.WinControls.ThemeResolutionService.ApplicationThemeName)
+                     PPPMainEditorFrm.Dispose()
+                     PPPNoviceEditorFrm.Dispose()
+                 Finally
+                     PPPMainEditorFrm = l_Main
+                     PPPNoviceEditorFrm = l_Novice
+                     Answering(DialogResult.OK, Sub() l_Main.MenuThemeClassic.PerformClick())
+                     EditorTheme = ThemeStyle.Classic
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ServerVariablesAndTheStartLogReachTheProgram()
+        OnUI(Sub()
+                 Dim l_Server As ClsPPPWebServer = Server()
+                 l_Server.ServerVars("Freeware_MaxSaveWiHe") = "777"
+                 Dim l_Logs As Integer = l_Server.StartLog.Count
+                 LogPPPToServer()
+                 GetPPP3_ServerVars()
+                 l_Server.ServerVars("Freeware_MaxSaveWiHe") = "1024"
+                 Assert.True(Glbl_ServerConnectionEstablidhed)
+                 Assert.Equal(777, Freeware_MaxSaveWiHe)
+                 Assert.Equal(l_Logs + 1, l_Server.StartLog.Count)
+                 Assert.Equal(PosIpCtl_2010.MdlMain.PhotoPosProVersionType.Freeware, SoftwareVersionType)
+                 GetPPP3_ServerVars()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FreeSaveKeyIsRefused()
+        OnUI(Sub()
+                 Server()
+                 Dim l_Texts As List(Of String) = Nothing
+                 Dim l_Used As Object = Nothing
+                 l_Texts = Answering(DialogResult.OK, Sub() l_Used = Private_(MainForm, "UseFreeSaveKey"), "20ab2030")
+                 Assert.False(CBool(l_Used))
+                 Assert.Contains(l_Texts, Function(t) t.Contains("not valid"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HomePageIsBuiltAndItsLinksAreDispatched()
+        OnUI(Sub()
+                 Server() : Dim l_Main As FrmMain = MainForm()
+                 Dim l_File As String = MakeImageFile(Color.Red)
+                 OpenImage(l_File)
+                 CloseAllImages()
+                 Dim l_Home As New FrmHomeScreen
+                 l_Home.LoadHomeScreen(l_Main)
+                 Dim l_Page As String = Private_(l_Home, "BuildPage")
+                 Assert.Contains(IO.Path.GetFileName(l_File), l_Page)
+                 Assert.Contains(l_Server.RootURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/PXBStock/Browser.aspx", l_Page)
+                 Assert.Contains(l_Server.RootURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/TipOfTheDay/GetTip.aspx?TipID=", l_Page)
+
+                 ' The page is loaded: links are now handled by the program instead of followed.
+                 l_Home.GetType.GetField("docComplete", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(l_Home, True)
+                 Dim Click As Action(Of String) = Sub(l_URL) Private_(l_Home, "WebBrowser1_Navigating", l_Home, New WebBrowserNavigatingEventArgs(New Uri(l_URL), ""))
+                 Click("about:Open_ImageFileFromPath" & l_File)
+                 Assert.Equal(IO.Path.GetFileName(l_File), IO.Path.GetFileName(WaitForActiveImage(Function(i) True).InEditFilePath))
+                 Dim l_Tip As Long = Val(GetSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", "0"))
+                 Click("about:NextTip")
+                 Assert.Equal(l_Tip + 1, CLng(Val(GetSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", "0"))))
+                 Answering(DialogResult.Yes, Sub() Click("about:RecentFiles_Clear"))
+                 Assert.Equal(0, PPPSettings.RecentFilesClc.Count)
+                 ' A stock image link opens the image from the server in the editor.
+                 Dim l_Stock As String = RUN_URL_GET(l_Server.RootURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/PXBStock/SearchImages.aspx?SearchWords=sky").Trim
+                 Assert.EndsWith("blue-sky-clouds.png", l_Stock)
+                 Click(l_Stock)
+                 Assert.Equal(320, WaitForActiveImage(Function(i) i.ActiveFrameWidthPx = 320).ActiveFrameWidthPx)
+                 CloseAllImages()
+                 l_Home.Dispose()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoKeyNoPremium()
+        OnUI(Sub()
+                 Server() : Dim l_Main As FrmMain = MainForm()
+                 Dim l_Allow As Object() = {"Leveler", True}
+                 Try
+                     l_Main.GetType.GetMethod("ActiveCtlPPPImage_PremiumFeatureRequested", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l_Main, l_Allow)
+                     Assert.False(CBool(l_Allow(1)))
+                 Catch ex As TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception
+                     ' Refused: the premium page was to open, and this machine has no browser.
+                 End Try
+
+                 ' The licence dialog is given a key that is not this computer's: nothing is stored.
+                 Dim l_Clicked As Boolean = False
+                 Dim l_Timer As New Timer With {.Interval = 20}
+                 AddHandler l_Timer.Tick, Sub()
+                                              For Each l_Form As Form In Application.OpenForms.Cast(Of Form).ToList
+                                                  If TypeOf l_Form Is FrmRegApp And l_Form.Visible And Not l_Clicked Then
+                                                      l_Clicked = True
+                                                      CType(l_Form, FrmRegApp).TxtKey.Text = "0123456789ABCDEF0123456789ABCDEF01234567"
+                                                      CType(l_Form, FrmRegApp).BtnRegister.PerformClick()
+                                                  End If
+                                              Next
+                                          End Sub
+                 l_Timer.Start()
+                 Dim l_Texts As List(Of String) = Answering(DialogResult.Cancel, Sub() l_Main.MenuHelpPremiumSubscription.PerformClick())
+                 l_Timer.Dispose()
+                 Assert.True(l_Clicked)
+                 Assert.Contains(l_Texts, Function(t) t.Contains("not valid"))
+                 Assert.NotEqual("0123456789ABCDEF0123456789ABCDEF01234567", GetSetting(AppGlobalRegEntryKey, "Vars", "rkval", "123"))
+                 Assert.Equal(PosIpCtl_2010.MdlMain.PhotoPosProVersionType.Freeware, SoftwareVersionType)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HelpLinksOpenAtTheServersAddress()
+        OnUI(Sub()
+                 Server() : Dim l_Main As FrmMain = MainForm()
+                 Assert.Equal(l_Server.RootURL & "/PhotoPosPro_FreePhotoEditor_v3/PPP3Help.aspx", ProductUsersGuideURL.LinkURL)
+                 Assert.Contains("/PPP3Help.aspx", RUN_URL_GET(ProductUsersGuideURL.LinkURL))
+                 ' Opened in the system's browser; with none (Mono here) Process.Start throws.
+                 Try
+                     l_Main.MenuHelpUsersGuide.PerformClick()
+                 Catch ex As ComponentModel.Win32Exception
+                 End Try
+             End Sub)
+    End Sub
+
+End Class
