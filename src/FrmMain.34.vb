@@ -46,12 +46,13 @@ Partial Public Class FrmMain
     End Sub
 
     Public Sub CreateNewPasteBasedImageFile()
-        If Clipboard.ContainsImage = False Then
+        Dim l_Image As Image = Clipboard.GetImage
+        If l_Image Is Nothing Then
             MsgBox("The clipboard holds no image.")
             Exit Sub
         End If
         Dim l_FrmImage As FrmImage = NewImageDocument("Untitled")
-        l_FrmImage.CtlPPPImager1.NewImageFromBitmap(New Bitmap(Clipboard.GetImage), 96)
+        l_FrmImage.CtlPPPImager1.NewImageFromBitmap(New Bitmap(l_Image), 96)
         ShowImageDocument(l_FrmImage)
     End Sub
 

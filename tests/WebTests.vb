@@ -24,6 +24,7 @@ Public Class WebTests
         Dim l_Main As FrmMain = MainForm()
         WatchDogInitPPPRootURL()
         Private_(l_Main, "InitURLs")
+        GetPPP3_ServerVars()
         Return l_Server
     End Function
 

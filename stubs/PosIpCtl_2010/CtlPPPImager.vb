@@ -223,7 +223,7 @@ Partial Public Class CtlPPPImager
             Using l_Stream As New IO.MemoryStream(l_Bytes)
                 Using l_Img As Image = Image.FromStream(l_Stream)
                     Dim l_Bmp As New Bitmap(l_Img)
-                    l_Bmp.SetResolution(l_Img.HorizontalResolution, l_Img.VerticalResolution)
+                    If l_Img.HorizontalResolution > 0 And l_Img.VerticalResolution > 0 Then l_Bmp.SetResolution(l_Img.HorizontalResolution, l_Img.VerticalResolution)
                     Return l_Bmp
                 End Using
             End Using
