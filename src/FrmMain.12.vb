@@ -125,7 +125,7 @@ Partial Public Class FrmMain
         UncheckAllTools()
         ' Same edition rule as the magic eraser: 0 blocks the tool in the freeware edition.
         If MdlMain.SoftwareVersionType = PosIpCtl_2010.MdlMain.PhotoPosProVersionType.PhotoPosProFreeware And MdlMain.FreewareEnable_CamouflageBrush = 0 Then
-            FreewareUser_PremiumFeatureRequested("FreewareEnable_CamouflageBrush")
+            FreewareUser_PremiumFeatureRequested("CamouflageBrush")
             ' Exits before DefaultItem is set, so the refused item is not remembered.
             Exit Sub
         End If

@@ -189,7 +189,11 @@ Partial Public Class FrmMain
                                         l_Page += 1
                                         pe.HasMorePages = l_Page < l_PagesAcross * l_PagesAcross
                                     End Sub
-        l_Doc.Print()
+        Try
+            l_Doc.Print()
+        Catch ex As Exception
+            MsgBox("Unable to print: " & ex.Message)
+        End Try
     End Sub
 
 #End Region

@@ -179,7 +179,8 @@ Partial Public Class FrmMain
         End If
         Try
             FileIO.FileSystem.CreateDirectory(l_Folder)
-            l_Bmp.Save(l_Folder & "\" & l_Name & ".bmp", Imaging.ImageFormat.Bmp)
+            ' Bitmap.Save takes no mapped path, so the separators are the system's own.
+            l_Bmp.Save((l_Folder & "\" & l_Name & ".bmp").Replace("\", IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Bmp)
             MsgBox(l_Kind & " saved: " & l_Folder & "\" & l_Name & ".bmp")
         Catch ex As Exception
             MsgBox("Unable to save the " & LCase(l_Kind) & ": " & ex.Message)
@@ -192,11 +193,7 @@ Partial Public Class FrmMain
 #Region "Main Menu File: print, scan, batch"
     Private Sub MenuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuPrint.Click
         If ActiveCtlPPPImage Is Nothing Then Exit Sub
-        Try
-            PrintImage(ActiveCtlPPPImage.GetEntireImageFlatView())
-        Catch ex As Exception
-            MsgBox("Unable to print: " & ex.Message)
-        End Try
+        PrintImage(ActiveCtlPPPImage.GetEntireImageFlatView())
     End Sub
 
     Private Sub MenuSelectTwainSource_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuSelectTwainSource.Click

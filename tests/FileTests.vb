@@ -181,4 +181,35 @@ Public Class FileTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SaveAsTextureLandsInTheTextureFolder()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 OpenImage(MakeImageFile(Color.Orange, ".png"))
+                 Dim l_Name As String = "ppptest_" & Guid.NewGuid.ToString("N")
+                 Dim l_Path As String = PosIpCtl_2010.MdlMain.AppTexturePath & "\" & l_Name & ".bmp"
+                 Driving(Sub() l_Main.MenuSaveasBitmapTexture.PerformClick(), "=" & l_Name)
+                 Using l_Saved As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(l_Path)))
+                     Assert.Equal(Color.Orange.ToArgb, l_Saved.GetPixel(20, 15).ToArgb)
+                 End Using
+                 IO.File.Delete(l_Path)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FilePasswordIsAskedForWhenTheSavedFileIsOpenedAgain()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Dim l_Path As String = MakeImageFile(Color.Teal, ".png")
+                 OpenImage(l_Path)
+                 Driving(Sub() l_Main.MenuSetFilePassword.PerformClick(), "=secret")
+                 l_Main.MenuSave.PerformClick()
+                 CloseAllImages()
+                 Assert.Contains(Driving(Sub() l_Main.OpenImageFromFile(l_Path, False), "=wrong"), Function(t) t.Contains("Unable to open"))
+                 Driving(Sub() l_Main.OpenImageFromFile(l_Path, False), "=secret")
+                 Assert.Equal(Color.Teal.ToArgb, PixelOf(WaitForActiveImage(Function(i) i.InEditFilePath = l_Path)).ToArgb)
+             End Sub)
+    End Sub
+
 End Class

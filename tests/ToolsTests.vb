@@ -177,6 +177,21 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub TextOverPathPlacesTextAlongThePathDrawn()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnShapedText.PerformClick()
+                 Answering(DialogResult.OK, Sub() Drag(l_Img, New Point(5, 20), New Point(100, 20), New Point(100, 85)), "WWWWWWWWWW")
+                 Assert.Equal(SelectionObjectType.TextOverPathObject, l_Img.GetActiveSelectedObjectType())
+                 ' The letters follow the path round its corner: some stand beside the downward part.
+                 Dim l_Bmp As Bitmap = l_Img.Layers(1).Bmp
+                 Assert.True(Enumerable.Range(50, 35).Any(Function(y) Enumerable.Range(101, 19).Any(Function(x) l_Bmp.GetPixel(x, y).A > 0)))
+                 Assert.False(Enumerable.Range(0, 95).Any(Function(x) l_Bmp.GetPixel(x, 60).A > 0))
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TransformMovesTheActiveLayer()
         OnUI(Sub()
                  Dim l_Main As FrmMain = Nothing

@@ -164,4 +164,44 @@ Public Class WebTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ZoomCommandsAndTheZoomBoxMoveTogether()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Im As CtlPPPImager = OpenImage(MakeImageFile(Color.Red, ".png", 400, 300))
+                 l_Main.MenuActualSize.PerformClick()
+                 l_Main.MenuZoomIn.PerformClick()
+                 Assert.True(l_Im.Zoom > 100)
+                 Assert.Equal(l_Im.Zoom & "%", l_Main.TSDropDownZoom.Text)
+                 l_Main.MenuZoomOut.PerformClick() : l_Main.MenuZoomOut.PerformClick()
+                 Assert.True(l_Im.Zoom < 100)
+                 ' A typed zoom is kept within 10-1600 %.
+                 l_Main.TSDropDownZoom.Text = "5000%"
+                 Assert.Equal(1600.0F, l_Im.Zoom)
+                 Assert.Equal("1600%", l_Main.TSDropDownZoom.Text)
+                 CloseAllImages()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnitsAndGridReachEveryOpenImage()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_First As CtlPPPImager = OpenImage(MakeImageFile(Color.Red))
+                 Dim l_Second As CtlPPPImager = OpenImage(MakeImageFile(Color.Blue))
+                 l_Main.MenuUnitsCentimeters.PerformClick()
+                 Dim l_Grid As Boolean = l_Main.Properties_ShowGrid
+                 l_Main.MenuToggleGrid.PerformClick()
+                 Try
+                     Assert.Equal({EnumUnitsName.Centimeter, EnumUnitsName.Centimeter}, {l_First.Units, l_Second.Units})
+                     Assert.Equal("(cm)", l_Main.TSBtnUnits.Text)
+                     Assert.Equal({Not l_Grid, Not l_Grid}, {l_First.Switch_ShowGrid, l_Second.Switch_ShowGrid})
+                 Finally
+                     l_Main.MenuUnitsPixels.PerformClick()
+                     l_Main.MenuToggleGrid.PerformClick()
+                     CloseAllImages()
+                 End Try
+             End Sub)
+    End Sub
+
 End Class

@@ -494,14 +494,16 @@ Partial Public Class CtlPPPImager
         ChangeActiveObject(l_Property.ToString(), Sub(l) l.Obj.AntiAlias = If(l_Property = RTFObjectPropertyName.RFTTextObjectAntiAliasOFF, 0, 1))
     End Sub
 
-    ''' <summary>Font, style and anti-alias of the active text over a path.</summary>
+    ''' <summary>Font, style, anti-alias, path inset and tension of the active text over a path.</summary>
     Public Sub SetObjectTextOverPathProperties(ByVal l_Property As TextOverPathObjectPropertyName, ByVal l_Value1 As String, ByVal l_Value2 As Long, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
         ChangeActiveObject(l_Property.ToString(), Sub(l)
                                                       Dim l_F As Font = l.ObjFont
                                                       Dim l_Flag As FontStyle = FontStyle.Regular
                                                       Select Case l_Property
                                                           Case TextOverPathObjectPropertyName.TextOverPathObjectFontName : l.ObjFont = New Font(l_Value1, l_F.Size, l_F.Style)
-                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectFontSize : If Val(l_Value1) > 0 Then l.ObjFont = New Font(l_F.FontFamily, CSng(Val(l_Value1)), l_F.Style)
+                                                          Case TextOverPathObjectPropertyName.TextOverPathObjectFontSize : If l_Value2 > 0 Then l.ObjFont = New Font(l_F.FontFamily, l_Value2, l_F.Style)
+                                                          Case TextOverPathObjectPropertyName.TextOverPath_PathInset : l.Obj.PathInsetPre = l_Value2
+                                                          Case TextOverPathObjectPropertyName.TextOverPath_PathTens : l.Obj.PathTensPre = l_Value2
                                                           Case TextOverPathObjectPropertyName.TextOverPathObjectFontBoldONOFF : l_Flag = FontStyle.Bold
                                                           Case TextOverPathObjectPropertyName.TextOverPathObjectFontItalicONOFF : l_Flag = FontStyle.Italic
                                                           Case TextOverPathObjectPropertyName.TextOverPathObjectFontUnderlineONOFF : l_Flag = FontStyle.Underline
@@ -513,10 +515,13 @@ Partial Public Class CtlPPPImager
                                                   End Sub)
     End Sub
 
+    ''' <summary>While on, a drag of the text-over-path tool places text along the drawn path.</summary>
     Public Sub EnableTextOverPathEdit()
+        l_TextPathEdit = True
     End Sub
 
     Public Sub DisableTextOverPathEdit()
+        l_TextPathEdit = False
     End Sub
 
     ''' <summary>The online objects browser is not available here: nothing is chosen.</summary>

@@ -42,6 +42,7 @@ Partial Public Class CtlPPPImager
     Private l_StrokeColor As Color
     Private l_StrokeSize As Single
     Private l_CloneSource As New Point(-1, -1)
+    Private l_TextPathEdit As Boolean
 
 #Region "Tool families"
     Private Shared Function FamilyOf(ByVal l_Tool As EditingToolType) As ToolFamily
@@ -361,8 +362,9 @@ Partial Public Class CtlPPPImager
                 Dim l_Pts As List(Of Point) = If(l_Family = ToolFamily.Line OrElse l_Family = ToolFamily.Shape, New List(Of Point) From {l_DragStart, l_Pt}, l_StrokePts)
                 DrawNewObject(l_Family, l_Pts.Select(Function(p) New PointF(p.X, p.Y)).ToArray())
             Case ToolFamily.Text, ToolFamily.ShapedText
+                If l_Family = ToolFamily.ShapedText AndAlso Not (l_Moved AndAlso l_TextPathEdit) Then Return
                 Dim l_Text As String = InputBox("Text:", If(l_Family = ToolFamily.Text, "Text", "Text over a path"), "Text")
-                If l_Text <> "" Then DrawNewObject(l_Family, {New PointF(l_DragStart.X, l_DragStart.Y), New PointF(l_Pt.X, l_Pt.Y)}, l_Text)
+                If l_Text <> "" Then DrawNewObject(l_Family, If(l_Family = ToolFamily.Text, {l_DragStart, l_Pt}, l_StrokePts.ToArray()).Select(Function(p) New PointF(p.X, p.Y)).ToArray(), l_Text)
         End Select
     End Sub
 
@@ -500,17 +502,30 @@ Partial Public Class CtlPPPImager
                     End Using
                 Case SelectionObjectType_Extended.TextSelected
                     If o.TextPath <> "" Then
-                        ' Text over a path: the letters follow an arc over the dragged width.
-                        Dim l_R As Single = Math.Max(20, l_Box.Width / 2)
-                        Dim l_Step As Single = CSng(l_Layer.ObjFont.SizeInPoints * 0.8 / l_R)
-                        For i As Integer = 0 To o.TextPath.Length - 1
-                            Dim a As Double = -Math.PI / 2 + (i - (o.TextPath.Length - 1) / 2) * l_Step
-                            Dim l_State As GraphicsState = g.Save()
-                            g.TranslateTransform(CSng(l_Pts(0).X + l_R + l_R * Math.Cos(a)), CSng(l_Pts(0).Y + l_R + l_R * Math.Sin(a)))
-                            g.RotateTransform(CSng(a * 180 / Math.PI + 90))
-                            g.DrawString(o.TextPath(i), l_Layer.ObjFont, l_FillBr, 0, 0)
-                            g.Restore(l_State)
-                        Next
+                        ' Text over a path: the letters sit on the drawn path (a curve of the path tension), placed by the path inset.
+                        Using l_Path As New GraphicsPath()
+                            If l_Pts.Length > 2 Then l_Path.AddCurve(l_Pts, o.PathTensPre / 20.0F) Else l_Path.AddLines(l_Pts)
+                            l_Path.Flatten()
+                            Dim l_P As PointF() = l_Path.PathPoints
+                            Dim l_Cum(l_P.Length - 1) As Single
+                            For i As Integer = 1 To l_P.Length - 1
+                                l_Cum(i) = l_Cum(i - 1) + CSng(Math.Sqrt((l_P(i).X - l_P(i - 1).X) ^ 2 + (l_P(i).Y - l_P(i - 1).Y) ^ 2))
+                            Next
+                            Dim l_Fmt As StringFormat = StringFormat.GenericTypographic
+                            Dim s As Single = Math.Max(0, l_Cum(l_P.Length - 1) - g.MeasureString(o.TextPath, l_Layer.ObjFont, PointF.Empty, l_Fmt).Width) * Math.Max(0, Math.Min(100, o.PathInsetPre)) / 100
+                            For Each c As Char In o.TextPath
+                                Dim w As Single = g.MeasureString(c, l_Layer.ObjFont, PointF.Empty, l_Fmt).Width
+                                Dim k As Integer = 1
+                                While k < l_P.Length - 1 AndAlso l_Cum(k) < s + w / 2 : k += 1 : End While
+                                Dim l_Seg As Single = Math.Max(0.001F, l_Cum(k) - l_Cum(k - 1)), t As Single = (s + w / 2 - l_Cum(k - 1)) / l_Seg
+                                Dim l_State As GraphicsState = g.Save()
+                                g.TranslateTransform(l_P(k - 1).X + (l_P(k).X - l_P(k - 1).X) * t, l_P(k - 1).Y + (l_P(k).Y - l_P(k - 1).Y) * t)
+                                g.RotateTransform(CSng(Math.Atan2(l_P(k).Y - l_P(k - 1).Y, l_P(k).X - l_P(k - 1).X) * 180 / Math.PI))
+                                g.DrawString(c, l_Layer.ObjFont, l_FillBr, -w / 2, -l_Layer.ObjFont.GetHeight(g), l_Fmt)
+                                g.Restore(l_State)
+                                s += w
+                            Next
+                        End Using
                     Else
                         Dim l_Format As New StringFormat With {.Alignment = If(l_Layer.ObjAlign = HorizontalAlignment.Center, StringAlignment.Center, If(l_Layer.ObjAlign = HorizontalAlignment.Right, StringAlignment.Far, StringAlignment.Near))}
                         Dim l_Area As New RectangleF(l_Box.X, l_Box.Y, Math.Max(l_Box.Width, g.MeasureString(o.RtfText, l_Layer.ObjFont).Width + 2), l_H)

@@ -71,7 +71,7 @@ Partial Public Class CtlPPPImager
     Private l_Redo As New List(Of HistoryStep)
     Private l_InExternalStep As Boolean
     Private l_HideSelectionMarks As Boolean
-    Private l_ShowGrid As Boolean
+    Private l_ShowGrid As Boolean, l_ShowRulers As Boolean, l_AxisLines As Boolean, l_Units As EnumUnitsName
     Private l_ActiveTool As EditingToolType = EditingToolType.None
     Private l_CropRect As Rectangle
     Private l_CropAngle As Single
@@ -572,6 +572,11 @@ Partial Public Class CtlPPPImager
                 For y As Integer = 50 To l_H - 1 Step 50 : g.DrawLine(l_Pen, 0, y, l_W, y) : Next
             End Using
         End If
+        If l_AxisLines Then
+            Using l_Pen As New Pen(Color.Cyan, 0) With {.DashStyle = DashStyle.Dash}
+                g.DrawLine(l_Pen, l_W / 2.0F, 0, l_W / 2.0F, l_H) : g.DrawLine(l_Pen, 0, l_H / 2.0F, l_W, l_H / 2.0F)
+            End Using
+        End If
         If l_SelMask IsNot Nothing AndAlso Not l_HideSelectionMarks Then
             If l_SelOutline Is Nothing Then l_SelOutline = MaskOutline(l_SelMask)
             Using l_Pen As New Pen(Color.White, 0), l_Dash As New Pen(Color.Black, 0) With {.DashStyle = DashStyle.Dash}
@@ -587,6 +592,7 @@ Partial Public Class CtlPPPImager
             End Using
         End If
         g.Restore(l_State)
+        If l_ShowRulers Then DrawRulers(g, l_O, l_Scale)
         If l_Dragging Then
             Using l_Pen As New Pen(Color.Red) With {.DashStyle = DashStyle.Dot}
                 g.DrawRectangle(l_Pen, l_O.X + l_DragRect.X * l_Scale, l_O.Y + l_DragRect.Y * l_Scale, l_DragRect.Width * l_Scale, l_DragRect.Height * l_Scale)
@@ -594,9 +600,51 @@ Partial Public Class CtlPPPImager
         End If
     End Sub
 
+    ''' <summary>Top and left rulers over the view, marked in Units (pixels, inches or centimetres at the image's DPI).</summary>
+    Private Sub DrawRulers(ByVal g As Graphics, ByVal l_O As Point, ByVal l_Scale As Single)
+        Dim l_Unit As Single = Math.Max(1, If(l_Units = EnumUnitsName.Inches, l_Dpi, If(l_Units = EnumUnitsName.Centimeter, l_Dpi / 2.54F, 1)))
+        Dim l_Step As Single = l_Unit
+        Do While l_Step * l_Scale < 40 : l_Step *= 2 : Loop
+        g.FillRectangle(Brushes.WhiteSmoke, 0, 0, ClientSize.Width, 16)
+        g.FillRectangle(Brushes.WhiteSmoke, 0, 0, 16, ClientSize.Height)
+        Using l_Font As New Font(FontFamily.GenericSansSerif, 7)
+            For i As Integer = 0 To CInt(Math.Max(l_W, l_H) / l_Step)
+                Dim l_P As Single = i * l_Step * l_Scale, l_Text As String = CStr(Math.Round(i * l_Step / l_Unit, 1))
+                If i * l_Step <= l_W Then g.DrawLine(Pens.Black, l_O.X + l_P, 8, l_O.X + l_P, 16) : g.DrawString(l_Text, l_Font, Brushes.Black, l_O.X + l_P + 1, 0)
+                If i * l_Step <= l_H Then g.DrawLine(Pens.Black, 8, l_O.Y + l_P, 16, l_O.Y + l_P) : g.DrawString(l_Text, l_Font, Brushes.Black, 0, l_O.Y + l_P + 1)
+            Next
+        End Using
+    End Sub
+
     Public Property Units As EnumUnitsName
+        Get
+            Return l_Units
+        End Get
+        Set(value As EnumUnitsName)
+            l_Units = value
+            Invalidate()
+        End Set
+    End Property
+
     Public Property Switch_ShowRulers As Boolean
+        Get
+            Return l_ShowRulers
+        End Get
+        Set(value As Boolean)
+            l_ShowRulers = value
+            Invalidate()
+        End Set
+    End Property
+
     Public Property Switch_AxisLines As Boolean
+        Get
+            Return l_AxisLines
+        End Get
+        Set(value As Boolean)
+            l_AxisLines = value
+            Invalidate()
+        End Set
+    End Property
     Public Property Switch_DrawSelectedVObjSouroundRect As Boolean
     Public Property Switch_DrawSelectedVGroupSouroundRect As Boolean
 
