@@ -23,7 +23,7 @@ Public Class FileTests
                                          Dim l_Field = l_Form.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                          l_Texts.Add(l_Form.Text & ": " & If(l_Field Is Nothing, "", CStr(l_Field.GetValue(l_Form))))
                                          Dim l_Step As String = If(l_Queue.Count > 0, l_Queue.Peek, "")
-                                         Dim l_Controls As List(Of Control) = AllOf(l_Form)
+                                         Dim l_Controls As List(Of Control) = AllControls(l_Form)
                                          Dim l_Fits As Boolean = l_Step <> "" AndAlso If(l_Step.StartsWith("="), l_Controls.Any(Function(c) TypeOf c Is TextBox Or TypeOf c Is ComboBox), l_Controls.Any(Function(c) c.Name = l_Step Or c.Text.Replace("&", "").Trim = l_Step))
                                          If l_Fits Then l_Queue.Dequeue() Else If l_Step <> "" Then l_Step = "OK"
                                          If l_Step.StartsWith("=") Then
@@ -44,15 +44,6 @@ Public Class FileTests
             l_Timer.Dispose()
         End Try
         Return l_Texts
-    End Function
-
-    Private Function AllOf(ByVal l_Parent As Control) As List(Of Control)
-        Dim l_List As New List(Of Control)
-        For Each l_Control As Control In l_Parent.Controls
-            l_List.Add(l_Control)
-            l_List.AddRange(AllOf(l_Control))
-        Next
-        Return l_List
     End Function
 
     Private Function PixelOf(ByVal l_Imager As CtlPPPImager) As Color

@@ -161,7 +161,8 @@ Public Module TestProgram
         Return l_Text
     End Function
 
-    Private Function AllControls(ByVal l_Parent As Control) As List(Of Control)
+    ''' <summary>Every control on the parent, nested ones included.</summary>
+    Public Function AllControls(ByVal l_Parent As Control) As List(Of Control)
         Dim l_List As New List(Of Control)
         For Each l_Control As Control In l_Parent.Controls
             l_List.Add(l_Control)
