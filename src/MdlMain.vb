@@ -103,7 +103,7 @@ Public Module MdlMain
     Public AppGlobalRegEntryKey As String = "PhotoPosPro3"
     ' Settings section the engine's file dialog keeps its last folder and view under.
     Public GlblSavePropertiesKey1 As String = "FileOpenDialog"
-    Public AppBrandName As String = "Photo Pos Pro"
+    Public AppBrandName As String
     Public AppOfficialBuiled As Integer = 0
     Public AppAditionalVersionString As String = ""
 

@@ -22,7 +22,7 @@ Partial Public Class FrmMain
 
     Private Sub InitPPP()
 
-        AppBrandName = "Photo Pos Pro"
+        AppBrandName = "Photo Torbenix Pro"
         AppOfficialBuiled = 47
         AppAditionalVersionString = "Official Build (" & AppOfficialBuiled & ")"
         PPPSettings.LoadSettings(My.Settings.PPPMainSettings)
