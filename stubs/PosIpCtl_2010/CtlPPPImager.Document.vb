@@ -10,6 +10,7 @@ Partial Public Class CtlPPPImager
     Private l_RtfFontStyle As FontStyle = FontStyle.Regular
     Private l_RtfAlignment As HorizontalAlignment = HorizontalAlignment.Left
     Private l_RtfCharSet As Byte = 1
+    Private l_ObjectsDeselected As Boolean
 
 #Region "Layers and masks"
     Private Function NewEmptyLayer() As ImagerLayer
@@ -19,6 +20,7 @@ Partial Public Class CtlPPPImager
     Private Sub InsertLayer(ByVal l_Layer As ImagerLayer)
         l_Layers.Insert(l_ActiveLayer + 1, l_Layer)
         l_ActiveLayer += 1
+        l_ObjectsDeselected = False
     End Sub
 
     ''' <summary>Adds an empty layer (empty file name) or a layer holding the image file, above the active layer.</summary>
@@ -83,7 +85,9 @@ Partial Public Class CtlPPPImager
         RaiseEvent RefeshParentToolbars()
     End Sub
 
+    ''' <summary>No object stays selected until one is drawn or its layer is picked.</summary>
     Public Sub DeselectAllObjectsAndGroups(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean, ByVal l_RaiseEvents As Boolean)
+        l_ObjectsDeselected = True
         RaiseEvent SelectedObjectsCountChanged(0)
     End Sub
 
@@ -308,7 +312,9 @@ Partial Public Class CtlPPPImager
 
     Public Sub Resize_ViaUserInterface()
         Dim l_Values() As String = AskValues("Resize Image", {"Width (pixels)", "Height (pixels)"}, {CStr(l_W), CStr(l_H)})
-        If l_Values IsNot Nothing Then ResizeActiveFrame(CInt(Val(l_Values(0))), CInt(Val(l_Values(1))), True, True, True, InterpolationMode.HighQualityBicubic)
+        If l_Values Is Nothing Then Return
+        If Not (IsNumeric(l_Values(0)) AndAlso IsNumeric(l_Values(1))) OrElse Val(l_Values(0)) < 1 OrElse Val(l_Values(1)) < 1 Then MsgBox("The width and the height must be numbers of 1 pixel or more.", MsgBoxStyle.Exclamation) : Return
+        ResizeActiveFrame(CInt(Val(l_Values(0))), CInt(Val(l_Values(1))), True, True, True, InterpolationMode.HighQualityBicubic)
     End Sub
 
     ''' <summary>Changes the canvas size and DPI (asked in the dialog); new area of the bottom layer takes the back style's colour.</summary>
@@ -323,11 +329,11 @@ Partial Public Class CtlPPPImager
         Dim l_Dx As Integer = (l_NewW - l_W) * l_Col \ 2, l_Dy As Integer = (l_NewH - l_H) * l_Row \ 2
         Dim l_Bottom As Bitmap = l_Layers(0).Bmp
         Dim l_Back As Color = If(l_BackStyle Is Nothing, Color.White, l_BackStyle.PosStyleType_m_SolidColor)
-        l_Dpi = l_Form.BoardDPI
         TransformAllLayers("Canvas Size", l_NewW, l_NewH, Sub(g, l_Src)
                                                               If l_Src Is l_Bottom Then g.Clear(l_Back)
                                                               g.DrawImageUnscaled(l_Src, l_Dx, l_Dy)
                                                           End Sub)
+        l_Dpi = l_Form.BoardDPI
     End Sub
 #End Region
 
@@ -383,6 +389,14 @@ Partial Public Class CtlPPPImager
         If Not l_CropRect.IsEmpty Then CropTo("Crop", l_CropRect, l_CropAngle)
     End Sub
 
+    ''' <summary>With the crop tool, Enter applies the crop frame and Esc drops it.</summary>
+    Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+        MyBase.OnKeyDown(e)
+        If Not IsCropTool(l_ActiveTool) Then Return
+        If e.KeyCode = Keys.Enter Then ApplyCrop()
+        If e.KeyCode = Keys.Escape Then l_CropRect = Rectangle.Empty : Invalidate()
+    End Sub
+
     Public ReadOnly Property CropInfo As CropFrameInfo
         Get
             Dim l_Info As New CropFrameInfo
@@ -397,7 +411,7 @@ Partial Public Class CtlPPPImager
 #Region "Vector objects and texts (the active layer is the selected object)"
     Public ReadOnly Property SelectedObjectsCount As Integer
         Get
-            Return If(l_Layers.Count > 0 AndAlso ActiveLayer.Obj IsNot Nothing, 1, 0)
+            Return If(l_Layers.Count > 0 AndAlso ActiveLayer.Obj IsNot Nothing AndAlso Not l_ObjectsDeselected, 1, 0)
         End Get
     End Property
 
@@ -504,6 +518,7 @@ Partial Public Class CtlPPPImager
                                                           Case TextOverPathObjectPropertyName.TextOverPathObjectFontSize : If l_Value2 > 0 Then l.ObjFont = New Font(l_F.FontFamily, l_Value2, l_F.Style)
                                                           Case TextOverPathObjectPropertyName.TextOverPath_PathInset : l.Obj.PathInsetPre = l_Value2
                                                           Case TextOverPathObjectPropertyName.TextOverPath_PathTens : l.Obj.PathTensPre = l_Value2
+                                                          Case TextOverPathObjectPropertyName.TextOverPath_PATH : l.Obj.TextOverPath_Path = l_Value2
                                                           Case TextOverPathObjectPropertyName.TextOverPathObjectFontBoldONOFF : l_Flag = FontStyle.Bold
                                                           Case TextOverPathObjectPropertyName.TextOverPathObjectFontItalicONOFF : l_Flag = FontStyle.Italic
                                                           Case TextOverPathObjectPropertyName.TextOverPathObjectFontUnderlineONOFF : l_Flag = FontStyle.Underline

@@ -202,6 +202,27 @@ Partial Public Class CtlPPPImager
         End Select
     End Sub
 
+    ''' <summary>Moves the selection's outline by the drag; Move_WithAlphaChannelOrBackColor carries its pixels along and leaves the old place transparent.</summary>
+    Private Sub MoveSelection(ByVal dx As Integer, ByVal dy As Integer)
+        Dim l_Box As Rectangle = SelectionBounds()
+        BeginStep("Move Selection")
+        If CommonSelectionToolsTransformMode = SelectedAreasTransformMode.Move_WithAlphaChannelOrBackColor Then
+            Using l_Part As Bitmap = SelectedPixels(False)
+                MapPixels(ActiveLayer.Bmp, l_SelMask, Function(x, y, c) Color.Transparent)
+                Using g As Graphics = Graphics.FromImage(ActiveLayer.Bmp)
+                    g.DrawImageUnscaled(l_Part, l_Box.X + dx, l_Box.Y + dy)
+                End Using
+            End Using
+        End If
+        Dim l_Moved(l_SelMask.Length - 1) As Byte
+        For i As Integer = 0 To l_Moved.Length - 1
+            Dim x As Integer = i Mod l_W - dx, y As Integer = i \ l_W - dy
+            If x >= 0 AndAlso y >= 0 AndAlso x < l_W AndAlso y < l_H Then l_Moved(i) = l_SelMask(y * l_W + x)
+        Next
+        SetSelectionMask(If(Array.TrueForAll(l_Moved, Function(b) b = 0), Nothing, l_Moved))
+        EndStep()
+    End Sub
+
     ''' <summary>Makes the selected pixels of the active layer transparent, or fills them with the style's colour.</summary>
     Public Sub DeleteOrClearSelectedArea(ByVal l_Mode As RasterActionMode, ByVal l_Style As Cls2010Styles, ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean, ByVal l_RaiseEvents As Boolean, ByVal l_Extra As Boolean)
         BeginStep(If(l_Mode = RasterActionMode.Delete_ExcluteImage, "Delete Selected Area", "Fill Selected Area"))

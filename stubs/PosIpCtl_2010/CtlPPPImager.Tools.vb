@@ -120,12 +120,12 @@ Partial Public Class CtlPPPImager
                 End If
                 Return
         End Select
-        If e.Button = MouseButtons.Right AndAlso l_Family <> ToolFamily.Paint Then
+        If e.Button = MouseButtons.Right AndAlso Not {ToolFamily.Paint, ToolFamily.FloodFill, ToolFamily.MagicFill, ToolFamily.Clone}.Contains(l_Family) Then
             RaiseEvent PopupContextMenuGeneral(PointToScreen(e.Location), If(SelectedArea, PopupMenuType.SelectionMenu, PopupMenuType.GeneralMenu))
             Return
         End If
         If l_Family = ToolFamily.Other OrElse l_Layers.Count = 0 Then Return
-        If l_Family = ToolFamily.Clone AndAlso (ModifierKeys And Keys.Control) <> 0 Then l_CloneSource = l_Pt : Return
+        If l_Family = ToolFamily.Clone AndAlso ((ModifierKeys And Keys.Control) <> 0 OrElse e.Button = MouseButtons.Right) Then l_CloneSource = l_Pt : Return
         l_DragStart = l_Pt
         l_DragRect = Rectangle.Empty
         l_StrokePts.Clear()
@@ -213,7 +213,7 @@ Partial Public Class CtlPPPImager
         Dim l_Bmp As Bitmap = ActiveLayer.Bmp
         Select Case l_Family
             Case ToolFamily.SelectBrush
-                ApplySelection("Selection Brush", l_Mask, Tool_SelectionBrush_Propetries.SelectionMode)
+                ApplySelection("Selection Brush", l_Mask, Tool_SelectionBrush_Propetries.SelectionMode, Tool_SelectionBrush_Propetries.SelectionFeatherLevel)
             Case ToolFamily.MagicEraser
                 Dim l_Ref As Color = At(l_Src, l_DragStart.X, l_DragStart.Y)
                 Dim l_Tol As Double = Tool_MagicEraser_Propetries.BrushMagicTolerance * 2.55
@@ -312,6 +312,8 @@ Partial Public Class CtlPPPImager
     Private Sub ApplyDrag(ByVal l_Family As ToolFamily, ByVal l_Pt As Point, ByVal l_Back As Boolean)
         Dim l_Rect As Rectangle = l_DragRect
         Dim l_Moved As Boolean = l_Rect.Width > 1 OrElse l_Rect.Height > 1
+        Dim l_InSelection As Boolean = l_SelMask IsNot Nothing AndAlso New Rectangle(0, 0, l_W, l_H).Contains(l_DragStart) AndAlso l_SelMask(l_DragStart.Y * l_W + l_DragStart.X) >= 128
+        If l_Moved AndAlso l_InSelection AndAlso ModifierKeys = Keys.None AndAlso (l_Family = ToolFamily.SelectArea OrElse l_Family = ToolFamily.SelectPath) Then MoveSelection(l_Pt.X - l_DragStart.X, l_Pt.Y - l_DragStart.Y) : Return
         Select Case l_Family
             Case ToolFamily.Move
                 If l_Moved Then MoveActiveLayer(l_Pt.X - l_DragStart.X, l_Pt.Y - l_DragStart.Y)
@@ -322,14 +324,14 @@ Partial Public Class CtlPPPImager
                 If Not l_Moved Then SelectNoneArea(True, True) : Return
                 With Tool_StandardSelection_Propetries
                     Using l_Path As GraphicsPath = MdlPaths.GetShapePath(.SelectionShapeLib, .SelectionShapeID, l_Rect)
-                        ApplySelection("Select Area", PathToMask(l_Path), .SelectionMode)
+                        ApplySelection("Select Area", PathToMask(l_Path), .SelectionMode, .SelectionShapeFeatherLevel)
                     End Using
                 End With
             Case ToolFamily.SelectPath
                 If l_StrokePts.Count < 3 Then SelectNoneArea(True, True) : Return
                 Using l_Path As New GraphicsPath
                     l_Path.AddPolygon(l_StrokePts.ToArray())
-                    ApplySelection("Select Area", PathToMask(l_Path), Tool_CustomAreaSelection_Propetries.SelectionMode)
+                    ApplySelection("Select Area", PathToMask(l_Path), Tool_CustomAreaSelection_Propetries.SelectionMode, Tool_CustomAreaSelection_Propetries.SelectionFeatherLevel)
                 End Using
             Case ToolFamily.MagicWand, ToolFamily.SuperWand, ToolFamily.FloodFill, ToolFamily.MagicFill
                 If l_Pt.X < 0 OrElse l_Pt.Y < 0 OrElse l_Pt.X >= l_W OrElse l_Pt.Y >= l_H Then Return
@@ -339,7 +341,7 @@ Partial Public Class CtlPPPImager
                 If l_Family = ToolFamily.MagicFill Then l_Props = Tool_MagicFill_Propetries
                 Dim l_Area As Byte() = ColorArea(l_Pt, l_Props.WandTolerance * 2.55, l_Family = ToolFamily.MagicWand OrElse l_Family = ToolFamily.FloodFill)
                 If l_Family = ToolFamily.MagicWand OrElse l_Family = ToolFamily.SuperWand Then
-                    ApplySelection("Magic Wand", l_Area, l_Props.WandSelectionMode)
+                    ApplySelection("Magic Wand", l_Area, l_Props.WandSelectionMode, l_Props.WandFeatherLevel)
                 Else
                     Dim l_Color As Color = StyleColor(l_Back)
                     BeginStep("Fill")
@@ -368,8 +370,9 @@ Partial Public Class CtlPPPImager
         End Select
     End Sub
 
-    ''' <summary>Replaces, adds to (Shift or Add) or takes from (Alt or Sub) the selection.</summary>
-    Private Sub ApplySelection(ByVal l_Description As String, ByVal l_New As Byte(), ByVal l_Mode As SelectAreaMode)
+    ''' <summary>Replaces, adds to (Shift or Add) or takes from (Alt or Sub) the selection; a feather level softens the new area's edge.</summary>
+    Private Sub ApplySelection(ByVal l_Description As String, ByVal l_New As Byte(), ByVal l_Mode As SelectAreaMode, ByVal l_Feather As Integer)
+        If l_Feather > 0 Then l_New = FeatherMask(l_New, Math.Min(100, l_Feather))
         If (ModifierKeys And Keys.Shift) <> 0 Then l_Mode = SelectAreaMode.Add
         If (ModifierKeys And Keys.Alt) <> 0 Then l_Mode = SelectAreaMode.Sub
         If l_SelMask IsNot Nothing AndAlso l_Mode <> SelectAreaMode.ByKeyBoard Then
@@ -466,6 +469,36 @@ Partial Public Class CtlPPPImager
         Return New Font(If(l_F.Name, FontFamily.GenericSansSerif), Math.Max(1, If(l_F.Size > 0, l_F.Size, 24)), CType(l_F.Style And 15, FontStyle), GraphicsUnit.Point)
     End Function
 
+    ''' <summary>
+    ''' The line a text over a path sits on: the drawn points for the straight line kind (0), else the kind's curve across the
+    ''' drawn path's box (at least a quarter of its width high): y(t) from 0 (top) to 1 (bottom) as t runs from left to right.
+    ''' </summary>
+    Private Shared Function TextShapePoints(ByVal l_Kind As Long, ByVal l_Box As RectangleF, ByVal l_Drawn As PointF()) As PointF()
+        If l_Kind = 0 Then Return l_Drawn
+        Dim h As Single = Math.Max(l_Box.Height, l_Box.Width / 4), l_Top As Single = l_Box.Y + l_Box.Height / 2 - h / 2
+        Dim l_Y As Func(Of Double, Double)
+        Select Case l_Kind
+            Case 1 : l_Y = Function(t) 1 - Math.Sin(Math.PI * t)
+            Case 2 : l_Y = Function(t) Math.Sin(Math.PI * t)
+            Case 3, 9 : l_Y = Nothing
+            Case 4 : l_Y = Function(t) 0.5 - Math.Sin(2 * Math.PI * t) / 2
+            Case 5 : l_Y = Function(t) 1 - t
+            Case 6 : l_Y = Function(t) t
+            Case 7 : l_Y = Function(t) Math.Abs(2 * t - 1)
+            Case 8 : l_Y = Function(t) 1 - Math.Abs(2 * t - 1)
+            Case 10 : l_Y = Function(t) 0.75 - t / 2
+            Case 11 : l_Y = Function(t) 0.5 - Math.Sin(Math.PI * t) / 2
+            Case 12 : l_Y = Function(t) Math.Sin(Math.PI * t) / 2
+            Case 13 : l_Y = Function(t) 0.5 + Math.Abs(2 * t - 1) / 2
+            Case Else : l_Y = Function(t) 0.5 - Math.Sin(Math.PI * t * (1 + l_Kind Mod 4)) / If((l_Kind \ 4) Mod 2 = 0, 2, -2)
+        End Select
+        ' Circle (3) and button (9): round the ellipse of the box from its left, over the top (the button's half only).
+        Dim l_Turn As Double = If(l_Kind = 3, 2 * Math.PI, Math.PI)
+        Return Enumerable.Range(0, 49).Select(Function(i) If(l_Y Is Nothing,
+            New PointF(CSng(l_Box.X + l_Box.Width / 2 * (1 + Math.Cos(Math.PI - l_Turn * i / 48))), CSng(l_Top + h / 2 * (1 - Math.Sin(Math.PI - l_Turn * i / 48)))),
+            New PointF(l_Box.X + l_Box.Width * i / 48.0F, CSng(l_Top + h * l_Y(i / 48.0))))).ToArray()
+    End Function
+
     Private Shared Function DashOf(ByVal l_Obj As Cls2010VectorialObject) As DashStyle
         Return If(l_Obj.LineBOTHDashStyleAndCap > 0, CType(l_Obj.LineBOTHDashStyleAndCap Mod 5, DashStyle), l_Obj.LineDashStyle)
     End Function
@@ -502,9 +535,10 @@ Partial Public Class CtlPPPImager
                     End Using
                 Case SelectionObjectType_Extended.TextSelected
                     If o.TextPath <> "" Then
-                        ' Text over a path: the letters sit on the drawn path (a curve of the path tension), placed by the path inset.
+                        ' Text over a path: the letters sit on the drawn path or the path shape chosen (a curve of the path tension), placed by the path inset.
                         Using l_Path As New GraphicsPath()
-                            If l_Pts.Length > 2 Then l_Path.AddCurve(l_Pts, o.PathTensPre / 20.0F) Else l_Path.AddLines(l_Pts)
+                            Dim l_Line As PointF() = TextShapePoints(o.TextOverPath_Path, l_Box, l_Pts)
+                            If l_Line.Length > 2 Then l_Path.AddCurve(l_Line, o.PathTensPre / 20.0F) Else l_Path.AddLines(l_Line)
                             l_Path.Flatten()
                             Dim l_P As PointF() = l_Path.PathPoints
                             Dim l_Cum(l_P.Length - 1) As Single
@@ -538,7 +572,7 @@ Partial Public Class CtlPPPImager
 
     ''' <summary>Changes the active object through fn as one history step and draws it again.</summary>
     Private Function ChangeActiveObject(ByVal l_Description As String, ByVal fn As Action(Of ImagerLayer)) As Boolean
-        If l_Layers.Count = 0 OrElse ActiveLayer.Obj Is Nothing Then Return False
+        If SelectedObjectsCount = 0 Then Return False
         BeginStep(l_Description)
         fn(ActiveLayer)
         RenderObject(ActiveLayer)

@@ -102,6 +102,7 @@ Partial Public Class CtlPPPImager
         End Get
         Set(value As Integer)
             l_ActiveLayer = Math.Max(0, Math.Min(value, l_Layers.Count - 1))
+            l_ObjectsDeselected = False
             RaiseEvent RefeshParentToolbars()
         End Set
     End Property
