@@ -7,17 +7,22 @@ Imports Xunit
 Public Class ToolsTests
 
     ''' <summary>Presses, moves and releases the left button over the image points (image coordinates).</summary>
-    Private Shared Sub Drag(ByVal l_Img As CtlPPPImager, ParamArray l_Pts As Point())
+    Friend Shared Sub Drag(ByVal l_Img As CtlPPPImager, ParamArray l_Pts As Point())
+        Drag(MouseButtons.Left, l_Img, l_Pts)
+    End Sub
+
+    ''' <summary>The same with the given button.</summary>
+    Friend Shared Sub Drag(ByVal l_Button As MouseButtons, ByVal l_Img As CtlPPPImager, ParamArray l_Pts As Point())
         Dim l_O As Point = CType(GetType(CtlPPPImager).GetMethod("ImageOrigin", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Img, Nothing), Point)
         Dim l_Z As Single = l_Img.Zoom / 100
-        Dim l_Ev As Func(Of Point, MouseEventArgs) = Function(p) New MouseEventArgs(MouseButtons.Left, 1, l_O.X + CInt(p.X * l_Z + l_Z / 2), l_O.Y + CInt(p.Y * l_Z + l_Z / 2), 0)
+        Dim l_Ev As Func(Of Point, MouseEventArgs) = Function(p) New MouseEventArgs(l_Button, 1, l_O.X + CInt(p.X * l_Z + l_Z / 2), l_O.Y + CInt(p.Y * l_Z + l_Z / 2), 0)
         Dim l_Call As Action(Of String, Point) = Sub(n, p) GetType(Control).GetMethod(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Img, {l_Ev(p)})
         l_Call("OnMouseDown", l_Pts(0))
         For Each l_Pt As Point In l_Pts.Skip(1) : l_Call("OnMouseMove", l_Pt) : Next
         l_Call("OnMouseUp", l_Pts(l_Pts.Length - 1))
     End Sub
 
-    Private Shared Function Pixel(ByVal l_Img As CtlPPPImager, ByVal x As Integer, ByVal y As Integer) As Color
+    Friend Shared Function Pixel(ByVal l_Img As CtlPPPImager, ByVal x As Integer, ByVal y As Integer) As Color
         Using l_Flat As Bitmap = l_Img.GetEntireImageFlatView()
             Return l_Flat.GetPixel(x, y)
         End Using
@@ -27,7 +32,7 @@ Public Class ToolsTests
         Return l_Strip.Visibility = ElementVisibility.Visible
     End Function
 
-    Private Shared Function Start(ByRef l_Main As FrmMain, Optional ByVal l_Color As Color = Nothing) As CtlPPPImager
+    Friend Shared Function Start(ByRef l_Main As FrmMain, Optional ByVal l_Color As Color = Nothing) As CtlPPPImager
         l_Main = MainForm()
         CloseAllImages()
         Dim l_Img As CtlPPPImager = OpenImage(MakeImageFile(If(l_Color.IsEmpty, Color.Red, l_Color), ".png", 120, 90))
