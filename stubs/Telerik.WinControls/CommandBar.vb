@@ -806,6 +806,17 @@ Namespace Telerik.WinControls.UI
             ArrowPart.RaiseClick(Me)
         End Sub
 
+        ''' <summary>A press on the arrow part opens or closes the drop-down: Mono's own test takes the arrow at Y = 0 of the strip.</summary>
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            If e.X < MyBase.Bounds.Right - DropDownButtonWidth Then
+                MyBase.OnMouseDown(e)
+            ElseIf DropDown.Visible Then
+                HideDropDown()
+            Else
+                ShowDropDown()
+            End If
+        End Sub
+
 #Region " Ancestor interfaces "
         Public Property Visibility As ElementVisibility Implements RadElement.Visibility
             Get
@@ -958,6 +969,8 @@ Namespace Telerik.WinControls.UI
             End Get
             Set(ByVal value As ElementVisibility)
                 Available = (value = ElementVisibility.Visible)
+                ' Mono leaves a collapsed item's control drawn where it was.
+                Control.Visible = Available
             End Set
         End Property
         Public Shadows WriteOnly Property Bounds As Rectangle Implements RadElement.Bounds
@@ -1096,6 +1109,8 @@ Namespace Telerik.WinControls.UI
             End Get
             Set(ByVal value As ElementVisibility)
                 Available = (value = ElementVisibility.Visible)
+                ' Mono leaves a collapsed item's control drawn where it was.
+                Control.Visible = Available
             End Set
         End Property
         Public Shadows WriteOnly Property Bounds As Rectangle Implements RadElement.Bounds
