@@ -35,7 +35,8 @@ Namespace Telerik.WinControls.UI
 
     ''' <summary>
     ''' A panel that lays its rows out one under the other (side by side when vertical); each row
-    ''' places its visible strips one after the other, no nearer than their DesiredLocation.
+    ''' places its visible strips one after the other, no nearer than their DesiredLocation, and
+    ''' starts a new line of the row for a strip that does not fit.
     ''' </summary>
     Public Class RadCommandBar
         Inherits Panel
@@ -87,7 +88,8 @@ Namespace Telerik.WinControls.UI
                 For Each l_Strip As CommandBarStripElement In l_Row.Strips
                     l_Strip.ImageList = m_ImageList
                     l_Strip.ShowItemToolTips = m_ShowItemToolTips
-                    l_Strip.LayoutStyle = If(m_Orientation = Orientation.Vertical, ToolStripLayoutStyle.VerticalStackWithOverflow, ToolStripLayoutStyle.HorizontalStackWithOverflow)
+                    l_Strip.LayoutStyle = ToolStripLayoutStyle.Flow
+                    CType(l_Strip.LayoutSettings, FlowLayoutSettings).FlowDirection = If(m_Orientation = Orientation.Vertical, FlowDirection.TopDown, FlowDirection.LeftToRight)
                     If l_Strip.Parent IsNot Me Then Controls.Add(l_Strip)
                 Next
             Next
@@ -105,14 +107,30 @@ Namespace Telerik.WinControls.UI
                 For Each l_Strip As CommandBarStripElement In l_Row.Strips
                     If Not l_Strip.Visible Then Continue For
                     If l_Vertical Then
+                        ' A strip taller than the bar wraps its items into more columns.
+                        Dim l_Size As Size = l_Strip.GetPreferredSize(Size.Empty)
+                        l_Strip.Measured = l_Size
+                        Dim l_Height As Integer = Math.Max(ClientSize.Height - l_Along, 1)
+                        If l_Size.Height > l_Height Then l_Size = l_Strip.GetPreferredSize(New Size(0, l_Height))
                         l_Strip.AutoSize = False
-                        l_Strip.Size = New Size(l_Strip.GetPreferredSize(Size.Empty).Width, Math.Max(ClientSize.Height - l_Along, 1))
+                        l_Strip.Size = New Size(l_Size.Width, l_Height)
                         l_Along = Math.Max(l_Along, CInt(l_Strip.DesiredLocation.Y))
                         l_Strip.Location = New Point(l_Across, l_Along)
                         l_Along += l_Strip.Height
                         l_Thick = Math.Max(l_Thick, l_Strip.Width)
                     Else
+                        ' A strip wider than the bar wraps its items; one that does not fit goes on a new line.
+                        Dim l_Size As Size = l_Strip.GetPreferredSize(Size.Empty)
+                        l_Strip.Measured = l_Size
+                        If l_Size.Width > ClientSize.Width Then l_Size = l_Strip.GetPreferredSize(New Size(Math.Max(ClientSize.Width, 1), 0))
+                        l_Strip.AutoSize = False
+                        l_Strip.Size = l_Size
                         l_Along = Math.Max(l_Along, CInt(l_Strip.DesiredLocation.X))
+                        If l_Along > 0 AndAlso l_Along + l_Strip.Width > ClientSize.Width Then
+                            l_Across += l_Thick
+                            l_Along = 0
+                            l_Thick = l_Row.MinSize.Height
+                        End If
                         l_Strip.Location = New Point(l_Along, l_Across)
                         l_Along += l_Strip.Width
                         l_Thick = Math.Max(l_Thick, l_Strip.Height)
@@ -246,6 +264,17 @@ Namespace Telerik.WinControls.UI
                 If Parent IsNot Nothing Then Parent.PerformLayout()
             End Set
         End Property
+
+        ''' <summary>The size the bar last measured. The bar sizes its strips, so a strip whose items change that size lays the bar out again.</summary>
+        Friend Measured As Size
+
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            If Parent Is Nothing OrElse GetPreferredSize(Size.Empty) = Measured Then Exit Sub
+            Parent.PerformLayout()
+            ' Once more at the size the bar gave (the strip's own layout waits while this one runs).
+            MyBase.OnLayout(e)
+        End Sub
 
         ''' <summary>0 is the grip, 2 the overflow button.</summary>
         Public Function GetChildAt(ByVal pIndex As Integer) As Object
@@ -604,6 +633,15 @@ Namespace Telerik.WinControls.UI
                 Available = value
             End Set
         End Property
+
+        ''' <summary>Drawn across a column of a vertical strip, which flows its items as a horizontal one.</summary>
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            If Owner Is Nothing OrElse IsOnDropDown OrElse Width <= Height Then
+                MyBase.OnPaint(e)
+            Else
+                Owner.Renderer.DrawSeparator(New ToolStripSeparatorRenderEventArgs(e.Graphics, Me, False))
+            End If
+        End Sub
 
 #Region " Ancestor interfaces "
         Public Property Visibility As ElementVisibility Implements RadElement.Visibility
