@@ -73,31 +73,51 @@ Namespace Telerik.WinControls.UI
             If TypeOf Parent Is Form Then CType(Parent, Form).MainMenuStrip = Me
         End Sub
 
-        ''' <summary>Clicks the enabled item whose shortcut or key binding is keyData.</summary>
+        ''' <summary>
+        ''' Clicks the enabled item whose shortcut or key binding is keyData. An item that holds
+        ''' sub-items gives way to one that holds none, and else opens its drop-down.
+        ''' </summary>
         Friend Function RunShortcut(ByVal keyData As Keys) As Boolean
+            Dim l_Holder As ToolStripDropDownItem = Nothing
             For Each l_Binding As Keyboard.InputBinding In CommandBindings
                 If l_Binding.Chord IsNot Nothing AndAlso l_Binding.Chord.KeyData() = keyData AndAlso TypeOf l_Binding.CommandContext Is ToolStripItem Then
-                    CType(l_Binding.CommandContext, ToolStripItem).PerformClick()
-                    Return True
+                    If RunItem(CType(l_Binding.CommandContext, ToolStripItem), l_Holder) Then Return True
                 End If
             Next
-            Return RunShortcut(MyBase.Items, keyData)
+            If RunShortcut(MyBase.Items, keyData, l_Holder) Then Return True
+            If l_Holder Is Nothing Then Return False
+            OpenDropDown(l_Holder)
+            Return True
         End Function
 
-        Private Function RunShortcut(ByVal pItems As ToolStripItemCollection, ByVal keyData As Keys) As Boolean
+        Private Function RunShortcut(ByVal pItems As ToolStripItemCollection, ByVal keyData As Keys, ByRef pHolder As ToolStripDropDownItem) As Boolean
             For Each l_Item As ToolStripItem In pItems
                 Dim l_MenuItem As RadMenuItem = TryCast(l_Item, RadMenuItem)
                 If l_MenuItem Is Nothing OrElse Not l_MenuItem.Enabled Then Continue For
                 For Each l_Shortcut As RadShortcut In l_MenuItem.Shortcuts
-                    If l_Shortcut.KeyData = keyData Then
-                        l_MenuItem.PerformClick()
-                        Return True
-                    End If
+                    If l_Shortcut.KeyData = keyData AndAlso RunItem(l_MenuItem, pHolder) Then Return True
                 Next
-                If RunShortcut(l_MenuItem.DropDownItems, keyData) Then Return True
+                If RunShortcut(l_MenuItem.DropDownItems, keyData, pHolder) Then Return True
             Next
             Return False
         End Function
+
+        ''' <summary>Clicks the item, or keeps the first one that holds sub-items in pHolder.</summary>
+        Private Function RunItem(ByVal pItem As ToolStripItem, ByRef pHolder As ToolStripDropDownItem) As Boolean
+            Dim l_DropDownItem As ToolStripDropDownItem = TryCast(pItem, ToolStripDropDownItem)
+            If l_DropDownItem Is Nothing OrElse Not l_DropDownItem.HasDropDownItems Then
+                pItem.PerformClick()
+                Return True
+            End If
+            If pHolder Is Nothing Then pHolder = l_DropDownItem
+            Return False
+        End Function
+
+        ''' <summary>Opens the drop-downs of the item's owners, then its own.</summary>
+        Private Sub OpenDropDown(ByVal pItem As ToolStripDropDownItem)
+            If TypeOf pItem.OwnerItem Is ToolStripDropDownItem Then OpenDropDown(CType(pItem.OwnerItem, ToolStripDropDownItem))
+            pItem.ShowDropDown()
+        End Sub
     End Class
 
     Public Class RadMenuItem
