@@ -123,9 +123,9 @@ Public Module TestProgram
 
     ''' <summary>
     ''' Runs the action while every modal dialog that opens is answered with l_Answer (an input box
-    ''' gets l_InputText first). Returns the texts the dialogs showed.
+    ''' gets l_InputText first, then l_Before runs on the dialog). Returns the texts the dialogs showed.
     ''' </summary>
-    Public Function Answering(ByVal l_Answer As DialogResult, ByVal l_Action As Action, Optional ByVal l_InputText As String = Nothing) As List(Of String)
+    Public Function Answering(ByVal l_Answer As DialogResult, ByVal l_Action As Action, Optional ByVal l_InputText As String = Nothing, Optional ByVal l_Before As Action(Of Form) = Nothing) As List(Of String)
         Dim l_Texts As New List(Of String)
         Dim l_Timer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler l_Timer.Tick, Sub()
@@ -137,6 +137,7 @@ Public Module TestProgram
                                                      l_Box.Text = l_InputText
                                                  Next
                                              End If
+                                             If l_Before IsNot Nothing Then l_Before(l_Form)
                                              l_Form.DialogResult = l_Answer
                                          End If
                                      Next

@@ -204,6 +204,93 @@ Public Class ToolsTests
              End Sub)
     End Sub
 
+    ''' <summary>Runs the action while the objects browser that opens picks the tree node of the file named l_Name and closes with OK (Cancel when l_Name is Nothing).</summary>
+    Private Shared Sub Browsing(ByVal l_Name As String, ByVal l_Action As Action)
+        Dim l_All As Func(Of TreeNodeCollection, IEnumerable(Of TreeNode)) = Nothing
+        l_All = Function(n) n.Cast(Of TreeNode).SelectMany(Function(k) {k}.Concat(l_All(k.Nodes)))
+        Answering(If(l_Name Is Nothing, DialogResult.Cancel, DialogResult.OK), l_Action, Nothing,
+                  Sub(f)
+                      Dim l_Tree As TreeView = AllControls(f).OfType(Of TreeView).First()
+                      l_Tree.SelectedNode = l_All(l_Tree.Nodes).FirstOrDefault(Function(k) k.Text = l_Name)
+                  End Sub)
+    End Sub
+
+    Private Shared Function ForeBrushOf(ByVal l_Main As FrmMain) As ClsPaintBrush
+        Return CType(GetType(FrmMain).GetField("ForeBrush", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Main), ClsPaintBrush)
+    End Function
+
+    <Fact>
+    Public Sub ObjectsBrowserPutsThePickedStickerInAsALayerAndCancelPutsNothing()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 Dim l_Name As String = "ppptest_" & Guid.NewGuid.ToString("N") & ".png"
+                 IO.File.Copy(MakeImageFile(Color.Lime, ".png", 20, 20), PosIpCtl_2010.MdlMain.AppPatternPath & "\" & l_Name)
+                 Browsing(Nothing, Sub() l_Main.TSBtnShapesBrowser.PerformClick())
+                 Assert.Equal(1, l_Img.Layers.Count)
+                 Browsing(l_Name, Sub()
+                                      l_Main.TSBtnStickers1.PerformClick()
+                                      Pump(1500)
+                                  End Sub)
+                 IO.File.Delete(PosIpCtl_2010.MdlMain.AppPatternPath & "\" & l_Name)
+                 Assert.Equal(2, l_Img.Layers.Count)
+                 Assert.Equal(Color.Lime.ToArgb(), Pixel(l_Img, 10, 10).ToArgb())
+                 Assert.Equal(Color.Red.ToArgb(), Pixel(l_Img, 60, 45).ToArgb())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PickedPaintBrushTemplateBecomesTheBrush()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Start(l_Main)
+                 Dim l_Name As String = "ppptest_" & Guid.NewGuid.ToString("N")
+                 Answering(DialogResult.OK, Sub() l_Main.MenuSaveasBitmapBrush.PerformClick(), l_Name)
+                 Browsing(l_Name & ".bmp", Sub() l_Main.TSBtnPaintBrushesTemplates.PerformClick())
+                 Assert.Equal("BitmapBrush", ForeBrushOf(l_Main).Tag1)
+                 Assert.Equal(l_Name & ".bmp", IO.Path.GetFileName(ForeBrushOf(l_Main).Tag2))
+                 IO.File.Delete(ForeBrushOf(l_Main).Tag2)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CopiedObjectStyleIsHeldForThePasteAndPastingSetsIt()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Img.Layers(0).Opacity = 90
+                 l_Main.MenuCopyObjectStyle.PerformClick()
+                 Assert.Equal(CopyHelperDataType.PITBlendedStyle, PosIpCtl_2010.MdlMain.Glbl_CopyHelpBuffer.HelperStoredDataType)
+                 l_Main.MenuCreateNewLayerNewEmptyLayer.PerformClick()
+                 ' The item also asks the clipboard for an image, which Mono's never holds (README): it is switched on here.
+                 l_Main.MenuPasteAsCurrentObjectsProperties.Enabled = True
+                 l_Main.MenuPasteAsCurrentObjectsProperties.PerformClick()
+                 Assert.Equal(90, l_Img.Layers(1).Opacity)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SavedTextureIsListedInThePickerAndTheBrushTakesIt()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Start(l_Main)
+                 Dim l_Name As String = "ppptest_" & Guid.NewGuid.ToString("N")
+                 Answering(DialogResult.OK, Sub() l_Main.MenuSaveasBitmapTexture.PerformClick(), l_Name)
+                 l_Main.TSBtnPaintBrushesGeo.PerformClick()
+                 AllControls(l_Main.CtlPaintBrushTexture).OfType(Of Button).First().PerformClick()
+                 Dim l_List As Control = CType(GetType(CtlPopupTextureSelector).GetField("PnlTextures", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Main.CtlPaintBrushTexture), Control)
+                 Dim l_Thumb As Button = AllControls(l_List).OfType(Of Button).FirstOrDefault(Function(b) IO.Path.GetFileName(CStr(b.Tag)) = l_Name & ".bmp")
+                 Assert.NotNull(l_Thumb)
+                 l_Thumb.PerformClick()
+                 Assert.True(ForeBrushOf(l_Main).RenderCanvasTexture)
+                 Assert.Equal(CStr(l_Thumb.Tag), ForeBrushOf(l_Main).CanvasTexture.TextureFilePath)
+                 ' The red texture's brightness (76 of 255) thins the tip.
+                 Dim l_Tip As Bitmap = ForeBrushOf(l_Main).InnerBuffer
+                 Assert.InRange(CInt(l_Tip.GetPixel(l_Tip.Width \ 2, l_Tip.Height \ 2).A), 60, 90)
+                 IO.File.Delete(CStr(l_Thumb.Tag))
+             End Sub)
+    End Sub
+
     <Fact>
     Public Sub LayerCommandsAndThePanelAct()
         OnUI(Sub()

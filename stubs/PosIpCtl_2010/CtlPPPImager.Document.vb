@@ -524,9 +524,13 @@ Partial Public Class CtlPPPImager
         l_TextPathEdit = False
     End Sub
 
-    ''' <summary>The online objects browser is not available here: nothing is chosen.</summary>
+    ''' <summary>Shows the objects browser (the local library only) and adds the picked image as a new layer; Cancel adds nothing.</summary>
     Public Function BrowsePPPCloudObjectsDir(ByVal l_ObjectsKind As Integer, ByVal l_RootURL As String, ByVal l_Title As String) As String
-        Return ""
+        Using l_Dlg As New FrmObjectsTreeBrowser
+            Dim l_File As String = l_Dlg.BrowsePPPCloudObjectsDir(l_ObjectsKind, l_RootURL, l_Title)
+            If l_File <> "" Then CreateNewLayer(l_File)
+            Return l_File
+        End Using
     End Function
 
     ''' <summary>The active layer when it is a text object.</summary>

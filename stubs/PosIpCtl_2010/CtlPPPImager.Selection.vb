@@ -307,9 +307,10 @@ Partial Public Class CtlPPPImager
         SetSelectionMask(AlphaOf(ActiveLayer.Bmp))
     End Sub
 
-    ''' <summary>Copies the active layer's opacity (the only object property this stand-in holds).</summary>
+    ''' <summary>Copies the active layer's opacity (the only object property this stand-in holds); the copy helper buffer tells the program a style is held.</summary>
     Public Sub CopyProperties(ByVal l_Mode As CopyObjectPropertiesMode, ByVal l_ShowErrors As Boolean)
         s_CopiedOpacity = ActiveLayer.Opacity
+        Glbl_CopyHelpBuffer = New ClsCopyHelpBuffer With {.HelperStoredDataType = CopyHelperDataType.PITBlendedStyle, .HelperStoredData = s_CopiedOpacity}
     End Sub
 
     Public Sub PasteObjectProperties(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)

@@ -11,7 +11,7 @@ Public Class Cls2010PatternTexture
     Friend Function GetTextureBitmap() As Bitmap
         If TextureBitmap Is Nothing AndAlso TextureFilePath <> "" AndAlso IO.File.Exists(TextureFilePath) Then
             Try
-                TextureBitmap = New Bitmap(TextureFilePath)
+                TextureBitmap = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(TextureFilePath)))
             Catch ex As Exception
                 Debug.WriteLine("Texture not loaded: " & ex.Message)
             End Try

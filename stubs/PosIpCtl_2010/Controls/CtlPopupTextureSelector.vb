@@ -126,7 +126,8 @@ Public Class CtlPopupTextureSelector
 
     Private Shared Function LoadThumb(ByVal l_File As String) As Image
         Try
-            Using l_Img As Image = Image.FromFile(l_File)
+            ' Through a stream: Mono's native image library cannot resolve the data folder's backslash paths.
+            Using l_Img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(l_File)))
                 Return New Bitmap(l_Img, 46, 46)
             End Using
         Catch ex As Exception

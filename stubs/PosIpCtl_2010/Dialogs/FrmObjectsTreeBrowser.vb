@@ -16,6 +16,8 @@ Public Class FrmObjectsTreeBrowser
     Private WithEvents TreeObjects As New TreeView
     Private PicPreview As New PictureBox
     Private Shared ReadOnly l_ImageExt() As String = {".bmp", ".png", ".jpg", ".jpeg", ".gif", ".tif", ".tiff"}
+    ' The picked file: Mono's TreeView drops its SelectedNode once the dialog has closed.
+    Private l_PickedFile As String = ""
 
     Public Sub New()
         MyBase.New()
@@ -31,16 +33,17 @@ Public Class FrmObjectsTreeBrowser
     Public Function BrowsePPPCloudObjectsDir(ByVal l_CategoryID As Integer, ByVal l_RootURL As String, ByVal l_Caption As String) As String
         Me.Text = l_Caption
         SelectedImageInfo = New ClsSelectedImageInfo
+        l_PickedFile = ""
         TreeObjects.Nodes.Clear()
-        Dim l_Root As String = MdlMain.AppDataRoot
+        ' The system's own separators, so that the picked path opens as an image under Mono too.
+        Dim l_Root As String = MdlMain.AppDataRoot.Replace("\", IO.Path.DirectorySeparatorChar)
         If l_Root <> "" AndAlso IO.Directory.Exists(l_Root) Then
             Dim l_Node As TreeNode = TreeObjects.Nodes.Add(l_Root, IO.Path.GetFileName(l_Root.TrimEnd("\"c, "/"c)))
             FillNode(l_Node, l_Root, 0)
             l_Node.Expand()
         End If
-        If Me.ShowDialog() <> DialogResult.OK OrElse TreeObjects.SelectedNode Is Nothing Then Return ""
-        If Not IO.File.Exists(TreeObjects.SelectedNode.Name) Then Return ""
-        Return TreeObjects.SelectedNode.Name
+        If Me.ShowDialog() <> DialogResult.OK OrElse Not IO.File.Exists(l_PickedFile) Then Return ""
+        Return l_PickedFile
     End Function
 
     Private Sub FillNode(ByVal l_Node As TreeNode, ByVal l_Dir As String, ByVal l_Depth As Integer)
@@ -60,6 +63,7 @@ Public Class FrmObjectsTreeBrowser
     Private Sub TreeObjects_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeObjects.AfterSelect
         If PicPreview.Image IsNot Nothing Then PicPreview.Image.Dispose()
         PicPreview.Image = Nothing
+        l_PickedFile = e.Node.Name
         If Not IO.File.Exists(e.Node.Name) Then Exit Sub
         Try
             Using l_Img As Image = Image.FromFile(e.Node.Name)
@@ -70,7 +74,7 @@ Public Class FrmObjectsTreeBrowser
     End Sub
 
     Private Sub TreeObjects_NodeMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles TreeObjects.NodeMouseDoubleClick
-        If IO.File.Exists(e.Node.Name) Then Me.DialogResult = DialogResult.OK
+        If IO.File.Exists(e.Node.Name) Then l_PickedFile = e.Node.Name : Me.DialogResult = DialogResult.OK
     End Sub
 
 End Class
