@@ -203,6 +203,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Public Sub ClearClipboardAndRelatedData()
         Clipboard.Clear()
+        CtlPPPImager.ClearClipBuffer()
         Glbl_CopyHelpBuffer = Nothing
         ClipBoardChanged()
     End Sub

@@ -118,6 +118,24 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub ClearClipboardDropsTheCopiedPixelsSoNothingIsPasted()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Dim l_Imager As CtlPPPImager = OpenImage(MakeImageFile(Color.Navy))
+                 l_Main.MenuCopy.PerformClick()
+                 ' The paste items also ask the clipboard for an image, which Mono's never holds (README): they are switched on here.
+                 l_Main.MenuPasteIntoCurrentImage.Enabled = True
+                 l_Main.MenuPasteIntoCurrentImage.PerformClick()
+                 Assert.Equal(2, l_Imager.Layers.Count)
+                 l_Main.MenuClearClipboard.PerformClick()
+                 l_Main.MenuPasteIntoCurrentImage.Enabled = True
+                 l_Main.MenuPasteIntoCurrentImage.PerformClick()
+                 Assert.Equal(2, l_Imager.Layers.Count)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SplitToRGBThenCombineGivesTheColourBack()
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()

@@ -247,6 +247,12 @@ Partial Public Class CtlPPPImager
         End Try
     End Sub
 
+    ''' <summary>Drops the last image this program copied (the program's Clear clipboard).</summary>
+    Public Shared Sub ClearClipBuffer()
+        If s_ClipBuffer IsNot Nothing Then s_ClipBuffer.Dispose()
+        s_ClipBuffer = Nothing
+    End Sub
+
     ''' <summary>The clipboard image, or the last image this program copied when the clipboard holds none.</summary>
     Private Shared Function ClipboardBitmap() As Bitmap
         Try
