@@ -37,6 +37,18 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub LayersPanelListShowsTheLayerNamesInFull()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 OpenImage(MakeImageFile(Color.Green))
+                 Pump(300)
+                 Dim l_List As CheckedListBox = AllControls(l_Main.CtlLayersManage1).OfType(Of CheckedListBox).First()
+                 Dim l_Name As String = l_List.Items(0).ToString()
+                 Assert.True(l_List.ClientSize.Width > TextRenderer.MeasureText(l_Name, l_List.Font).Width + 20, l_Name & " " & l_List.ClientSize.Width)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExitSavesTheWindowStateAndTheNextStartReadsItBack()
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()

@@ -27,7 +27,8 @@ Public Class CtlLayersManage
             Return SplitMain.SplitterDistance
         End Get
         Set(ByVal value As Integer)
-            If value > SplitMain.Panel1MinSize And value < SplitMain.Width - SplitMain.Panel2MinSize Then SplitMain.SplitterDistance = value
+            value = Math.Min(value, SplitMain.Height - SplitMain.Panel2MinSize - SplitMain.SplitterWidth)
+            If value > SplitMain.Panel1MinSize And value < SplitMain.Height - SplitMain.Panel2MinSize Then SplitMain.SplitterDistance = value
         End Set
     End Property
 
@@ -45,6 +46,7 @@ Public Class CtlLayersManage
 
     Public Sub New()
         SplitMain.Dock = DockStyle.Fill
+        SplitMain.Orientation = Orientation.Horizontal
         LstLayers.Dock = DockStyle.Fill
         LstLayers.IntegralHeight = False
         LstLayers.CheckOnClick = False
