@@ -183,6 +183,35 @@ Public Class EffectsTests
     End Sub
 
     <Fact>
+    Public Sub ScriptsPanelRunIsRefusedToFreewareUsers()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm(), l_Img As CtlPPPImager = OpenPattern()
+                 Dim l_Name As String = "ppptest_" & Guid.NewGuid.ToString("N") & ".txt"
+                 IO.File.WriteAllText(PosIpCtl_2010.MdlMain.AppScriptsPath & "\" & l_Name, "Negative")
+                 Dim l_Panel As List(Of Control) = AllControls(l_Main.CtlPosActionsManager1)
+                 l_Panel.OfType(Of Button).First(Function(b) b.Text = "Refresh").PerformClick()
+                 l_Panel.OfType(Of ListBox).First().SelectedItem = l_Name
+                 Dim l_Before As Color() = Px(l_Img)
+                 ' Refused: the premium page is asked for (no browser here) and the script does not run.
+                 Try
+                     l_Panel.OfType(Of Button).First(Function(b) b.Text = "Run").PerformClick()
+                 Catch ex As ComponentModel.Win32Exception
+                 End Try
+                 Assert.Equal(l_Before, Px(l_Img))
+                 ' The server's flag lets freeware users run it.
+                 Photo_Pos_Pro_3.MdlMain.FreewareEnable_CommandActionsEnabled = 1
+                 Try
+                     l_Panel.OfType(Of Button).First(Function(b) b.Text = "Run").PerformClick()
+                 Finally
+                     Photo_Pos_Pro_3.MdlMain.FreewareEnable_CommandActionsEnabled = 0
+                 End Try
+                 Assert.NotEqual(l_Before, Px(l_Img))
+                 IO.File.Delete(PosIpCtl_2010.MdlMain.AppScriptsPath & "\" & l_Name)
+                 CloseAllImages()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub WithNoImageTheCommandsDoNothing()
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()

@@ -172,7 +172,7 @@ Partial Public Class CtlPPPImager
         EndStep()
     End Sub
 
-    Private Function PremiumAllowed(ByVal l_FeatureName As String) As Boolean
+    Friend Function PremiumAllowed(ByVal l_FeatureName As String) As Boolean
         Dim l_Allow As Boolean = False
         RaiseEvent PremiumFeatureRequested(l_FeatureName, l_Allow)
         Return l_Allow

@@ -70,6 +70,8 @@ Public Class CtlPosActionsManager
         If l_Imager Is Nothing Or LstScripts.SelectedItem Is Nothing Then Exit Sub
         Dim l_File As String = IO.Path.Combine(ScriptsPath(), LstScripts.SelectedItem.ToString)
         If Not IO.File.Exists(l_File) Then Exit Sub
+        ' Scripts are a premium feature: the program's gate is asked first.
+        If Not l_Imager.PremiumAllowed("CommandActionsEnabled") Then Exit Sub
         Dim l_HourGlass As New ClsHourGlass
         For Each l_Line As String In IO.File.ReadAllLines(l_File)
             l_Line = l_Line.Trim
