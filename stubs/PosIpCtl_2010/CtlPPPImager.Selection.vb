@@ -268,6 +268,12 @@ Partial Public Class CtlPPPImager
         End Try
     End Sub
 
+    ''' <summary>Drops the last image this program copied (the program's Clear clipboard).</summary>
+    Public Shared Sub ClearClipBuffer()
+        If s_ClipBuffer IsNot Nothing Then s_ClipBuffer.Dispose()
+        s_ClipBuffer = Nothing
+    End Sub
+
     ''' <summary>The clipboard image, or the last image this program copied when the clipboard holds none.</summary>
     Private Shared Function ClipboardBitmap() As Bitmap
         Try
@@ -328,9 +334,10 @@ Partial Public Class CtlPPPImager
         SetSelectionMask(AlphaOf(ActiveLayer.Bmp))
     End Sub
 
-    ''' <summary>Copies the active layer's opacity (the only object property this stand-in holds).</summary>
+    ''' <summary>Copies the active layer's opacity (the only object property this stand-in holds); the copy helper buffer tells the program a style is held.</summary>
     Public Sub CopyProperties(ByVal l_Mode As CopyObjectPropertiesMode, ByVal l_ShowErrors As Boolean)
         s_CopiedOpacity = ActiveLayer.Opacity
+        Glbl_CopyHelpBuffer = New ClsCopyHelpBuffer With {.HelperStoredDataType = CopyHelperDataType.PITBlendedStyle, .HelperStoredData = s_CopiedOpacity}
     End Sub
 
     Public Sub PasteObjectProperties(ByVal l_AddToHistory As Boolean, ByVal l_RefreshView As Boolean)
