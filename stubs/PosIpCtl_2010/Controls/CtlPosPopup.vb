@@ -24,6 +24,8 @@ Public Class CtlPosPopup
         Dim l_X As Integer = 0
         If l_Placement = ePlacement.None Then l_X = Math.Max(0, l_Anchor.Width - l_Host.Width)
         Me.Show(l_Anchor, New Point(l_X, l_Anchor.Height))
+        ' Mono places the hosted control lower than its item, out of the popup's sight.
+        l_Host.Control.Location = Point.Empty
     End Sub
 
 End Class

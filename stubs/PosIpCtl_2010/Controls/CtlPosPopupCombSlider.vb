@@ -168,6 +168,11 @@ Public Class CtlPosPopupCombSlider
         l_Popup.ShowAt(Me, PopupPlacement)
     End Sub
 
+    ' Without its drop-down button the control opens the slider when its value is clicked.
+    Private Sub TxtValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtValue.Click
+        If Not BtnDrop.Visible Then BtnDrop_Click(sender, e)
+    End Sub
+
     Private Sub SldValue_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SldValue.Scroll
         SetValueByUser(SldValue.Value)
     End Sub
