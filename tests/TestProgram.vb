@@ -10,14 +10,15 @@ Imports Telerik.WinControls.UI.Docking
 ''' </summary>
 Public Module TestProgram
     Private l_Marshal As Control
-    Private l_Loop As Thread
+    Private ReadOnly l_RunEnded As New AutoResetEvent(False)
     ' Exceptions the program's event handlers threw on the UI thread (WinForms reports them there).
     Private ReadOnly l_UIErrors As New List(Of Exception)
 
     ''' <summary>Runs the action on the UI thread and passes its exception on.</summary>
     Public Sub OnUI(ByVal l_Action As Action)
-        ' Application.Exit (the program's EndProgram) ends the loop; a new one is started then.
-        If l_Marshal Is Nothing OrElse l_Loop Is Nothing OrElse Not l_Loop.IsAlive Then
+        ' Application.Exit (the program's EndProgram) ends a run of the loop; the next run is on the
+        ' same thread, where Mono sends its quit message.
+        If l_Marshal Is Nothing Then
             Dim l_Ready As New ManualResetEvent(False)
             Dim l_Thread As New Thread(Sub()
                                            AddHandler Application.ThreadException, Sub(s, e) l_UIErrors.Add(e.Exception)
@@ -25,9 +26,11 @@ Public Module TestProgram
                                            l_Marshal.CreateControl()
                                            Dim l_Handle As IntPtr = l_Marshal.Handle
                                            l_Ready.Set()
-                                           Application.Run()
+                                           Do
+                                               Application.Run()
+                                               l_RunEnded.Set()
+                                           Loop
                                        End Sub)
-            l_Loop = l_Thread
             l_Thread.IsBackground = True
             l_Thread.SetApartmentState(ApartmentState.STA)
             l_Thread.Start()
@@ -48,7 +51,7 @@ Public Module TestProgram
 
     ''' <summary>Waits until the program has ended its message loop (Application.Exit).</summary>
     Public Function WaitForProgramEnd() As Boolean
-        Return l_Loop.Join(10000)
+        Return l_RunEnded.WaitOne(10000)
     End Function
 
     ''' <summary>Lets the program handle its pending events and timers for a while.</summary>
