@@ -15,9 +15,9 @@ Public Class FrmAboutBox1
     End Sub
 
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
-        ' Hides rather than closing, so the instance is not disposed and Load does not run again
-        ' if it is shown later.
-        Me.Hide()
+        ' Ends the dialog by its result rather than closing, so the instance is not disposed and
+        ' Load does not run again if it is shown later; the owner is enabled again.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub LblHomePage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblHomePage.Click

@@ -54,6 +54,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub AboutsOKEndsTheDialogSoTheMainWindowIsEnabledAgain()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Timer As New Timer With {.Interval = 100}
+                 AddHandler l_Timer.Tick, Sub()
+                                              For Each l_About As FrmAboutBox1 In Application.OpenForms.OfType(Of FrmAboutBox1).Where(Function(f) f.Visible).ToList
+                                                  l_About.BtnOK.PerformClick()
+                                              Next
+                                          End Sub
+                 l_Timer.Start()
+                 l_Main.MenuAbout.PerformClick()
+                 l_Timer.Dispose()
+                 ' The dialog disabled the main window while it showed.
+                 Assert.True(l_Main.Enabled)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NoviceSwitchTakesTheImageThereAndTheProButtonBringsItBack()
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()
