@@ -122,6 +122,8 @@ Partial Public Class FrmMain
         MdiIsClosing = True
         If Me.Controls("RadDock1") IsNot Nothing Then SaveFormSettings()
         My.Settings.PPPMainSettings = PPPSettings.SaveSettings()
+        ' Mono writes a setting never assigned as empty: the server address is assigned to be kept.
+        My.Settings.PPPServerRootURL = My.Settings.PPPServerRootURL
         My.Settings.Save()
 
         Dim l_Cancel As New System.ComponentModel.CancelEventArgs

@@ -72,6 +72,26 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub ExitKeepsTheDefaultServerAddressForTheNextStart()
+        Dim l_Settings As Photo_Pos_Pro_3.My.MySettings = Photo_Pos_Pro_3.My.MySettings.Default
+        Dim l_Before As String = l_Settings.PPPServerRootURL
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 ' As at a first start: the address is the setting's default, never assigned.
+                 l_Settings.PropertyValues.Remove("PPPServerRootURL")
+                 l_Settings.PropertyValues.Add(New Configuration.SettingsPropertyValue(l_Settings.Properties("PPPServerRootURL")))
+                 Answering(DialogResult.Yes, Sub() l_Main.MenuEndProgram.PerformClick())
+             End Sub)
+        Assert.True(WaitForProgramEnd())
+        l_Settings.Reload()
+        Try
+            Assert.Equal(l_Settings.Properties("PPPServerRootURL").DefaultValue, l_Settings.PPPServerRootURL)
+        Finally
+            l_Settings.PPPServerRootURL = l_Before
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub NoviceSwitchTakesTheImageThereAndTheProButtonBringsItBack()
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()
