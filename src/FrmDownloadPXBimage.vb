@@ -21,9 +21,10 @@ Public Class FrmDownloadPXBimage
     Private Sub BtnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
         LstResults.Items.Clear()
         BtnOpen.Enabled = False
-        ' RUN_URL_GET gives "" when the server cannot be reached.
-        Dim l_Reply As String = RUN_URL_GET(ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/PXBStock/SearchImages.aspx?SearchWords=" & Uri.EscapeDataString(Trim(TxtSearch.Text)))
-        If l_Reply = "" Then
+        ' RUN_URL_GET gives Nothing (asked for here) when the server cannot be reached; an empty
+        ' answer means no match.
+        Dim l_Reply As String = RUN_URL_GET(ProductRootURL.LinkURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/PXBStock/SearchImages.aspx?SearchWords=" & Uri.EscapeDataString(Trim(TxtSearch.Text)), Nothing)
+        If l_Reply Is Nothing Then
             MsgBox("The free image stock could not be reached. Please check your internet connection and that the software is allowed through your firewall.")
             Exit Sub
         End If

@@ -248,9 +248,10 @@ Public Module MdlMain
 
 #Region "Server"
     ''' <summary>
-    ''' HTTP GET of l_URL; the answer's body, or "" when the server cannot be reached or fails.
+    ''' HTTP GET of l_URL; the answer's body, or l_Unreached ("" by default) when the server cannot
+    ''' be reached or fails.
     ''' </summary>
-    Public Function RUN_URL_GET(ByVal l_URL As String) As String
+    Public Function RUN_URL_GET(ByVal l_URL As String, Optional ByVal l_Unreached As String = "") As String
         Try
             Dim l_Request As HttpWebRequest = CType(WebRequest.Create(l_URL), HttpWebRequest)
             l_Request.Timeout = 3000
@@ -260,7 +261,7 @@ Public Module MdlMain
                 Return l_Reader.ReadToEnd()
             End Using
         Catch ex As Exception
-            Return ""
+            Return l_Unreached
         End Try
     End Function
 

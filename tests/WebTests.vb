@@ -117,6 +117,18 @@ Public Class WebTests
     End Sub
 
     <Fact>
+    Public Sub StockSearchTellsNoMatchFromNoServer()
+        OnUI(Sub()
+                 Server()
+                 Dim l_Stock As New FrmDownloadPXBimage
+                 l_Stock.Show()
+                 l_Stock.TxtSearch.Text = "zebra"
+                 Assert.Contains(Answering(DialogResult.OK, Sub() l_Stock.BtnSearch.PerformClick()), Function(t) t.Contains("No images were found for ""zebra""."))
+                 l_Stock.Dispose()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NoKeyNoPremium()
         OnUI(Sub()
                  Server() : Dim l_Main As FrmMain = MainForm()
