@@ -45,6 +45,9 @@ Partial Public Class FrmMain
         LoadFormSizeAndLocation(Me, True, True)
 
         InitPPP()
+        ' A forced update (InitPPP) may have ended the program: its forms are gone then, and Mono
+        ' would still ask this one for its window to show it maximized.
+        If MdiIsClosing Then WindowState = FormWindowState.Normal : Exit Sub
         InitURLs()
         InitMenuItems()
         InitToolbarsItems()

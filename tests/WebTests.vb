@@ -129,6 +129,25 @@ Public Class WebTests
     End Sub
 
     <Fact>
+    Public Sub NoToTheForcedUpdateEndsTheProgramCleanly()
+        OnUI(Sub()
+                 Server().ServerVars("PPP3_FreewareMinVer") = "99"
+                 Try
+                     ' A new start: No (Cancel under Mono) to the update question ends the program.
+                     Assert.Contains(Answering(DialogResult.Cancel, Sub()
+                                                                        InitProgram()
+                                                                        PPPMainEditorFrm.Show()
+                                                                    End Sub), Function(t) t.Contains("no longer supported"))
+                     Assert.True(PPPMainEditorFrm.IsDisposed)
+                 Finally
+                     l_Server.ServerVars("PPP3_FreewareMinVer") = "0"
+                     GetPPP3_ServerVars()
+                 End Try
+             End Sub)
+        Assert.True(WaitForProgramEnd())
+    End Sub
+
+    <Fact>
     Public Sub NoKeyNoPremium()
         OnUI(Sub()
                  Server() : Dim l_Main As FrmMain = MainForm()
