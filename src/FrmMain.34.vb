@@ -34,7 +34,8 @@ Partial Public Class FrmMain
         If l_Dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         Dim l_FrmImage As FrmImage = NewImageDocument("Untitled")
         Try
-            Using l_Bmp As New Bitmap(l_Dlg.FileName)
+            ' Read through the file layer: the path has the backslashes that only MONO_IOMAP takes.
+            Using l_Bmp As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(l_Dlg.FileName)))
                 l_FrmImage.CtlPPPImager1.NewImageFromBitmap(l_Bmp, l_Bmp.HorizontalResolution)
             End Using
         Catch ex As Exception

@@ -10,7 +10,7 @@ Public Class FileTests
     ''' text is clicked; "=text" fills the dialog's text boxes and confirms (Open/Save/OK). A dialog
     ''' the step does not fit is answered OK; with no step left, Cancel. Returns the dialogs' texts.
     ''' </summary>
-    Private Function Driving(ByVal l_Action As Action, ByVal ParamArray l_Steps() As String) As List(Of String)
+    Friend Shared Function Driving(ByVal l_Action As Action, ByVal ParamArray l_Steps() As String) As List(Of String)
         Dim l_Queue As New Queue(Of String)(l_Steps)
         Dim l_Texts As New List(Of String)
         Dim l_Timer As New Timer With {.Interval = 150}

@@ -148,6 +148,24 @@ Public Class WebTests
     End Sub
 
     <Fact>
+    Public Sub NewFromTheFirstTemplateCategoryOpensTheShippedTemplate()
+        OnUI(Sub()
+                 Server() : Dim l_Main As FrmMain = MainForm()
+                 ' The category File > New lists first; its menu item calls this with the category.
+                 Dim l_Category As String = PPPWebTypesMisc.GetPPPWebTypeSubCategories(PPPWebTypesMisc.PPPWebType.PPWTT_Podklady, ProductRootURL.LinkURL)(0).FieldValue
+                 Dim l_Template As String = IO.Directory.GetFiles((PosIpCtl_2010.MdlMain.AppDataRoot & "\Templates\" & l_Category).Replace("\", "/"))(0)
+                 ' The template is picked by its name in the category's folder, where the dialog opens.
+                 FileTests.Driving(Sub() l_Main.CreateNewTemplateBasedImageFile(l_Category), "=" & IO.Path.GetFileName(l_Template))
+                 Dim l_Imager As CtlPPPImager = WaitForActiveImage(Function(i) i.InEditFilePath = "")
+                 Using l_File As New Bitmap(l_Template), l_Flat As Bitmap = l_Imager.GetEntireImageFlatView
+                     Assert.Equal(l_File.Size, l_Flat.Size)
+                     Assert.Equal(l_File.GetPixel(l_File.Width \ 4, l_File.Height \ 4).ToArgb, l_Flat.GetPixel(l_File.Width \ 4, l_File.Height \ 4).ToArgb)
+                 End Using
+                 CloseAllImages()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NoKeyNoPremium()
         OnUI(Sub()
                  Server() : Dim l_Main As FrmMain = MainForm()

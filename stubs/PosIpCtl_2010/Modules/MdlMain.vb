@@ -113,11 +113,13 @@ Public Module MdlMain
             For Each l_Dir As String In l_SubDirs
                 Directory.CreateDirectory((l_AppDataRoot & "\" & l_Dir).Replace("\", Path.DirectorySeparatorChar))
             Next
-            ' The program ships its default files (the dock layout...) in AppData beside the exe.
+            ' The program ships its default files (the dock layout, templates...) in AppData beside
+            ' the exe, in the sub-folders they go to.
             Dim l_Defaults As String = Path.Combine(Application.StartupPath, "AppData")
             If Directory.Exists(l_Defaults) Then
-                For Each l_File As String In Directory.GetFiles(l_Defaults)
-                    Dim l_Target As String = (l_AppDataRoot & "\" & Path.GetFileName(l_File)).Replace("\", Path.DirectorySeparatorChar)
+                For Each l_File As String In Directory.GetFiles(l_Defaults, "*", SearchOption.AllDirectories)
+                    Dim l_Target As String = (l_AppDataRoot & "\" & l_File.Substring(l_Defaults.Length + 1)).Replace("\", Path.DirectorySeparatorChar)
+                    Directory.CreateDirectory(Path.GetDirectoryName(l_Target))
                     If Not File.Exists(l_Target) Then File.Copy(l_File, l_Target)
                 Next
             End If
