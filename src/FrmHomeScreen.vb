@@ -233,7 +233,7 @@ Public Class FrmHomeScreen
                     If LCase(e.Url.ToString).StartsWith("file:///") Then
                         ParentFrmMain.OpenImageFromFile(Replace(Mid(e.Url.ToString, Len("file:///") + 1), "/", "\"), True)
                     ElseIf LCase(e.Url.ToString).StartsWith(LCase("about:Open_ImageFileFromPath")) Then
-                        ParentFrmMain.OpenImageFromFile(Replace(Mid(e.Url.ToString, Len("about:Open_ImageFileFromPath") + 1), "/", "\"), True)
+                        ParentFrmMain.OpenImageFromFile(Replace(Mid(e.Url.ToString, Len("about:Open_ImageFileFromPath") + 1), "/", IO.Path.DirectorySeparatorChar), True)
                     Else
                         ' An exact, case-sensitive match on the full URL. Anything unmatched
                         ' is simply cancelled.

@@ -99,8 +99,12 @@ Public Class WebTests
                  ' The page is loaded: links are now handled by the program instead of followed.
                  l_Home.GetType.GetField("docComplete", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(l_Home, True)
                  Dim Click As Action(Of String) = Sub(l_URL) Private_(l_Home, "WebBrowser1_Navigating", l_Home, New WebBrowserNavigatingEventArgs(New Uri(l_URL), ""))
+                 ' A recent file's card, clicked twice: the file opens under its own path and is listed once.
+                 Assert.Contains("about:Open_ImageFileFromPath" & l_File, l_Page)
                  Click("about:Open_ImageFileFromPath" & l_File)
-                 Assert.Equal(IO.Path.GetFileName(l_File), IO.Path.GetFileName(WaitForActiveImage(Function(i) True).InEditFilePath))
+                 Click("about:Open_ImageFileFromPath" & l_File)
+                 Assert.Equal(l_File, WaitForActiveImage(Function(i) True).InEditFilePath)
+                 Assert.Equal(1, PPPSettings.RecentFilesClc.Cast(Of String).Count(Function(f) f.EndsWith(IO.Path.GetFileName(l_File))))
                  Dim l_Tip As Long = Val(GetSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", "0"))
                  Click("about:NextTip")
                  Assert.Equal(l_Tip + 1, CLng(Val(GetSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", "0"))))
