@@ -45,6 +45,9 @@ Partial Public Class FrmMain
         LoadFormSizeAndLocation(Me, True, True)
 
         InitPPP()
+        ' A forced update (InitPPP) may have ended the program: its forms are gone then, and Mono
+        ' would still ask this one for its window to show it maximized.
+        If MdiIsClosing Then WindowState = FormWindowState.Normal : Exit Sub
         InitURLs()
         InitMenuItems()
         InitToolbarsItems()
@@ -122,6 +125,8 @@ Partial Public Class FrmMain
         MdiIsClosing = True
         If Me.Controls("RadDock1") IsNot Nothing Then SaveFormSettings()
         My.Settings.PPPMainSettings = PPPSettings.SaveSettings()
+        ' Mono writes a setting never assigned as empty: the server address is assigned to be kept.
+        My.Settings.PPPServerRootURL = My.Settings.PPPServerRootURL
         My.Settings.Save()
 
         Dim l_Cancel As New System.ComponentModel.CancelEventArgs

@@ -66,6 +66,44 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub AboutsOKEndsTheDialogSoTheMainWindowIsEnabledAgain()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Timer As New Timer With {.Interval = 100}
+                 AddHandler l_Timer.Tick, Sub()
+                                              For Each l_About As FrmAboutBox1 In Application.OpenForms.OfType(Of FrmAboutBox1).Where(Function(f) f.Visible).ToList
+                                                  l_About.BtnOK.PerformClick()
+                                              Next
+                                          End Sub
+                 l_Timer.Start()
+                 l_Main.MenuAbout.PerformClick()
+                 l_Timer.Dispose()
+                 ' The dialog disabled the main window while it showed.
+                 Assert.True(l_Main.Enabled)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitKeepsTheDefaultServerAddressForTheNextStart()
+        Dim l_Settings As Photo_Pos_Pro_3.My.MySettings = Photo_Pos_Pro_3.My.MySettings.Default
+        Dim l_Before As String = l_Settings.PPPServerRootURL
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 ' As at a first start: the address is the setting's default, never assigned.
+                 l_Settings.PropertyValues.Remove("PPPServerRootURL")
+                 l_Settings.PropertyValues.Add(New Configuration.SettingsPropertyValue(l_Settings.Properties("PPPServerRootURL")))
+                 Answering(DialogResult.Yes, Sub() l_Main.MenuEndProgram.PerformClick())
+             End Sub)
+        Assert.True(WaitForProgramEnd())
+        l_Settings.Reload()
+        Try
+            Assert.Equal(l_Settings.Properties("PPPServerRootURL").DefaultValue, l_Settings.PPPServerRootURL)
+        Finally
+            l_Settings.PPPServerRootURL = l_Before
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub NoviceSwitchTakesTheImageThereAndTheProButtonBringsItBack()
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()

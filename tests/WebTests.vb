@@ -99,8 +99,12 @@ Public Class WebTests
                  ' The page is loaded: links are now handled by the program instead of followed.
                  l_Home.GetType.GetField("docComplete", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(l_Home, True)
                  Dim Click As Action(Of String) = Sub(l_URL) Private_(l_Home, "WebBrowser1_Navigating", l_Home, New WebBrowserNavigatingEventArgs(New Uri(l_URL), ""))
+                 ' A recent file's card, clicked twice: the file opens under its own path and is listed once.
+                 Assert.Contains("about:Open_ImageFileFromPath" & l_File, l_Page)
                  Click("about:Open_ImageFileFromPath" & l_File)
-                 Assert.Equal(IO.Path.GetFileName(l_File), IO.Path.GetFileName(WaitForActiveImage(Function(i) True).InEditFilePath))
+                 Click("about:Open_ImageFileFromPath" & l_File)
+                 Assert.Equal(l_File, WaitForActiveImage(Function(i) True).InEditFilePath)
+                 Assert.Equal(1, PPPSettings.RecentFilesClc.Cast(Of String).Count(Function(f) f.EndsWith(IO.Path.GetFileName(l_File))))
                  Dim l_Tip As Long = Val(GetSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", "0"))
                  Click("about:NextTip")
                  Assert.Equal(l_Tip + 1, CLng(Val(GetSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", "0"))))
@@ -113,6 +117,55 @@ Public Class WebTests
                  Assert.Equal(320, WaitForActiveImage(Function(i) i.ActiveFrameWidthPx = 320).ActiveFrameWidthPx)
                  CloseAllImages()
                  l_Home.Dispose()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StockSearchTellsNoMatchFromNoServer()
+        OnUI(Sub()
+                 Server()
+                 Dim l_Stock As New FrmDownloadPXBimage
+                 l_Stock.Show()
+                 l_Stock.TxtSearch.Text = "zebra"
+                 Assert.Contains(Answering(DialogResult.OK, Sub() l_Stock.BtnSearch.PerformClick()), Function(t) t.Contains("No images were found for ""zebra""."))
+                 l_Stock.Dispose()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoToTheForcedUpdateEndsTheProgramCleanly()
+        OnUI(Sub()
+                 Server().ServerVars("PPP3_FreewareMinVer") = "99"
+                 Try
+                     ' A new start: No (Cancel under Mono) to the update question ends the program.
+                     Assert.Contains(Answering(DialogResult.Cancel, Sub()
+                                                                        InitProgram()
+                                                                        PPPMainEditorFrm.Show()
+                                                                    End Sub), Function(t) t.Contains("no longer supported"))
+                     Assert.True(PPPMainEditorFrm.IsDisposed)
+                 Finally
+                     l_Server.ServerVars("PPP3_FreewareMinVer") = "0"
+                     GetPPP3_ServerVars()
+                 End Try
+             End Sub)
+        Assert.True(WaitForProgramEnd())
+    End Sub
+
+    <Fact>
+    Public Sub NewFromTheFirstTemplateCategoryOpensTheShippedTemplate()
+        OnUI(Sub()
+                 Server() : Dim l_Main As FrmMain = MainForm()
+                 ' The category File > New lists first; its menu item calls this with the category.
+                 Dim l_Category As String = PPPWebTypesMisc.GetPPPWebTypeSubCategories(PPPWebTypesMisc.PPPWebType.PPWTT_Podklady, ProductRootURL.LinkURL)(0).FieldValue
+                 Dim l_Template As String = IO.Directory.GetFiles((PosIpCtl_2010.MdlMain.AppDataRoot & "\Templates\" & l_Category).Replace("\", "/"))(0)
+                 ' The template is picked by its name in the category's folder, where the dialog opens.
+                 FileTests.Driving(Sub() l_Main.CreateNewTemplateBasedImageFile(l_Category), "=" & IO.Path.GetFileName(l_Template))
+                 Dim l_Imager As CtlPPPImager = WaitForActiveImage(Function(i) i.InEditFilePath = "")
+                 Using l_File As New Bitmap(l_Template), l_Flat As Bitmap = l_Imager.GetEntireImageFlatView
+                     Assert.Equal(l_File.Size, l_Flat.Size)
+                     Assert.Equal(l_File.GetPixel(l_File.Width \ 4, l_File.Height \ 4).ToArgb, l_Flat.GetPixel(l_File.Width \ 4, l_File.Height \ 4).ToArgb)
+                 End Using
+                 CloseAllImages()
              End Sub)
     End Sub
 
