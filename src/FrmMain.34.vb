@@ -98,6 +98,22 @@ Partial Public Class FrmMain
         End With
         l_FrmImage.MdiParent = Me
         l_FrmImage.Show()
+        ' The stored tool settings reach the new image as they reach every open one.
+        Properties_StandardSelection = ToolPropetries_StandardSelection
+        Properties_CustomAreaSelection = ToolPropetries_CustomAreaSelection
+        Propetries_BrushAreaSelection = ToolPropetries_BrushAreaSelection
+        Properties_MagicWand = ToolPropetries_MagicWandSelection
+        Properties_SuperWand = ToolPropetries_SuperWandSelection
+        Properties_FloodFill = ToolPropetries_FloodFill
+        Properties_MagicFill = ToolPropetries_MagicFill
+        Properties_Sampler = ToolPropetries_Sampler
+        Properties_Brush = ToolPropetries_Brush
+        Properties_Earser = ToolPropetries_Eraser
+        Properties_MagicEarser = ToolPropetries_MagicEraser
+        Properties_DrawLinesCuvesMode = SwitchProperties_DrawLinesCuvesMode
+        Properties_DrawShapesCuvesMode = SwitchProperties_DrawShapesMode
+        Properties_ShowBrushEraserShade = SwitchProperties_ShowBrushEraserShade
+        Properties_DragOnNoneEmptyControlMode = SwitchProperties_DragOnNoneEmptyControlMode
         If AppInterfaceType <> AppInterfacesType.MDIForms Then TimerSelectLastAddedImageTab.Enabled = True
     End Sub
 

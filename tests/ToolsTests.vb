@@ -249,4 +249,28 @@ Public Class ToolsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub NewImageGetsTheStoredWandTolerance()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 ' Grey, a 10-wide band 20 levels lighter, then white: the stored tolerance 10 (25 levels) takes the band too.
+                 Dim l_Path As String = MakeImageFile(Color.White, ".png", 120, 90)
+                 Using l_Bmp As New Bitmap(120, 90)
+                     Using g As Graphics = Graphics.FromImage(l_Bmp)
+                         g.Clear(Color.White)
+                         g.FillRectangle(New SolidBrush(Color.FromArgb(120, 120, 120)), 0, 0, 70, 90)
+                         g.FillRectangle(New SolidBrush(Color.FromArgb(100, 100, 100)), 0, 0, 60, 90)
+                     End Using
+                     l_Bmp.Save(l_Path)
+                 End Using
+                 Dim l_Img As CtlPPPImager = OpenImage(l_Path)
+                 l_Img.SetCustomZoom(100, -1, -1)
+                 l_Main.TSBtnSmartSelections_MagicWand.PerformClick()
+                 Drag(l_Img, New Point(5, 5))
+                 l_Main.MenuCropSelection.PerformClick()
+                 Assert.Equal(70, l_Img.ActiveFrameWidthPx)
+             End Sub)
+    End Sub
+
 End Class
