@@ -117,12 +117,14 @@ Partial Public Class FrmMain
 
 
     ''' <summary>
-    ''' The super wand keeps its own tolerance, separate from CtlMagicWandTolerance, and it is not
-    ''' switched by CurrentMainWorkingTool.
+    ''' The super wand and the magic fill share this tolerance, separate from CtlMagicWandTolerance,
+    ''' and it is not switched by CurrentMainWorkingTool.
     ''' </summary>
     Private Sub CtlSuperWandTolerance_PopupNewValueSelected(l_NewValue As System.Single) Handles CtlSuperWandTolerance.PopupNewValueSelected
         ToolPropetries_SuperWandSelection.WandTolerance = CInt(l_NewValue)
         Properties_SuperWand = ToolPropetries_SuperWandSelection
+        ToolPropetries_MagicFill.WandTolerance = CInt(l_NewValue)
+        Properties_MagicFill = ToolPropetries_MagicFill
     End Sub
 
     Private Sub TSBtnSuperWandSelectOnlyContour_ToggleStateChanged(sender As System.Object, e As System.EventArgs) Handles TSBtnSuperWandSelectOnlyContour.ToggleStateChanged

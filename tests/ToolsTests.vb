@@ -273,4 +273,20 @@ Public Class ToolsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub MagicFillTakesTheSuperWandTolerance()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main, Color.FromArgb(100, 100, 100))
+                 l_Main.TSBtnPaintBrushesGeo.PerformClick()
+                 Drag(l_Img, New Point(60, 0), New Point(60, 89))
+                 l_Main.TSBtnMagicFill.PerformClick()
+                 GetType(FrmMain).GetMethod("CtlSuperWandTolerance_PopupNewValueSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {10.0F})
+                 l_Main.CtlStyleForePicker.ActiveStyle.PosStyleType_m_SolidColor = Color.Lime
+                 Drag(l_Img, New Point(5, 5))
+                 Assert.Equal(Color.Lime.ToArgb(), Pixel(l_Img, 100, 45).ToArgb())
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 60, 45).ToArgb())
+             End Sub)
+    End Sub
+
 End Class
