@@ -289,4 +289,21 @@ Public Class ToolsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub RecoveryBrushPaintsTheTypedSize()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnErasersGeo.PerformClick()
+                 Drag(l_Img, New Point(0, 45), New Point(119, 45))
+                 l_Main.TSBtnRecoveryBrush.PerformClick()
+                 l_Main.TSBtnPaintBrushWi.Text = "20"
+                 l_Main.TSBtnPaintBrushHe.Text = "20"
+                 GetType(FrmMain).GetMethod("TSBtnPaintBrushWiHe_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {l_Main.TSBtnPaintBrushWi, EventArgs.Empty})
+                 Drag(l_Img, New Point(0, 45), New Point(119, 45))
+                 ' Within the erased band (rows 20-70) the recovered stroke is 20 rows high.
+                 Assert.Equal(20, Enumerable.Range(25, 40).Count(Function(y) Pixel(l_Img, 60, y).A > 127))
+             End Sub)
+    End Sub
+
 End Class

@@ -65,7 +65,7 @@ Partial Public Class CtlPPPImager
             Case EditingToolType.TextTool : Return ToolFamily.Text
             Case EditingToolType.ShapedText : Return ToolFamily.ShapedText
             Case EditingToolType.CropRotate, EditingToolType.CropLeveler : Return ToolFamily.Crop
-            Case EditingToolType.PaintBrush, EditingToolType.Painting_Brush_Advanced, EditingToolType.Painting_Brush_Eyes, EditingToolType.PatternBrush,
+            Case EditingToolType.PaintBrush, EditingToolType.PatternBrush,
                  EditingToolType.ParticleBrush1, EditingToolType.ParticleBrush2, EditingToolType.ParticleBrush3, EditingToolType.InpaintingBrush : Return ToolFamily.Paint
             Case EditingToolType.EditingToolErasers : Return ToolFamily.Eraser
             Case EditingToolType.EditingToolCloneBrush, EditingToolType.PaintSponge : Return ToolFamily.Clone

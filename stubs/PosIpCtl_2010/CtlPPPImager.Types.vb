@@ -137,11 +137,7 @@ Partial Public Class CtlPPPImager
         PaintBrush = 25
         PaintBrushTool = PaintBrush
         EditingToolPaintBrushes = PaintBrush
-        Painting_Brush = PaintBrush
         ToolBrushSimulationPaintBrush = PaintBrush
-
-        Painting_Brush_Advanced = 26
-        Painting_Brush_Eyes = 27
 
         EditingToolErasers = 28
         PaintEraser = EditingToolErasers
@@ -159,16 +155,19 @@ Partial Public Class CtlPPPImager
         EditingToolSpecialBrushes = 30
         RecoveryBrush = EditingToolSpecialBrushes
         Recovery_HistoryBrush = EditingToolSpecialBrushes
+        Painting_Brush = EditingToolSpecialBrushes
         ToolRecoveryBrush = EditingToolSpecialBrushes
 
         EditingToolMagicRecoveryBrush = 31
         MagicRecoveryBrush = EditingToolMagicRecoveryBrush
         Recovery_MagicBrush = EditingToolMagicRecoveryBrush
+        Painting_Brush_Advanced = EditingToolMagicRecoveryBrush
         ToolRecoveryMagicBrush = EditingToolMagicRecoveryBrush
 
         EditingToolFacialRecoveryBrush = 32
         FacialRecoveryBrush = EditingToolFacialRecoveryBrush
         FacialRecovery_Blemish = EditingToolFacialRecoveryBrush
+        Painting_Brush_Eyes = EditingToolFacialRecoveryBrush
         ToolRecoveryFacialBrush = EditingToolFacialRecoveryBrush
 
         EditingToolRetouchBrushes = 33
