@@ -433,7 +433,8 @@ Dont_Copy_Default_Dock_Layout:
         ' The timer is used as a one-shot delay, so it stops itself before doing any work.
         Timer_ActiveWindowChanged.Enabled = False
 
-        Dim l_FrmImage As FrmImage = GetActiveImageForm()
+        ' The image of the document shown last, also when a tool window has taken the focus since.
+        Dim l_FrmImage As FrmImage = TryCast(Application.OpenForms(Split(PrevTabbedDoc_RadDock_dwName, "~!~")(0)), FrmImage)
         If l_FrmImage Is Nothing = False Then
             SetControlsEnableMode(True)
 

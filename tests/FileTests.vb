@@ -203,4 +203,40 @@ Public Class FileTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AfterAFocusMoveOrATabClosedTheShownImageIsActiveAndAChangedOnePrompts()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Dim l_A As CtlPPPImager = OpenImage(MakeImageFile(Color.Red))
+                 l_Main.MenuFlipH_AllLayers.PerformClick()
+                 Dim l_PathB As String = MakeImageFile(Color.Blue)
+                 Dim l_B As CtlPPPImager = OpenImage(l_PathB)
+                 l_Main.MenuFlipH_AllLayers.PerformClick()
+                 Dim l_Dock As Telerik.WinControls.UI.Docking.RadDock = CType(l_Main.Controls("RadDock1"), Telerik.WinControls.UI.Docking.RadDock)
+                 Dim l_TabOf As Func(Of CtlPPPImager, Telerik.WinControls.UI.Docking.DockWindow) = Function(i) l_Dock.DockWindows.First(Function(w) w.Contains(i))
+                 ' Tab A is clicked and the layers panel takes the focus at once.
+                 l_Dock.ActiveWindow = l_TabOf(l_A)
+                 l_Main.CtlLayersManage1.Focus()
+                 Pump(300)
+                 Assert.Same(l_A, l_Main.ActiveCtlPPPImage)
+                 Dim l_Close As Reflection.MethodInfo = GetType(Telerik.WinControls.UI.Docking.RadDock).GetMethod("CloseWindow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                 Answering(DialogResult.No, Sub() l_Close.Invoke(l_Dock, {l_TabOf(l_A)}))
+                 Pump(300)
+                 Assert.Same(l_B, l_Main.ActiveCtlPPPImage)
+                 l_Main.MenuFlipH_AllLayers.PerformClick()
+                 Assert.Equal(l_B.HistoryStepsNames.Length, AllControls(l_Main.CtlHistoryManage1).OfType(Of ListBox).First.Items.Count)
+                 ' The home page is shown and closed: B, then the only tab, is closed last.
+                 l_Main.MenuHome.PerformClick()
+                 Pump(300)
+                 l_Close.Invoke(l_Dock, {l_Dock.DockWindows.First(Function(w) w.Name.StartsWith("FrmHomeScreen"))})
+                 Pump(300)
+                 Dim l_Texts As List(Of String) = Answering(DialogResult.No, Sub() l_Close.Invoke(l_Dock, {l_TabOf(l_B)}))
+                 Assert.Contains(l_Texts, Function(t) t.Contains(IO.Path.GetFileName(l_PathB) & " has been modified"))
+                 Pump(300)
+                 Assert.Null(l_Main.ActiveCtlPPPImage)
+                 l_Main.MenuHome.PerformClick()
+             End Sub)
+    End Sub
+
 End Class

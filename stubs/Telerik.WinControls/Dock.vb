@@ -292,13 +292,12 @@ Namespace Telerik.WinControls.UI.Docking
         Public Sub RemoveWindow(ByVal pWindow As DockWindow)
             If Not m_Windows.Contains(pWindow) Then Exit Sub
             m_Windows.Remove(pWindow)
+            ' The hosted form closes before its tab is taken out, which would show it once more.
+            Dim l_Form As Form = If(TypeOf pWindow Is DocumentWindow, CType(pWindow, DocumentWindow).HostedForm, Nothing)
+            If l_Form IsNot Nothing AndAlso Not l_Form.IsDisposed Then l_Form.Close()
             Detach(pWindow)
             pWindow.Owner = Nothing
-            If TypeOf pWindow Is DocumentWindow Then
-                Dim l_Form As Form = CType(pWindow, DocumentWindow).HostedForm
-                If l_Form IsNot Nothing AndAlso Not l_Form.IsDisposed Then l_Form.Close()
-                pWindow.Dispose()
-            End If
+            If TypeOf pWindow Is DocumentWindow Then pWindow.Dispose()
             Relayout()
             If m_Active Is pWindow Then
                 m_Active = Nothing
@@ -408,6 +407,8 @@ Namespace Telerik.WinControls.UI.Docking
         ''' <summary>Takes a window out of its tab strip and closes its floating window, if any.</summary>
         Private Sub Detach(ByVal pWindow As DockWindow)
             Dim l_Float As FloatingWindow = TryCast(pWindow.FindForm(), FloatingWindow)
+            ' Mono shows no document in place of the selected one taken out: the next one is selected first.
+            If m_DocTabs.SelectedTab Is pWindow AndAlso m_DocTabs.TabCount > 1 Then m_DocTabs.SelectedIndex = If(m_DocTabs.SelectedIndex < m_DocTabs.TabCount - 1, m_DocTabs.SelectedIndex + 1, m_DocTabs.SelectedIndex - 1)
             If pWindow.DockTabStrip IsNot Nothing Then pWindow.DockTabStrip.TabPages.Remove(pWindow)
             If l_Float IsNot Nothing Then l_Float.Close()
             If m_AutoHidePopup.Controls.Count > 0 Then HideAutoHidePopup()
