@@ -151,7 +151,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Public Sub SaveImage()
         If ActiveCtlPPPImage Is Nothing Then Exit Sub
-        If ActiveCtlPPPImage.InEditFilePath = "" Then
+        If Not FileIO.FileSystem.FileExists(ActiveCtlPPPImage.InEditFilePath) Then
             SaveImageAs()
         ElseIf ActiveCtlPPPImage.SaveImageFile() = False Then
             MsgBox("Unable to save " & ActiveCtlPPPImage.InEditFilePath)

@@ -52,6 +52,12 @@ Public Class FileTests
         End Using
     End Function
 
+    ''' <summary>Closes the document window as its tab's Close command does, answering No; returns the dialogs' texts.</summary>
+    Private Function CloseTab(ByVal l_Window As Telerik.WinControls.UI.Docking.DockWindow) As List(Of String)
+        Dim l_Close As Reflection.MethodInfo = GetType(Telerik.WinControls.UI.Docking.RadDock).GetMethod("CloseWindow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return Answering(DialogResult.No, Sub() l_Close.Invoke(MainForm.Controls("RadDock1"), {l_Window}))
+    End Function
+
     <Fact>
     Public Sub DroppedFilesOpenAsDocumentsAndRecentFilesAndAMissingOneIsReported()
         OnUI(Sub()
@@ -220,8 +226,7 @@ Public Class FileTests
                  l_Main.CtlLayersManage1.Focus()
                  Pump(300)
                  Assert.Same(l_A, l_Main.ActiveCtlPPPImage)
-                 Dim l_Close As Reflection.MethodInfo = GetType(Telerik.WinControls.UI.Docking.RadDock).GetMethod("CloseWindow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                 Answering(DialogResult.No, Sub() l_Close.Invoke(l_Dock, {l_TabOf(l_A)}))
+                 CloseTab(l_TabOf(l_A))
                  Pump(300)
                  Assert.Same(l_B, l_Main.ActiveCtlPPPImage)
                  l_Main.MenuFlipH_AllLayers.PerformClick()
@@ -229,13 +234,26 @@ Public Class FileTests
                  ' The home page is shown and closed: B, then the only tab, is closed last.
                  l_Main.MenuHome.PerformClick()
                  Pump(300)
-                 l_Close.Invoke(l_Dock, {l_Dock.DockWindows.First(Function(w) w.Name.StartsWith("FrmHomeScreen"))})
+                 CloseTab(l_Dock.DockWindows.First(Function(w) w.Name.StartsWith("FrmHomeScreen")))
                  Pump(300)
-                 Dim l_Texts As List(Of String) = Answering(DialogResult.No, Sub() l_Close.Invoke(l_Dock, {l_TabOf(l_B)}))
-                 Assert.Contains(l_Texts, Function(t) t.Contains(IO.Path.GetFileName(l_PathB) & " has been modified"))
+                 Assert.Contains(CloseTab(l_TabOf(l_B)), Function(t) t.Contains(IO.Path.GetFileName(l_PathB) & " has been modified"))
                  Pump(300)
                  Assert.Null(l_Main.ActiveCtlPPPImage)
                  l_Main.MenuHome.PerformClick()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AChangedUntitledImageIsNamedInItsTabAndItsPrompt()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Answering(DialogResult.OK, Sub() l_Main.MenuNewBlankImage.PerformClick())
+                 Dim l_Img As CtlPPPImager = WaitForActiveImage(Function(i) True)
+                 l_Main.MenuFlipH_AllLayers.PerformClick()
+                 Dim l_Tab As Telerik.WinControls.UI.Docking.DockWindow = CType(l_Main.Controls("RadDock1"), Telerik.WinControls.UI.Docking.RadDock).DockWindows.First(Function(w) w.Contains(l_Img))
+                 Assert.Equal("Untitled", l_Tab.Text)
+                 Assert.Contains(CloseTab(l_Tab), Function(t) t.Contains(": Untitled has been modified"))
              End Sub)
     End Sub
 

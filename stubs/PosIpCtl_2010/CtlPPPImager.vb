@@ -120,12 +120,12 @@ Partial Public Class CtlPPPImager
         Using g As Graphics = Graphics.FromImage(l_Bmp)
             g.Clear(l_BackColor)
         End Using
-        SetDocument(l_Bmp, l_NewDpi, "")
+        SetDocument(l_Bmp, l_NewDpi, "Untitled")
     End Sub
 
     ''' <summary>Starts a new document holding a copy of the bitmap as its only layer.</summary>
     Public Sub NewImageFromBitmap(ByVal l_Source As Bitmap, ByVal l_NewDpi As Single)
-        SetDocument(To32(l_Source), l_NewDpi, "")
+        SetDocument(To32(l_Source), l_NewDpi, "Untitled")
     End Sub
 
     ''' <summary>Loads an image file as a new document. Raises LoadFileStarted, Progress and LoadFileFinished.</summary>
