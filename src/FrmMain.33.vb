@@ -49,6 +49,9 @@ Partial Public Class FrmMain
         InitMenuItems()
         InitToolbarsItems()
         InitRadDock()
+        ' The title and the status bar start as they are with no image open.
+        ActiveCtlPPPImage_Disposed(Nothing, Nothing)
+        SetToolHelpText()
 
         ' The dock takes the MDI child over as the document "FrmHomeScreen~!~DockContainer".
         Dim l_FrmHomeScreen As New FrmHomeScreen

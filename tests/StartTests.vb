@@ -50,6 +50,9 @@ Public Class StartTests
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()
                  Assert.Equal(New Size(900, 640), l_Main.Size)
+                 ' The start shows the brand as the title and the tool hint in the status bar.
+                 Assert.Equal(AppBrandName, l_Main.Text)
+                 Assert.Equal("For help please press F1", l_Main.RadLabelElement1.Text)
              End Sub)
     End Sub
 
