@@ -52,6 +52,12 @@ Public Class FileTests
         End Using
     End Function
 
+    ''' <summary>Closes the document window as its tab's Close command does, answering No; returns the dialogs' texts.</summary>
+    Private Function CloseTab(ByVal l_Window As Telerik.WinControls.UI.Docking.DockWindow) As List(Of String)
+        Dim l_Close As Reflection.MethodInfo = GetType(Telerik.WinControls.UI.Docking.RadDock).GetMethod("CloseWindow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return Answering(DialogResult.No, Sub() l_Close.Invoke(MainForm.Controls("RadDock1"), {l_Window}))
+    End Function
+
     <Fact>
     Public Sub DroppedFilesOpenAsDocumentsAndRecentFilesAndAMissingOneIsReported()
         OnUI(Sub()
@@ -239,6 +245,54 @@ Public Class FileTests
                  Assert.Contains(Driving(Sub() l_Main.OpenImageFromFile(l_Path, False), "=wrong"), Function(t) t.Contains("Unable to open"))
                  Driving(Sub() l_Main.OpenImageFromFile(l_Path, False), "=secret")
                  Assert.Equal(Color.Teal.ToArgb, PixelOf(WaitForActiveImage(Function(i) i.InEditFilePath = l_Path)).ToArgb)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AfterAFocusMoveOrATabClosedTheShownImageIsActiveAndAChangedOnePrompts()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Dim l_A As CtlPPPImager = OpenImage(MakeImageFile(Color.Red))
+                 l_Main.MenuFlipH_AllLayers.PerformClick()
+                 Dim l_PathB As String = MakeImageFile(Color.Blue)
+                 Dim l_B As CtlPPPImager = OpenImage(l_PathB)
+                 l_Main.MenuFlipH_AllLayers.PerformClick()
+                 Dim l_Dock As Telerik.WinControls.UI.Docking.RadDock = CType(l_Main.Controls("RadDock1"), Telerik.WinControls.UI.Docking.RadDock)
+                 Dim l_TabOf As Func(Of CtlPPPImager, Telerik.WinControls.UI.Docking.DockWindow) = Function(i) l_Dock.DockWindows.First(Function(w) w.Contains(i))
+                 ' Tab A is clicked and the layers panel takes the focus at once.
+                 l_Dock.ActiveWindow = l_TabOf(l_A)
+                 l_Main.CtlLayersManage1.Focus()
+                 Pump(300)
+                 Assert.Same(l_A, l_Main.ActiveCtlPPPImage)
+                 CloseTab(l_TabOf(l_A))
+                 Pump(300)
+                 Assert.Same(l_B, l_Main.ActiveCtlPPPImage)
+                 l_Main.MenuFlipH_AllLayers.PerformClick()
+                 Assert.Equal(l_B.HistoryStepsNames.Length, AllControls(l_Main.CtlHistoryManage1).OfType(Of ListBox).First.Items.Count)
+                 ' The home page is shown and closed: B, then the only tab, is closed last.
+                 l_Main.MenuHome.PerformClick()
+                 Pump(300)
+                 CloseTab(l_Dock.DockWindows.First(Function(w) w.Name.StartsWith("FrmHomeScreen")))
+                 Pump(300)
+                 Assert.Contains(CloseTab(l_TabOf(l_B)), Function(t) t.Contains(IO.Path.GetFileName(l_PathB) & " has been modified"))
+                 Pump(300)
+                 Assert.Null(l_Main.ActiveCtlPPPImage)
+                 l_Main.MenuHome.PerformClick()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AChangedUntitledImageIsNamedInItsTabAndItsPrompt()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Answering(DialogResult.OK, Sub() l_Main.MenuNewBlankImage.PerformClick())
+                 Dim l_Img As CtlPPPImager = WaitForActiveImage(Function(i) True)
+                 l_Main.MenuFlipH_AllLayers.PerformClick()
+                 Dim l_Tab As Telerik.WinControls.UI.Docking.DockWindow = CType(l_Main.Controls("RadDock1"), Telerik.WinControls.UI.Docking.RadDock).DockWindows.First(Function(w) w.Contains(l_Img))
+                 Assert.Equal("Untitled", l_Tab.Text)
+                 Assert.Contains(CloseTab(l_Tab), Function(t) t.Contains(": Untitled has been modified"))
              End Sub)
     End Sub
 

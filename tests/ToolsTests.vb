@@ -341,4 +341,61 @@ Public Class ToolsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub NewImageGetsTheStoredWandTolerance()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 ' Grey, a 10-wide band 20 levels lighter, then white: the stored tolerance 10 (25 levels) takes the band too.
+                 Dim l_Path As String = MakeImageFile(Color.White, ".png", 120, 90)
+                 Using l_Bmp As New Bitmap(120, 90)
+                     Using g As Graphics = Graphics.FromImage(l_Bmp)
+                         g.Clear(Color.White)
+                         g.FillRectangle(New SolidBrush(Color.FromArgb(120, 120, 120)), 0, 0, 70, 90)
+                         g.FillRectangle(New SolidBrush(Color.FromArgb(100, 100, 100)), 0, 0, 60, 90)
+                     End Using
+                     l_Bmp.Save(l_Path)
+                 End Using
+                 Dim l_Img As CtlPPPImager = OpenImage(l_Path)
+                 l_Img.SetCustomZoom(100, -1, -1)
+                 l_Main.TSBtnSmartSelections_MagicWand.PerformClick()
+                 Drag(l_Img, New Point(5, 5))
+                 l_Main.MenuCropSelection.PerformClick()
+                 Assert.Equal(70, l_Img.ActiveFrameWidthPx)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MagicFillTakesTheSuperWandTolerance()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main, Color.FromArgb(100, 100, 100))
+                 l_Main.TSBtnPaintBrushesGeo.PerformClick()
+                 Drag(l_Img, New Point(60, 0), New Point(60, 89))
+                 l_Main.TSBtnMagicFill.PerformClick()
+                 GetType(FrmMain).GetMethod("CtlSuperWandTolerance_PopupNewValueSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {10.0F})
+                 l_Main.CtlStyleForePicker.ActiveStyle.PosStyleType_m_SolidColor = Color.Lime
+                 Drag(l_Img, New Point(5, 5))
+                 Assert.Equal(Color.Lime.ToArgb(), Pixel(l_Img, 100, 45).ToArgb())
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 60, 45).ToArgb())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RecoveryBrushPaintsTheTypedSize()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnErasersGeo.PerformClick()
+                 Drag(l_Img, New Point(0, 45), New Point(119, 45))
+                 l_Main.TSBtnRecoveryBrush.PerformClick()
+                 l_Main.TSBtnPaintBrushWi.Text = "20"
+                 l_Main.TSBtnPaintBrushHe.Text = "20"
+                 GetType(FrmMain).GetMethod("TSBtnPaintBrushWiHe_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {l_Main.TSBtnPaintBrushWi, EventArgs.Empty})
+                 Drag(l_Img, New Point(0, 45), New Point(119, 45))
+                 ' Within the erased band (rows 20-70) the recovered stroke is 20 rows high.
+                 Assert.Equal(20, Enumerable.Range(25, 40).Count(Function(y) Pixel(l_Img, 60, y).A > 127))
+             End Sub)
+    End Sub
+
 End Class
