@@ -8,18 +8,22 @@ export MONO_IOMAP=all
 rm -f "$out/results.xml"
 # The tests run the program in a home of their own, so its settings and AppData start fresh and
 # the user's stay untouched.
-test_home=$(mktemp -d)
 # Mono's WinForms can hang in its finalizers once the runner is done, so the run is ended when the
-# results are written (or after 40 minutes).
-HOME="$test_home" setsid xvfb-run -a -s "-screen 0 1600x1000x24" mono "$out/xunit.console.exe" "$out/PhotoPosPro3.Tests.dll" -noshadow -parallel none -noappdomain -xml "$out/results.xml" > "$out/console.txt" 2>&1 &
-pid=$!
-for _ in $(seq 1 2400); do
-  if [ -s "$out/results.xml" ] || ! kill -0 "$pid" 2>/dev/null; then break; fi
-  sleep 1
+# results are written (or after 40 minutes). Xvfb now and then is not there yet for the program:
+# the run is started once more then.
+for attempt in 1 2; do
+  test_home=$(mktemp -d)
+  HOME="$test_home" setsid xvfb-run -a -s "-screen 0 1600x1000x24" mono "$out/xunit.console.exe" "$out/PhotoPosPro3.Tests.dll" -noshadow -parallel none -noappdomain -xml "$out/results.xml" > "$out/console.txt" 2>&1 &
+  pid=$!
+  for _ in $(seq 1 2400); do
+    if [ -s "$out/results.xml" ] || ! kill -0 "$pid" 2>/dev/null; then break; fi
+    sleep 1
+  done
+  sleep 3
+  kill -- -"$pid" 2>/dev/null || true
+  rm -rf "$test_home"
+  grep -q "Could not open display" "$out/console.txt" || break
 done
-sleep 3
-kill -- -"$pid" 2>/dev/null || true
-rm -rf "$test_home"
 grep -v '^\s*at \|^$' "$out/console.txt" || true
 python3 - "$out/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET

@@ -65,8 +65,8 @@ DoPromptUseKey:
                         ' The new path is in the same folder with a "resized_" prefix, so the
                         ' original file keeps its content. Colons and both slash characters are
                         ' removed from the timestamp because they cannot appear in a file name. An
-                        ' image with no file keeps none, so its save goes on to Save As.
-                        If ActiveCtlPPPImage.InEditFilePath <> "" Then ActiveCtlPPPImage.PPPImgActiveFilePath = FileIO.FileSystem.GetParentPath(ActiveCtlPPPImage.InEditFilePath) + "\resized_" + Replace(Replace(Replace(Now.ToString, ":", ""), "/", ""), Chr(92), "") + "_" + FileIO.FileSystem.GetName(ActiveCtlPPPImage.InEditFilePath)
+                        ' image with no file keeps its name, so its save goes on to Save As.
+                        If FileIO.FileSystem.FileExists(ActiveCtlPPPImage.InEditFilePath) Then ActiveCtlPPPImage.PPPImgActiveFilePath = FileIO.FileSystem.GetParentPath(ActiveCtlPPPImage.InEditFilePath) + "\resized_" + Replace(Replace(Replace(Now.ToString, ":", ""), "/", ""), Chr(92), "") + "_" + FileIO.FileSystem.GetName(ActiveCtlPPPImage.InEditFilePath)
                         ActiveCtlPPPImage.AutoFit(False)
                         FreewareFileSizeLimitExceed = False
                     Else

@@ -53,8 +53,11 @@ Public Class CanvasToolsTests
                  Dim l_Main As FrmMain = Nothing
                  Dim l_Img As CtlPPPImager = Start(l_Main)
                  l_Main.TSBtnManualSelections_Standard.PerformClick()
-                 GetType(FrmMain).GetMethod("CtlSelectionPathFeather_PopupNewValueSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {10.0F})
+                 Dim l_Feather As Reflection.MethodInfo = GetType(FrmMain).GetMethod("CtlSelectionPathFeather_PopupNewValueSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                 l_Feather.Invoke(l_Main, {10.0F})
                  Drag(l_Img, New Point(30, 20), New Point(90, 70))
+                 ' The feather is stored for every selection tool and new image: the next tests start without it.
+                 l_Feather.Invoke(l_Main, {0.0F})
                  l_Main.MenuSelectionsClearSelectedAreaFillForeStyle.PerformClick()
                  Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 60, 45).ToArgb())
                  Assert.InRange(CInt(Pixel(l_Img, 30, 45).B), 1, 254)

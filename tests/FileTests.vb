@@ -203,7 +203,7 @@ Public Class FileTests
                  OpenImage(MakeImageFile(Color.Gray, ".png", Freeware_MaxSaveWiHe * 2, 40))
                  ' Split to RGB opens the channels as untitled images.
                  l_Main.MenuSplittoRGB.PerformClick()
-                 Assert.NotNull(WaitForActiveImage(Function(i) i.InEditFilePath = ""))
+                 Assert.NotNull(WaitForActiveImage(Function(i) i.InEditFilePath = "Untitled"))
                  ' Save As opens in the folder last saved to: one of the test's own (Mono's dialog loses the
                  ' typed name while it lists a folder as large as the temp folder).
                  Dim l_Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "ppptest_" & Guid.NewGuid.ToString("N"))).FullName

@@ -160,7 +160,7 @@ Public Class WebTests
                  Dim l_Template As String = IO.Directory.GetFiles((PosIpCtl_2010.MdlMain.AppDataRoot & "\Templates\" & l_Category).Replace("\", "/"))(0)
                  ' The template is picked by its name in the category's folder, where the dialog opens.
                  FileTests.Driving(Sub() l_Main.CreateNewTemplateBasedImageFile(l_Category), "=" & IO.Path.GetFileName(l_Template))
-                 Dim l_Imager As CtlPPPImager = WaitForActiveImage(Function(i) i.InEditFilePath = "")
+                 Dim l_Imager As CtlPPPImager = WaitForActiveImage(Function(i) i.InEditFilePath = "Untitled")
                  Using l_File As New Bitmap(l_Template), l_Flat As Bitmap = l_Imager.GetEntireImageFlatView
                      Assert.Equal(l_File.Size, l_Flat.Size)
                      Assert.Equal(l_File.GetPixel(l_File.Width \ 4, l_File.Height \ 4).ToArgb, l_Flat.GetPixel(l_File.Width \ 4, l_File.Height \ 4).ToArgb)
