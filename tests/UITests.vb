@@ -82,4 +82,53 @@ Public Class UITests
                  l_Main.MenuFile.HideDropDown()
              End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ASliderWithoutItsButtonOpensFromItsValueAndTheValueReachesTheTool()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 l_Main.TSBtnSmartSelections_MagicWand.PerformClick()
+                 Dim l_Field As Func(Of String, Object) = Function(n) GetType(CtlPosPopupCombSlider).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Main.CtlMagicWandTolerance)
+                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(AllControls(l_Main.CtlMagicWandTolerance).OfType(Of TextBox).First, {EventArgs.Empty})
+                 Dim l_Popup As CtlPosPopup = CType(l_Field("l_Popup"), CtlPosPopup)
+                 Assert.True(l_Popup.Visible)
+                 ' The slider lies inside the popup, where it can be seen and dragged.
+                 Assert.True(l_Popup.ClientRectangle.Contains(CType(l_Popup.Items(0), ToolStripControlHost).Control.Bounds))
+                 Dim l_Slide As Action(Of Integer) = Sub(v)
+                                                         Dim l_Bar As TrackBar = AllControls(CType(l_Popup.Items(0), ToolStripControlHost).Control).OfType(Of TrackBar).First
+                                                         l_Bar.Value = v
+                                                         GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Bar, {EventArgs.Empty})
+                                                         Pump(700)
+                                                     End Sub
+                 Dim l_Old As Integer = CInt(l_Main.CtlMagicWandTolerance.Value)
+                 l_Slide(30)
+                 Assert.Equal(30, CInt(l_Main.ActiveCtlPPPImage.Tool_MagicWandSelection_Propetries.WandTolerance))
+                 l_Slide(l_Old)
+                 l_Popup.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheTabMenuOpensOnTheTabsAndNotInsideTheImage()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 Dim l_Dock As Docking.RadDock = CType(l_Main.Controls("RadDock1"), Docking.RadDock)
+                 Dim l_Field As Func(Of String, Object) = Function(n) GetType(Docking.RadDock).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Dock)
+                 Dim l_Menu As ContextMenuStrip = CType(l_Field("m_Menu"), ContextMenuStrip)
+                 Dim l_Tabs As TabControl = CType(l_Field("m_DocTabs"), TabControl)
+                 ' A right click: the window under the pointer gets WM_CONTEXTMENU, which goes up to the tabs' menu.
+                 Dim l_RightClick As Func(Of Control, Point, Boolean) = Function(c, p)
+                                                                            Cursor.Position = c.PointToScreen(p)
+                                                                            Dim l_Msg As Message = Message.Create(c.Handle, &H7B, c.Handle, New IntPtr(Cursor.Position.Y << 16 Or Cursor.Position.X))
+                                                                            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {l_Msg})
+                                                                            Dim l_Shown As Boolean = l_Menu.Visible
+                                                                            l_Menu.Close()
+                                                                            Return l_Shown
+                                                                        End Function
+                 Dim l_Img As CtlPPPImager = l_Main.ActiveCtlPPPImage
+                 Assert.False(l_RightClick(l_Img, New Point(l_Img.Width \ 2, l_Img.Height \ 2)))
+                 Dim l_Tab As Rectangle = l_Tabs.GetTabRect(l_Tabs.SelectedIndex)
+                 Assert.True(l_RightClick(l_Tabs, New Point(l_Tab.X + l_Tab.Width \ 2, l_Tab.Y + l_Tab.Height \ 2)))
+             End Sub)
+    End Sub
 End Class

@@ -522,7 +522,9 @@ Namespace Telerik.WinControls.UI.Docking
             m_Menu.Items.Clear()
             Dim l_Strip As DockTabStrip = TryCast(m_Menu.SourceControl, DockTabStrip)
             Dim l_Window As DockWindow = If(l_Strip Is Nothing, Nothing, TryCast(l_Strip.SelectedTab, DockWindow))
-            If l_Window Is Nothing Then
+            ' The menu is the tabs' own: a right click inside a page (an image, a panel) is the page's.
+            Dim l_Pt As Point = If(l_Strip Is Nothing, Point.Empty, l_Strip.PointToClient(Cursor.Position))
+            If l_Window Is Nothing OrElse Not Enumerable.Range(0, l_Strip.TabCount).Any(Function(i) l_Strip.GetTabRect(i).Contains(l_Pt)) Then
                 e.Cancel = True
                 Exit Sub
             End If

@@ -115,6 +115,8 @@ Public Class CtlLayersManage
                 SldOpacity.Value = Math.Max(0, Math.Min(255, l_Layers(l_Imager.ActiveLayerIndex).Opacity))
             End If
         End If
+        ' Mono draws an item added with its check before the check is set: the list is drawn again.
+        LstLayers.Invalidate()
         l_Filling = False
     End Sub
 
