@@ -95,6 +95,8 @@ Partial Public Class FrmMain
             .Switch_ShowGrid = SwitchProperties_ShowGrid
             .Switch_ShowRulers = SwitchProperties_ShowRulers
             .Switch_AxisLines = SwitchProperties_AxisLines
+            .Switch_DrawSelectedVObjSouroundRect = SwitchProperties_DrawObjectRectInterface
+            .Switch_DrawSelectedVGroupSouroundRect = SwitchProperties_DrawObjectRectInterface
             .ActiveEditingTool = l_CurrentMainWorkingTool
         End With
         l_FrmImage.MdiParent = Me
