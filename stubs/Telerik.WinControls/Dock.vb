@@ -189,6 +189,8 @@ Namespace Telerik.WinControls.UI.Docking
         Private m_ZoneHeights As New Dictionary(Of Integer, Integer)
         Private m_NextZone As Integer
         Private m_Active As DockWindow
+        ' While a tool window changes its state, the focus and tab moves that brings make no window active.
+        Private m_MovingToolWindow As Boolean
         Private m_NoWindow As New ToolWindow
         Private m_Service As New DragDropService
         Private m_MainDocumentContainerVisible As Boolean = True
@@ -240,7 +242,7 @@ Namespace Telerik.WinControls.UI.Docking
                 Return m_NoWindow
             End Get
             Set(ByVal value As DockWindow)
-                If value Is Nothing OrElse Not m_Windows.Contains(value) Then Exit Property
+                If value Is Nothing OrElse Not m_Windows.Contains(value) OrElse m_MovingToolWindow Then Exit Property
                 Dim l_Strip As DockTabStrip = value.DockTabStrip
                 If l_Strip IsNot Nothing AndAlso l_Strip.SelectedTab IsNot value Then l_Strip.SelectedTab = value
                 If TypeOf value.FindForm() Is FloatingWindow Then value.FindForm().Activate()
@@ -387,6 +389,7 @@ Namespace Telerik.WinControls.UI.Docking
             ElseIf pState = DockState.Docked Then
                 pState = DockState.TabbedDocument
             End If
+            m_MovingToolWindow = TypeOf pWindow Is ToolWindow
             Detach(pWindow)
             pWindow.State = pState
             If pState = DockState.TabbedDocument Then
@@ -401,6 +404,7 @@ Namespace Telerik.WinControls.UI.Docking
                 RaiseEvent FloatingWindowCreated(Me, New FloatingWindowEventArgs(l_Float))
             End If
             Relayout()
+            m_MovingToolWindow = False
             RaiseEvent DockStateChanged(Me, New DockWindowEventArgs(pWindow))
         End Sub
 
