@@ -296,4 +296,160 @@ Public Class FileTests
              End Sub)
     End Sub
 
+#Region "Menu file jobs (issue 15)"
+
+    ''' <summary>
+    ''' A new folder of the test's own, set as the folder the file dialogs of the FrmMain field
+    ''' (last open or save folder) start in: Mono's dialog loses a typed name while it lists a
+    ''' folder as large as the temp folder.
+    ''' </summary>
+    Private Shared Function DialogFolder(ByVal l_Main As FrmMain, ByVal l_Field As String) As String
+        Dim l_Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "ppptest_" & Guid.NewGuid.ToString("N"))).FullName
+        GetType(FrmMain).GetField(l_Field, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(l_Main, l_Folder)
+        Return l_Folder
+    End Function
+
+    <Fact>
+    Public Sub NewBlankImageTakesTheTypedSizeAndAMistakenOneTheFieldsLeast()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 Dim l_Typing As Func(Of String(), Action(Of Form)) = Function(v) Sub(f)
+                                                                                     Dim l_Fields As List(Of NumericUpDown) = AllControls(f).OfType(Of NumericUpDown).ToList
+                                                                                     For i As Integer = 0 To 2 : l_Fields(i).Text = v(i) : Next
+                                                                                 End Sub
+                 Answering(DialogResult.OK, Sub() l_Main.MenuNewBlankImage.PerformClick(), , l_Typing({"300", "200", "150"}))
+                 Dim l_Img As CtlPPPImager = WaitForActiveImage(Function(i) True)
+                 Assert.Equal(New Size(300, 200), New Size(l_Img.ActiveFrameWidthPx, l_Img.ActiveFrameHeightPx))
+                 Assert.Equal(150.0F, l_Img.DPI)
+                 Assert.Equal(Color.White.ToArgb, PixelOf(l_Img).ToArgb)
+                 Answering(DialogResult.OK, Sub() l_Main.TSMenuNewBlankImage.PerformClick(), , l_Typing({"0", "abc", "96"}))
+                 l_Img = WaitForActiveImage(Function(i) i.ActiveFrameWidthPx <> 300)
+                 Assert.Equal(New Size(1, 600), New Size(l_Img.ActiveFrameWidthPx, l_Img.ActiveFrameHeightPx))
+                 CloseAllImages()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenDialogOpensTheChosenFileAndKeepsItsFolder()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Path As String = IO.Path.Combine(DialogFolder(l_Main, "LastOpenImageDialogPath"), "purple.png")
+                 IO.File.Move(MakeImageFile(Color.Purple), l_Path)
+                 Driving(Sub() l_Main.MenuOpenFile.PerformClick(), "=" & l_Path)
+                 Assert.Equal(Color.Purple.ToArgb, PixelOf(WaitForActiveImage(Function(i) i.InEditFilePath = l_Path)).ToArgb)
+                 Assert.Equal(IO.Path.GetDirectoryName(l_Path), GetSetting(GlblSavePropertiesKey1, "CtlCustFileDlg", "LastPath", ""))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenFromURLDownloadsTheImageAndListsTheAddress()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_URL As String = WebTests.Server().RootURL & "/PhotoPosPro_FreePhotoEditor_v3/cgi-bin/PXBStock/Images/red-apple-fruit.png"
+                 Answering(DialogResult.OK, Sub() l_Main.MenuOpenFromURL.PerformClick(), l_URL)
+                 Dim l_Img As CtlPPPImager = WaitForActiveImage(Function(i) i.ActiveFrameWidthPx = 320)
+                 Assert.Equal(240, l_Img.ActiveFrameHeightPx)
+                 Assert.Equal(Color.Red.ToArgb, ToolsTests.Pixel(l_Img, 0, 0).ToArgb)
+                 Assert.Equal(l_URL, PPPSettings.RecentFilesClc(PPPSettings.RecentFilesClc.Count))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheChangedImageToItsFile()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Path As String = MakeImageFile(Color.Red)
+                 Dim l_Img As CtlPPPImager = OpenImage(l_Path)
+                 l_Main.MenuNegative.PerformClick()
+                 l_Main.MenuSave.PerformClick()
+                 Assert.False(l_Img.ImageChangedSinceLastSave)
+                 Using l_Saved As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(l_Path)))
+                     Assert.Equal(Color.Cyan.ToArgb, l_Saved.GetPixel(20, 15).ToArgb)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveForWebWritesAJpegCopyAndTellsItsSize()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Path As String = MakeImageFile(Color.Blue)
+                 Dim l_Img As CtlPPPImager = OpenImage(l_Path)
+                 Dim l_Target As String = IO.Path.Combine(DialogFolder(l_Main, "LastSaveImageDialogPath"), "web.jpg")
+                 Dim l_Texts As List(Of String) = Driving(Sub() l_Main.MenuSaveAsForWeb.PerformClick(), "=90", "=" & l_Target)
+                 Assert.Contains(l_Texts, Function(t) t.EndsWith("Saved web.jpg: " & Math.Ceiling(FileLen(l_Target) / 1024) & " KB"))
+                 Using l_Saved As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(l_Target)))
+                     Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, l_Saved.RawFormat.Guid)
+                     Assert.True(l_Saved.GetPixel(20, 15).B > 230 And l_Saved.GetPixel(20, 15).R < 25)
+                 End Using
+                 Assert.Equal(l_Path, l_Img.InEditFilePath)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BatchConvertsTheChosenFilesIntoTheBatchFolder()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Folder As String = DialogFolder(l_Main, "LastOpenImageDialogPath")
+                 Dim l_File As String = IO.Path.Combine(l_Folder, "one.png")
+                 IO.File.Move(MakeImageFile(Color.Green), l_File)
+                 ' No script (Cancel in its dialog): the files are only converted.
+                 Dim l_Texts As List(Of String) = Driving(Sub() l_Main.MenuBatch.PerformClick(), "=" & l_File, "Cancel", "=bmp")
+                 Assert.Contains(l_Texts, Function(t) t.EndsWith("1 of 1 files saved into " & l_Folder & "\Batch"))
+                 Using l_Saved As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(IO.Path.Combine(l_Folder, "Batch", "one.bmp"))))
+                     Assert.Equal(Imaging.ImageFormat.Bmp.Guid, l_Saved.RawFormat.Guid)
+                     Assert.Equal(Color.Green.ToArgb, l_Saved.GetPixel(20, 15).ToArgb)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScanFromTheSelectedSourceOpensThePageAtTheTypedResolution()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Driving(Sub() l_Main.MenuSelectTwainSource.PerformClick(), "Select")
+                 Assert.Equal("Test Page Scanner", GetSetting(AppGlobalRegEntryKey, "FrmMain", "TwainSource", ""))
+                 Assert.Contains(Driving(Sub() l_Main.MenuScan.PerformClick(), "=20"), Function(t) t.StartsWith("Scan - Test Page Scanner"))
+                 Dim l_Img As CtlPPPImager = WaitForActiveImage(Function(i) i.DPI = 20)
+                 Assert.Equal(New Size(170, 220), New Size(l_Img.ActiveFrameWidthPx, l_Img.ActiveFrameHeightPx))
+             End Sub)
+    End Sub
+
+    ''' <summary>This machine has no printer: each print ends at the printing message after its dialogs.</summary>
+    <Fact>
+    Public Sub PrintPageSetupAndPosterShowThePrintDialogThenPrint()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 OpenImage(MakeImageFile(Color.Red))
+                 Dim l_Printed As String() = {"Print: ", "PhotoPosPro3: Unable to print: No printers are installed."}
+                 Assert.Equal(l_Printed, Driving(Sub() l_Main.MenuPrint.PerformClick(), "OK"))
+                 Assert.Equal(l_Printed, Driving(Sub() l_Main.MenuPrintPageSetup.PerformClick(), "OK"))
+                 Assert.Equal({"Print Poster: "}.Concat(l_Printed), Driving(Sub() l_Main.MenuPrintPoster.PerformClick(), "=2", "OK"))
+                 Assert.Equal({"Print Poster: "}, Driving(Sub() l_Main.MenuPrintPoster.PerformClick(), "=0"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DragFileModeAddsTheDroppedFileAsALayerOrOpensItAsANewImage()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 Dim l_Mode As CtlPPPImager.DragIntoNoneEmptyControlMode = l_Main.Properties_DragOnNoneEmptyControlMode
+                 Dim l_Img As CtlPPPImager = OpenImage(MakeImageFile(Color.Red))
+                 Dim l_Blue As String = MakeImageFile(Color.Blue)
+                 Dim l_Drop As Action = Sub() GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Img, {New DragEventArgs(New DataObject(DataFormats.FileDrop, {l_Blue}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+                 l_Main.RadMenuViewDragFileModeAddIntoCurrentImage.PerformClick()
+                 l_Drop()
+                 Assert.Equal(2, l_Img.Layers.Count)
+                 Assert.Equal(Color.Blue.ToArgb, PixelOf(l_Img).ToArgb)
+                 l_Main.RadMenuDragFileModeCreateAsNewImage.PerformClick()
+                 l_Drop()
+                 Assert.NotNull(WaitForActiveImage(Function(i) i.InEditFilePath = l_Blue))
+                 Assert.Equal(2, l_Img.Layers.Count)
+                 l_Main.Properties_DragOnNoneEmptyControlMode = l_Mode
+             End Sub)
+    End Sub
+
+#End Region
+
 End Class

@@ -11,7 +11,7 @@ Public Class WebTests
     ''' The stand-in server on a free loopback port, the program's setting pointed at it and the
     ''' program's links rebuilt from it (InitURLs, as at start).
     ''' </summary>
-    Private Shared Function Server() As ClsPPPWebServer
+    Friend Shared Function Server() As ClsPPPWebServer
         If l_Server Is Nothing Then
             Dim l_Port As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
             l_Port.Start()
