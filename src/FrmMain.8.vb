@@ -387,6 +387,8 @@ Partial Public Class FrmMain
                                     Exit For
                                 Else
                                     SaveImage()
+                                    ' A save that did not happen (its Save As cancelled) stops the shutdown as Cancel does.
+                                    If mFrmImage.CtlPPPImager1.ImageChangedSinceLastSave Then Result = False : Exit For
                                 End If
                             Case MsgBoxResult.Cancel
                                 Result = False

@@ -450,6 +450,32 @@ Public Class FileTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ExitAsksToSaveTheChangedImagesCancelStaysAndYesSaves()
+        Dim l_Path As String = MakeImageFile(Color.Red)
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
+                 OpenImage(l_Path)
+                 l_Main.MenuNegative.PerformClick()
+                 Answering(DialogResult.OK, Sub() l_Main.MenuNewBlankImage.PerformClick())
+                 WaitForActiveImage(Function(i) i.InEditFilePath = "Untitled")
+                 l_Main.MenuNegative.PerformClick()
+                 Assert.Contains(Driving(Sub() l_Main.MenuEndProgram.PerformClick(), "Yes", "Cancel"), Function(t) t.Contains(IO.Path.GetFileName(l_Path) & " has been modified"))
+                 Assert.False(l_Main.IsDisposed)
+                 ' Yes saves the file; for the untitled image Yes leads to Save As, whose Cancel stays too.
+                 Assert.Contains(Driving(Sub() l_Main.MenuEndProgram.PerformClick(), "Yes", "Yes", "Yes", "Cancel"), Function(t) t.Contains("Untitled has been modified"))
+                 Assert.False(l_Main.IsDisposed)
+                 Using l_Saved As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(l_Path)))
+                     Assert.Equal(Color.Cyan.ToArgb, l_Saved.GetPixel(20, 15).ToArgb)
+                 End Using
+                 CloseAllImages()
+                 Answering(DialogResult.Yes, Sub() l_Main.MenuEndProgram.PerformClick())
+                 Assert.True(l_Main.IsDisposed)
+             End Sub)
+        Assert.True(WaitForProgramEnd())
+    End Sub
+
 #End Region
 
 End Class
