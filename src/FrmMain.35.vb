@@ -152,10 +152,20 @@ Partial Public Class FrmMain
         SaveBitmapIntoFolder(ActiveCtlPPPImage.GetEntireImageFlatView, PosIpCtl_2010.MdlMain.AppPaintBrushesPath, "Brush")
     End Sub
 
-    ''' <summary>The current brush's tip becomes a bitmap brush of the brushes folder (TSBtnLoadBrush reads it).</summary>
+    ''' <summary>
+    ''' The current brush's tip becomes a bitmap brush of the brushes folder (TSBtnLoadBrush reads
+    ''' it). A bitmap brush paints where its file is dark, so the tip's alpha is written as grey ink.
+    ''' </summary>
     Private Sub TSBtnSaveBrush_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSBtnSaveBrush.Click
         If ForeBrush Is Nothing OrElse ForeBrush.InnerBuffer Is Nothing Then Exit Sub
-        SaveBitmapIntoFolder(New Bitmap(ForeBrush.InnerBuffer), PosIpCtl_2010.MdlMain.AppPaintBrushesPath, "Brush")
+        Dim l_Tip As Bitmap = ForeBrush.InnerBuffer, l_Bmp As New Bitmap(l_Tip.Width, l_Tip.Height)
+        For l_Y As Integer = 0 To l_Tip.Height - 1
+            For l_X As Integer = 0 To l_Tip.Width - 1
+                Dim l_Ink As Integer = 255 - l_Tip.GetPixel(l_X, l_Y).A
+                l_Bmp.SetPixel(l_X, l_Y, Color.FromArgb(l_Ink, l_Ink, l_Ink))
+            Next
+        Next
+        SaveBitmapIntoFolder(l_Bmp, PosIpCtl_2010.MdlMain.AppPaintBrushesPath, "Brush")
     End Sub
 
     Private Sub TSBtnBrushDynamics_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSBtnBrushDynamics.Click

@@ -398,4 +398,29 @@ Public Class ToolsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SavedBrushLoadsBackWithItsTipAndDynamicsSwitch()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Start(l_Main)
+                 ' The air brush's tip is soft and round: clear in its corners.
+                 l_Main.TSBtnPaintAirBrush.PerformClick()
+                 Dim l_Name As String = "ppptest_" & Guid.NewGuid.ToString("N")
+                 Answering(DialogResult.OK, Sub() l_Main.TSBtnSaveBrush.PerformClick(), l_Name)
+                 Dim l_Path As String = (PosIpCtl_2010.MdlMain.AppPaintBrushesPath & "\" & l_Name & ".bmp").Replace("\", "/")
+                 FileTests.Driving(Sub() l_Main.TSBtnLoadBrush.PerformClick(), "=" & l_Path)
+                 IO.File.Delete(l_Path)
+                 Assert.Equal(l_Path, ForeBrushOf(l_Main).Tag2)
+                 ' The loaded tip, stretched to the 50 pixels of the brush, keeps the clear corners and the inked middle.
+                 Dim l_Tip As Bitmap = ForeBrushOf(l_Main).InnerBuffer
+                 Assert.Equal(0, CInt(l_Tip.GetPixel(2, 2).A))
+                 Assert.True(l_Tip.GetPixel(25, 25).A > 0)
+                 l_Main.TSBtnBrushDynamics.PerformClick()
+                 Assert.True(ForeBrushOf(l_Main).BrushDynamicProperties.DynamicsEnabled)
+                 Assert.Equal("Brush dynamics: on", l_Main.TSBtnBrushDynamics.ToolTipText)
+                 l_Main.TSBtnBrushDynamics.PerformClick()
+                 Assert.False(ForeBrushOf(l_Main).BrushDynamicProperties.DynamicsEnabled)
+             End Sub)
+    End Sub
+
 End Class

@@ -91,7 +91,7 @@ Public Class ClsPaintBrush
         If l_Style IsNot Nothing Then l_Style.CloneStyleTo(FillStyle)
         Dim l_Src As New Rectangle(0, 0, l_Bitmap.Width, l_Bitmap.Height)
         If l_SrcW > 0 AndAlso l_SrcH > 0 Then l_Src.Intersect(New Rectangle(l_SrcX, l_SrcY, l_SrcW, l_SrcH))
-        l_SourceBitmap = l_Bitmap.Clone(l_Src, PixelFormat.Format32bppArgb)
+        l_SourceBitmap = To32bppBitmap(l_Bitmap.Clone(l_Src, PixelFormat.Format32bppArgb))
         If l_AutoRender Then RenderObjectToInnerBuffers(VObj_RenderState.RenderState_RenderNormal, True, Nothing, False, False)
     End Sub
 
