@@ -423,4 +423,42 @@ Public Class ToolsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub StyleSwapPaintsWithTheFormerBackStyleAndBack()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 Dim l_OldBack As Color = l_Main.CtlStyleBackPicker.ActiveStyle.PosStyleType_m_SolidColor
+                 l_Main.CtlStyleBackPicker.ActiveStyle.PosStyleType_m_SolidColor = Color.Lime
+                 l_Main.TSBtnPaintBrushesGeo.PerformClick()
+                 l_Main.BtnStyleReplace.PerformClick()
+                 ' The left button paints with the fore style, the right one with the back style.
+                 Drag(l_Img, New Point(2, 60), New Point(118, 60))
+                 Drag(MouseButtons.Right, l_Img, New Point(2, 5), New Point(118, 5))
+                 Assert.Equal(Color.Lime.ToArgb(), Pixel(l_Img, 60, 60).ToArgb())
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 60, 5).ToArgb())
+                 l_Main.CtlStyleBackPicker.ActiveStyle.PosStyleType_m_SolidColor = l_OldBack
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ObjectsStripBlendModeAndOpacityReachTheSelectedShape()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnCommonShapes.PerformClick()
+                 Drag(l_Img, New Point(5, 5), New Point(60, 60))
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 30, 30).ToArgb())
+                 ' Darken keeps the darker of the blue shape and the red below in each channel: black.
+                 l_Main.CommandBarDropDownObjectsBlendMode.Text = "Darken"
+                 Assert.Equal(Color.Black.ToArgb(), Pixel(l_Img, 30, 30).ToArgb())
+                 l_Main.CommandBarDropDownObjectsBlendMode.Text = "Normal"
+                 ' The opacity slider moved to 50 (the value the control reports once it stays): the shape lies half over the red.
+                 GetType(CtlPosPopupCombSlider).GetMethod("SetValueByUser", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main.CtlPosPopupObjectOpacity, {50.0F})
+                 Pump(300)
+                 Assert.InRange(CInt(Pixel(l_Img, 30, 30).R), 120, 135)
+                 Assert.InRange(CInt(Pixel(l_Img, 30, 30).B), 120, 135)
+             End Sub)
+    End Sub
+
 End Class

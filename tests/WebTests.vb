@@ -257,4 +257,56 @@ Public Class WebTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TipOfTheDayShowsTheServersNextTipsAndKeepsThePlaceAndTheStartupChoice()
+        OnUI(Sub()
+                 Server() : Dim l_Main As FrmMain = MainForm()
+                 SaveSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", "6")
+                 l_Main.MenuTipOfTheDay.PerformClick()
+                 Dim l_Tip As FrmTipOfTheDay = Application.OpenForms.OfType(Of FrmTipOfTheDay).Last()
+                 ' Tip 7 of the server's five is its second; Next shows the third and keeps the place.
+                 Assert.StartsWith("Tip 2 of 5 Ctrl+V", l_Tip.TxtTip.Text)
+                 l_Tip.BtnNextTip.PerformClick()
+                 Assert.StartsWith("Tip 3 of 5 View > Units", l_Tip.TxtTip.Text)
+                 Assert.Equal("8", GetSetting(AppGlobalRegEntryKey, "Vars", "CurTipID", "0"))
+                 l_Tip.ChkShowOnStartup.Checked = False
+                 Assert.Equal("0", GetSetting(AppGlobalRegEntryKey, "FrmTipOfTheDay", "ShowOnStartup", "1"))
+                 l_Tip.ChkShowOnStartup.Checked = True
+                 l_Tip.BtnClose.PerformClick()
+                 Assert.True(l_Tip.IsDisposed)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FreewareMessagesAndBannersComeFromTheServerOnTheirTimers()
+        OnUI(Sub()
+                 Server().ServerVars("AdsTimeGap") = "45"
+                 GetPPP3_ServerVars()
+                 Dim l_Main As FrmMain = MainForm()
+                 OpenImage(MakeImageFile(Color.Red))
+                 Dim l_Image As FrmImage = l_Main.GetActiveImageForm()
+                 Dim l_Forms As New List(Of Form)(Application.OpenForms.Cast(Of Form))
+                 l_Main.MessageRotator.NextAdId = 1
+                 l_Main.TimerMessager.Interval = 10
+                 l_Main.TimerBaners1.Interval = 10
+                 Try
+                     Pump(1500)
+                     ' The second message shows in a window of its own; the next gap is the server's 45 minutes kept to 30.
+                     Dim l_Message As Form = Application.OpenForms.Cast(Of Form).Except(l_Forms).Single()
+                     Assert.Equal("New templates are waiting in File > New.", l_Message.Controls(0).Text)
+                     l_Message.Close()
+                     Assert.Equal(2, l_Main.MessageRotator.NextAdId)
+                     Assert.Equal(30 * 60000, l_Main.TimerMessager.Interval)
+                     ' The banner under the active image is the server's.
+                     Assert.True(l_Image.CtlTorbenixBanner1.Visible)
+                     Assert.Equal(New Size(468, 60), l_Image.CtlTorbenixBanner1.Image.Size)
+                 Finally
+                     l_Main.TimerBaners1.Interval = BannersTimeGap * 60000
+                     l_Server.ServerVars("AdsTimeGap") = "10"
+                     GetPPP3_ServerVars()
+                     CloseAllImages()
+                 End Try
+             End Sub)
+    End Sub
+
 End Class
