@@ -398,4 +398,67 @@ Public Class ToolsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SavedBrushLoadsBackWithItsTipAndDynamicsSwitch()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Start(l_Main)
+                 ' The air brush's tip is soft and round: clear in its corners.
+                 l_Main.TSBtnPaintAirBrush.PerformClick()
+                 Dim l_Name As String = "ppptest_" & Guid.NewGuid.ToString("N")
+                 Answering(DialogResult.OK, Sub() l_Main.TSBtnSaveBrush.PerformClick(), l_Name)
+                 Dim l_Path As String = (PosIpCtl_2010.MdlMain.AppPaintBrushesPath & "\" & l_Name & ".bmp").Replace("\", "/")
+                 FileTests.Driving(Sub() l_Main.TSBtnLoadBrush.PerformClick(), "=" & l_Path)
+                 IO.File.Delete(l_Path)
+                 Assert.Equal(l_Path, ForeBrushOf(l_Main).Tag2)
+                 ' The loaded tip, stretched to the 50 pixels of the brush, keeps the clear corners and the inked middle.
+                 Dim l_Tip As Bitmap = ForeBrushOf(l_Main).InnerBuffer
+                 Assert.Equal(0, CInt(l_Tip.GetPixel(2, 2).A))
+                 Assert.True(l_Tip.GetPixel(25, 25).A > 0)
+                 l_Main.TSBtnBrushDynamics.PerformClick()
+                 Assert.True(ForeBrushOf(l_Main).BrushDynamicProperties.DynamicsEnabled)
+                 Assert.Equal("Brush dynamics: on", l_Main.TSBtnBrushDynamics.ToolTipText)
+                 l_Main.TSBtnBrushDynamics.PerformClick()
+                 Assert.False(ForeBrushOf(l_Main).BrushDynamicProperties.DynamicsEnabled)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StyleSwapPaintsWithTheFormerBackStyleAndBack()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 Dim l_OldBack As Color = l_Main.CtlStyleBackPicker.ActiveStyle.PosStyleType_m_SolidColor
+                 l_Main.CtlStyleBackPicker.ActiveStyle.PosStyleType_m_SolidColor = Color.Lime
+                 l_Main.TSBtnPaintBrushesGeo.PerformClick()
+                 l_Main.BtnStyleReplace.PerformClick()
+                 ' The left button paints with the fore style, the right one with the back style.
+                 Drag(l_Img, New Point(2, 60), New Point(118, 60))
+                 Drag(MouseButtons.Right, l_Img, New Point(2, 5), New Point(118, 5))
+                 Assert.Equal(Color.Lime.ToArgb(), Pixel(l_Img, 60, 60).ToArgb())
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 60, 5).ToArgb())
+                 l_Main.CtlStyleBackPicker.ActiveStyle.PosStyleType_m_SolidColor = l_OldBack
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ObjectsStripBlendModeAndOpacityReachTheSelectedShape()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnCommonShapes.PerformClick()
+                 Drag(l_Img, New Point(5, 5), New Point(60, 60))
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 30, 30).ToArgb())
+                 ' Darken keeps the darker of the blue shape and the red below in each channel: black.
+                 l_Main.CommandBarDropDownObjectsBlendMode.Text = "Darken"
+                 Assert.Equal(Color.Black.ToArgb(), Pixel(l_Img, 30, 30).ToArgb())
+                 l_Main.CommandBarDropDownObjectsBlendMode.Text = "Normal"
+                 ' The opacity slider moved to 50 (the value the control reports once it stays): the shape lies half over the red.
+                 GetType(CtlPosPopupCombSlider).GetMethod("SetValueByUser", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main.CtlPosPopupObjectOpacity, {50.0F})
+                 Pump(300)
+                 Assert.InRange(CInt(Pixel(l_Img, 30, 30).R), 120, 135)
+                 Assert.InRange(CInt(Pixel(l_Img, 30, 30).B), 120, 135)
+             End Sub)
+    End Sub
+
 End Class
