@@ -13,7 +13,9 @@ rm -f "$out/results.xml"
 # the run is started once more then.
 for attempt in 1 2; do
   test_home=$(mktemp -d)
-  HOME="$test_home" setsid xvfb-run -a -s "-screen 0 1600x1000x24" mono "$out/xunit.console.exe" "$out/PhotoPosPro3.Tests.dll" -noshadow -parallel none -noappdomain -xml "$out/results.xml" > "$out/console.txt" 2>&1 &
+  # A temp folder of the run's own, so the program's file dialogs list only the tests' files.
+  mkdir "$test_home/tmp"
+  HOME="$test_home" TMPDIR="$test_home/tmp" setsid xvfb-run -a -s "-screen 0 1600x1000x24" mono "$out/xunit.console.exe" "$out/PhotoPosPro3.Tests.dll" -noshadow -parallel none -noappdomain -xml "$out/results.xml" > "$out/console.txt" 2>&1 &
   pid=$!
   for _ in $(seq 1 2400); do
     if [ -s "$out/results.xml" ] || ! kill -0 "$pid" 2>/dev/null; then break; fi

@@ -283,6 +283,7 @@ Public Class WebTests
                  Server().ServerVars("AdsTimeGap") = "45"
                  GetPPP3_ServerVars()
                  Dim l_Main As FrmMain = MainForm()
+                 CloseAllImages()
                  OpenImage(MakeImageFile(Color.Red))
                  Dim l_Image As FrmImage = l_Main.GetActiveImageForm()
                  Dim l_Forms As New List(Of Form)(Application.OpenForms.Cast(Of Form))
