@@ -262,6 +262,11 @@ Partial Public Class FrmMain
                     End If
 
                     SaveImage()
+                    ' A save that did not happen (its Save As cancelled) keeps the image as Cancel does.
+                    If ActiveCtlPPPImage.ImageChangedSinceLastSave Then
+                        If e IsNot Nothing Then e.Cancel = True
+                        Exit Function
+                    End If
                     AutoSaveFileOnShutDown = True
                     pRetFileSavePath = ActiveCtlPPPImage.InEditFilePath
 

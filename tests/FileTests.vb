@@ -53,9 +53,10 @@ Public Class FileTests
     End Function
 
     ''' <summary>Closes the document window as its tab's Close command does, answering No; returns the dialogs' texts.</summary>
-    Private Function CloseTab(ByVal l_Window As Telerik.WinControls.UI.Docking.DockWindow) As List(Of String)
-        Dim l_Close As Reflection.MethodInfo = GetType(Telerik.WinControls.UI.Docking.RadDock).GetMethod("CloseWindow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Return Answering(DialogResult.No, Sub() l_Close.Invoke(MainForm.Controls("RadDock1"), {l_Window}))
+    ''' <summary>Closes the tab as its Close command does, answering No to the save prompt or taking the steps given.</summary>
+    Private Function CloseTab(ByVal l_Window As Telerik.WinControls.UI.Docking.DockWindow, ByVal ParamArray l_Steps() As String) As List(Of String)
+        Dim l_Close As Action = Sub() GetType(Telerik.WinControls.UI.Docking.RadDock).GetMethod("CloseWindow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm.Controls("RadDock1"), {l_Window})
+        Return If(l_Steps.Length = 0, Answering(DialogResult.No, l_Close), Driving(l_Close, l_Steps))
     End Function
 
     <Fact>
@@ -292,6 +293,9 @@ Public Class FileTests
                  l_Main.MenuFlipH_AllLayers.PerformClick()
                  Dim l_Tab As Telerik.WinControls.UI.Docking.DockWindow = CType(l_Main.Controls("RadDock1"), Telerik.WinControls.UI.Docking.RadDock).DockWindows.First(Function(w) w.Contains(l_Img))
                  Assert.Equal("Untitled", l_Tab.Text)
+                 ' Yes, then Cancel in the Save As that follows, keeps the image and its tab.
+                 CloseTab(l_Tab, "Yes", "Cancel")
+                 Assert.False(l_Img.IsDisposed)
                  Assert.Contains(CloseTab(l_Tab), Function(t) t.Contains(": Untitled has been modified"))
              End Sub)
     End Sub

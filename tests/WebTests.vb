@@ -291,6 +291,9 @@ Public Class WebTests
                  l_Main.TimerMessager.Interval = 10
                  l_Main.TimerBaners1.Interval = 10
                  Try
+                     ' One banner round: each round starts loading the banner anew.
+                     Pump(100)
+                     l_Main.TimerBaners1.Interval = BannersTimeGap * 60000
                      Pump(1500)
                      ' The second message shows in a window of its own; the next gap is the server's 45 minutes kept to 30.
                      Dim l_Message As Form = Application.OpenForms.Cast(Of Form).Except(l_Forms).Single()
