@@ -205,11 +205,8 @@ Public Class FileTests
                  ' Split to RGB opens the channels as untitled images.
                  l_Main.MenuSplittoRGB.PerformClick()
                  Assert.NotNull(WaitForActiveImage(Function(i) i.InEditFilePath = "Untitled"))
-                 ' Save As opens in the folder last saved to: one of the test's own (Mono's dialog loses the
-                 ' typed name while it lists a folder as large as the temp folder).
-                 Dim l_Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "ppptest_" & Guid.NewGuid.ToString("N"))).FullName
-                 GetType(FrmMain).GetField("LastSaveImageDialogPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(l_Main, l_Folder)
-                 Dim l_Target As String = IO.Path.Combine(l_Folder, "resized.png")
+                 ' Save As opens in the folder last saved to: one of the test's own.
+                 Dim l_Target As String = IO.Path.Combine(DialogFolder(l_Main, "LastSaveImageDialogPath"), "resized.png")
                  Driving(Sub() l_Main.MenuSave.PerformClick(), "BtnResizeAndSave", "=" & l_Target)
                  Using l_Saved As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(l_Target)))
                      Assert.Equal(New Size(Freeware_MaxSaveWiHe, 20), l_Saved.Size)

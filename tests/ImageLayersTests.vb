@@ -118,7 +118,7 @@ Public Class ImageLayersTests
                  Dim l_Main As FrmMain = Nothing
                  Dim l_Img As CtlPPPImager = Start(l_Main)
                  ' The web tests' stand-in server (started once for the run).
-                 GetType(WebTests).GetMethod("Server", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
+                 WebTests.Server()
                  Answering(DialogResult.OK, Sub() l_Main.MenuCreateNewLayerFromImageStock.PerformClick(), Nothing,
                            Sub(f)
                                Dim l_Stock As FrmDownloadPXBimage = CType(f, FrmDownloadPXBimage)
