@@ -9,13 +9,14 @@ rm -f "$out/results.xml"
 # The tests run the program in a home of their own, so its settings and AppData start fresh and
 # the user's stay untouched.
 # Mono's WinForms can hang in its finalizers once the runner is done, so the run is ended when the
-# results are written (or after 40 minutes). Xvfb now and then is not there yet for the program:
-# the run is started once more then.
+# results are written (or after 40 minutes). Xvfb runs with -noreset: otherwise it resets when its
+# first client leaves, and the program, connecting then on a busy machine, finds no display. Should
+# Xvfb still not be there for the program, the run is started once more.
 for attempt in 1 2; do
   test_home=$(mktemp -d)
   # A temp folder of the run's own, so the program's file dialogs list only the tests' files.
   mkdir "$test_home/tmp"
-  HOME="$test_home" TMPDIR="$test_home/tmp" setsid xvfb-run -a -s "-screen 0 1600x1000x24" mono "$out/xunit.console.exe" "$out/PhotoPosPro3.Tests.dll" -noshadow -parallel none -noappdomain -xml "$out/results.xml" > "$out/console.txt" 2>&1 &
+  HOME="$test_home" TMPDIR="$test_home/tmp" setsid xvfb-run -a -s "-screen 0 1600x1000x24 -noreset" mono "$out/xunit.console.exe" "$out/PhotoPosPro3.Tests.dll" -noshadow -parallel none -noappdomain -xml "$out/results.xml" > "$out/console.txt" 2>&1 &
   pid=$!
   for _ in $(seq 1 2400); do
     if [ -s "$out/results.xml" ] || ! kill -0 "$pid" 2>/dev/null; then break; fi

@@ -51,7 +51,7 @@ Public Module TestProgram
 
     ''' <summary>Waits until the program has ended its message loop (Application.Exit).</summary>
     Public Function WaitForProgramEnd() As Boolean
-        Return l_RunEnded.WaitOne(10000)
+        Return l_RunEnded.WaitOne(30000)
     End Function
 
     ''' <summary>Lets the program handle its pending events and timers for a while.</summary>
@@ -62,6 +62,17 @@ Public Module TestProgram
             Thread.Sleep(5)
         Loop While Now < l_End
     End Sub
+
+    ''' <summary>Lets the program handle its events and timers until the condition holds (up to 30 s); returns whether it held.</summary>
+    Public Function PumpUntil(ByVal l_Condition As Func(Of Boolean), Optional ByVal l_Seconds As Integer = 30) As Boolean
+        Dim l_End As Date = Now.AddSeconds(l_Seconds)
+        Do
+            Application.DoEvents()
+            If l_Condition() Then Return True
+            Thread.Sleep(5)
+        Loop While Now < l_End
+        Return l_Condition()
+    End Function
 
     ''' <summary>The program's main window, started once as Sub Main starts it, and shown.</summary>
     Public Function MainForm() As FrmMain
@@ -100,15 +111,14 @@ Public Module TestProgram
         Return WaitForActiveImage(Function(i) i.InEditFilePath = l_Path)
     End Function
 
-    ''' <summary>Waits (up to 5 s) until the active imager meets the condition; returns it, or Nothing.</summary>
+    ''' <summary>Waits (up to 30 s) until the active imager meets the condition; returns it, or Nothing.</summary>
     Public Function WaitForActiveImage(ByVal l_Condition As Func(Of CtlPPPImager, Boolean)) As CtlPPPImager
-        Dim l_End As Date = Now.AddSeconds(5)
-        Do
-            Pump(50)
-            Dim l_Imager As CtlPPPImager = PPPMainEditorFrm.ActiveCtlPPPImage
-            If l_Imager IsNot Nothing AndAlso l_Condition(l_Imager) Then Return l_Imager
-        Loop While Now < l_End
-        Return Nothing
+        Dim l_Imager As CtlPPPImager = Nothing
+        PumpUntil(Function()
+                      l_Imager = PPPMainEditorFrm.ActiveCtlPPPImage
+                      Return l_Imager IsNot Nothing AndAlso l_Condition(l_Imager)
+                  End Function)
+        Return If(l_Imager IsNot Nothing AndAlso l_Condition(l_Imager), l_Imager, Nothing)
     End Function
 
     ''' <summary>

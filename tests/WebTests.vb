@@ -290,21 +290,23 @@ Public Class WebTests
                  l_Main.MessageRotator.NextAdId = 1
                  l_Main.TimerMessager.Interval = 10
                  l_Main.TimerBaners1.Interval = 10
+                 ' One banner round: its first tick puts the next one the program's gap away (a second load would cancel the first).
+                 Dim l_OneRound As EventHandler = Sub(s, e) l_Main.TimerBaners1.Interval = BannersTimeGap * 60000
+                 AddHandler l_Main.TimerBaners1.Tick, l_OneRound
                  Try
-                     ' One banner round: each round starts loading the banner anew.
-                     Pump(100)
-                     l_Main.TimerBaners1.Interval = BannersTimeGap * 60000
-                     Pump(1500)
                      ' The second message shows in a window of its own; the next gap is the server's 45 minutes kept to 30.
+                     Assert.True(PumpUntil(Function() Application.OpenForms.Cast(Of Form).Except(l_Forms).Any()))
                      Dim l_Message As Form = Application.OpenForms.Cast(Of Form).Except(l_Forms).Single()
                      Assert.Equal("New templates are waiting in File > New.", l_Message.Controls(0).Text)
                      l_Message.Close()
                      Assert.Equal(2, l_Main.MessageRotator.NextAdId)
                      Assert.Equal(30 * 60000, l_Main.TimerMessager.Interval)
                      ' The banner under the active image is the server's.
+                     Assert.True(PumpUntil(Function() l_Image.CtlTorbenixBanner1.Image IsNot Nothing AndAlso l_Image.CtlTorbenixBanner1.Image.Width = 468))
                      Assert.True(l_Image.CtlTorbenixBanner1.Visible)
                      Assert.Equal(New Size(468, 60), l_Image.CtlTorbenixBanner1.Image.Size)
                  Finally
+                     RemoveHandler l_Main.TimerBaners1.Tick, l_OneRound
                      l_Main.TimerBaners1.Interval = BannersTimeGap * 60000
                      l_Server.ServerVars("AdsTimeGap") = "10"
                      GetPPP3_ServerVars()
