@@ -96,7 +96,8 @@ Partial Public Class FrmMain
                         ' "FrmHomeScreen~!~DockContainer" gives "FrmHomeScreen".
                         Dim CurFrmHomeScreen As Form = Application.OpenForms(S(0))
 
-                        Me.ActivateMdiChild(CurFrmHomeScreen)
+                        ' A page the dock hosts in its tab is no MDI child (Mono refuses to activate it).
+                        If CurFrmHomeScreen IsNot Nothing AndAlso CurFrmHomeScreen.IsMdiChild Then Me.ActivateMdiChild(CurFrmHomeScreen)
                         SetFrmHomeScreenView()
                         If CurFrmHomeScreen IsNot Nothing Then
                             CType(CurFrmHomeScreen, FrmHomeScreen).AfterLoadViewSettings()

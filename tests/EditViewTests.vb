@@ -136,11 +136,10 @@ Public Class EditViewTests
                  Dim l_Main As FrmMain = MainForm()
                  ' The home page hides the panels; the image shown after it docks them again.
                  CloseAllImages()
-                 OpenImage(MakeImageFile(Color.Green))
-                 Pump(300)
                  Dim l_Dock As RadDock = CType(l_Main.Controls("RadDock1"), RadDock)
                  Dim l_History As DockWindow = l_Dock.DockWindows.First(Function(w) w.Name = "ToolHistory")
-                 Assert.Equal(DockState.Docked, l_History.DockState)
+                 OpenImage(MakeImageFile(Color.Green))
+                 Assert.True(PumpUntil(Function() l_History.DockState = DockState.Docked))
                  Dim l_Close As Reflection.MethodInfo = GetType(RadDock).GetMethod("CloseWindow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                  Dim l_Texts As List(Of String) = Answering(DialogResult.Yes, Sub() l_Close.Invoke(l_Dock, {l_History}))
                  Try
@@ -148,7 +147,6 @@ Public Class EditViewTests
                      Assert.Contains(l_History, l_Dock.DockWindows.Cast(Of DockWindow))
                      Assert.Equal(DockState.AutoHide, l_History.DockState)
                      OpenImage(MakeImageFile(Color.Red))
-                     Pump(300)
                      Assert.Equal(DockState.AutoHide, l_History.DockState)
                  Finally
                      l_History.DockState = DockState.Docked

@@ -188,6 +188,9 @@ Public Class EffectsTests
                  Dim l_Main As FrmMain = MainForm(), l_Img As CtlPPPImager = OpenPattern()
                  Dim l_Name As String = "ppptest_" & Guid.NewGuid.ToString("N") & ".txt"
                  IO.File.WriteAllText(PosIpCtl_2010.MdlMain.AppScriptsPath & "\" & l_Name, "Negative")
+                 ' The scripts panel's tab is chosen, so its list and buttons show.
+                 Dim l_Dock As Telerik.WinControls.UI.Docking.RadDock = CType(l_Main.Controls("RadDock1"), Telerik.WinControls.UI.Docking.RadDock)
+                 l_Dock.ActiveWindow = l_Dock.DockWindows.First(Function(w) w.Contains(l_Main.CtlPosActionsManager1))
                  Dim l_Panel As List(Of Control) = AllControls(l_Main.CtlPosActionsManager1)
                  l_Panel.OfType(Of Button).First(Function(b) b.Text = "Refresh").PerformClick()
                  l_Panel.OfType(Of ListBox).First().SelectedItem = l_Name

@@ -39,7 +39,8 @@ Public Class FileTests
         l_Timer.Start()
         Try
             l_Action()
-            Pump(300)
+            ' A dialog that opens after the action returns still takes its steps.
+            PumpUntil(Function() l_Queue.Count = 0, 5)
         Finally
             l_Timer.Dispose()
         End Try
@@ -261,20 +262,20 @@ Public Class FileTests
                  ' Tab A is clicked and the layers panel takes the focus at once.
                  l_Dock.ActiveWindow = l_TabOf(l_A)
                  l_Main.CtlLayersManage1.Focus()
-                 Pump(300)
+                 WaitForDocumentsShown()
                  Assert.Same(l_A, l_Main.ActiveCtlPPPImage)
                  CloseTab(l_TabOf(l_A))
-                 Pump(300)
+                 WaitForDocumentsShown()
                  Assert.Same(l_B, l_Main.ActiveCtlPPPImage)
                  l_Main.MenuFlipH_AllLayers.PerformClick()
                  Assert.Equal(l_B.HistoryStepsNames.Length, AllControls(l_Main.CtlHistoryManage1).OfType(Of ListBox).First.Items.Count)
                  ' The home page is shown and closed: B, then the only tab, is closed last.
                  l_Main.MenuHome.PerformClick()
-                 Pump(300)
+                 WaitForDocumentsShown()
                  CloseTab(l_Dock.DockWindows.First(Function(w) w.Name.StartsWith("FrmHomeScreen")))
-                 Pump(300)
+                 WaitForDocumentsShown()
                  Assert.Contains(CloseTab(l_TabOf(l_B)), Function(t) t.Contains(IO.Path.GetFileName(l_PathB) & " has been modified"))
-                 Pump(300)
+                 WaitForDocumentsShown()
                  Assert.Null(l_Main.ActiveCtlPPPImage)
                  l_Main.MenuHome.PerformClick()
              End Sub)

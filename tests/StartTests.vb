@@ -27,8 +27,9 @@ Public Class StartTests
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()
                  OpenImage(MakeImageFile(Color.Green))
-                 Pump(300)
-                 For Each l_Panel As Control In {l_Main.PanelStylesPickers, l_Main.CtlHistoryManage1, l_Main.CtlLayersManage1}
+                 Dim l_Panels() As Control = {l_Main.PanelStylesPickers, l_Main.CtlHistoryManage1, l_Main.CtlLayersManage1}
+                 PumpUntil(Function() l_Panels.All(Function(p) CType(p.Parent, DockWindow).DockState = DockState.Docked AndAlso p.Visible AndAlso p.Height >= 60))
+                 For Each l_Panel As Control In l_Panels
                      Assert.Equal(DockState.Docked, CType(l_Panel.Parent, DockWindow).DockState)
                      Assert.True(l_Panel.Visible AndAlso l_Panel.Height >= 60, l_Panel.Name & " " & l_Panel.Height)
                  Next
@@ -41,8 +42,8 @@ Public Class StartTests
         OnUI(Sub()
                  Dim l_Main As FrmMain = MainForm()
                  OpenImage(MakeImageFile(Color.Green))
-                 Pump(300)
                  Dim l_List As CheckedListBox = AllControls(l_Main.CtlLayersManage1).OfType(Of CheckedListBox).First()
+                 PumpUntil(Function() l_List.Items.Count > 0 AndAlso l_List.ClientSize.Width > TextRenderer.MeasureText(l_List.Items(0).ToString(), l_List.Font).Width + 20)
                  Dim l_Name As String = l_List.Items(0).ToString()
                  Assert.True(l_List.ClientSize.Width > TextRenderer.MeasureText(l_Name, l_List.Font).Width + 20, l_Name & " " & l_List.ClientSize.Width)
              End Sub)
@@ -54,7 +55,7 @@ Public Class StartTests
                  Dim l_Main As FrmMain = MainForm()
                  l_Main.WindowState = FormWindowState.Normal
                  l_Main.Bounds = New Rectangle(40, 50, 900, 640)
-                 Pump(200)
+                 PumpUntil(Function() l_Main.Size = New Size(900, 640))
                  Answering(DialogResult.Yes, Sub() l_Main.MenuEndProgram.PerformClick())
                  Assert.True(l_Main.IsDisposed)
              End Sub)
@@ -113,9 +114,8 @@ Public Class StartTests
                  CloseAllImages()
                  Dim l_Path As String = MakeImageFile(Color.Blue)
                  OpenImage(l_Path)
-                 Pump(300)
                  l_Main.TSBtnSwitchToNOVICEInterface.PerformClick()
-                 Pump(300)
+                 PumpUntil(Function() PPPNoviceEditorFrm IsNot Nothing AndAlso PPPNoviceEditorFrm.Visible AndAlso Not l_Main.Visible)
                  Dim l_Novice As FrmPPPStarterInterface = PPPNoviceEditorFrm
                  Assert.False(l_Main.Visible)
                  Assert.True(l_Novice.Visible)
@@ -129,7 +129,7 @@ Public Class StartTests
                  Dim l_Home As New FrmHomeScreen With {.MdiParent = l_Main}
                  l_Home.LoadHomeScreen(l_Main)
                  l_Home.Show()
-                 Pump(300)
+                 WaitForDocumentsShown()
                  CloseAllImages()
              End Sub)
     End Sub

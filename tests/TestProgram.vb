@@ -80,7 +80,8 @@ Public Module TestProgram
             Answering(DialogResult.Cancel, Sub()
                                                InitProgram()
                                                PPPMainEditorFrm.Show()
-                                               Pump(1500)
+                                               ' The start's timers: the command line's files and the tip of the day.
+                                               PumpUntil(Function() Not PPPMainEditorFrm.TimerCommandLine.Enabled AndAlso Not PPPMainEditorFrm.TimerTipOfTheDay.Enabled)
                                            End Sub)
         End If
         Return PPPMainEditorFrm
@@ -103,7 +104,7 @@ Public Module TestProgram
 
     ''' <summary>
     ''' Opens an image file through FrmMain.OpenImageFromFile and waits until its document is the
-    ''' active one; returns that document's imager.
+    ''' active one and shown; returns that document's imager.
     ''' </summary>
     Public Function OpenImage(ByVal l_Path As String) As CtlPPPImager
         Dim l_Main As FrmMain = MainForm()
@@ -111,12 +112,27 @@ Public Module TestProgram
         Return WaitForActiveImage(Function(i) i.InEditFilePath = l_Path)
     End Function
 
-    ''' <summary>Waits (up to 30 s) until the active imager meets the condition; returns it, or Nothing.</summary>
+    ''' <summary>
+    ''' Whether the documents are shown: the dock has taken every new window into a tab, and the
+    ''' one-shot timers that show a document (select its tab, take its image as the active one, set
+    ''' its view) have run.
+    ''' </summary>
+    Private Function DocumentsShown() As Boolean
+        Dim l_Main As FrmMain = PPPMainEditorFrm
+        Return Not (Application.OpenForms.Cast(Of Form).Any(Function(f) f.IsMdiChild) Or l_Main.TimerSelectLastAddedImageTab.Enabled Or l_Main.Timer_ActiveWindowChanged.Enabled Or l_Main.TimerSetFrmImageScreenView.Enabled)
+    End Function
+
+    ''' <summary>Waits (up to 30 s) until the documents are shown.</summary>
+    Public Sub WaitForDocumentsShown()
+        PumpUntil(AddressOf DocumentsShown)
+    End Sub
+
+    ''' <summary>Waits (up to 30 s) until the documents are shown and the active imager meets the condition; returns it, or Nothing.</summary>
     Public Function WaitForActiveImage(ByVal l_Condition As Func(Of CtlPPPImager, Boolean)) As CtlPPPImager
         Dim l_Imager As CtlPPPImager = Nothing
         PumpUntil(Function()
                       l_Imager = PPPMainEditorFrm.ActiveCtlPPPImage
-                      Return l_Imager IsNot Nothing AndAlso l_Condition(l_Imager)
+                      Return DocumentsShown() AndAlso l_Imager IsNot Nothing AndAlso l_Condition(l_Imager)
                   End Function)
         Return If(l_Imager IsNot Nothing AndAlso l_Condition(l_Imager), l_Imager, Nothing)
     End Function
@@ -131,7 +147,8 @@ Public Module TestProgram
         For Each l_Window As DockWindow In l_Dock.DockWindows.Cast(Of DockWindow).ToList
             If l_Window.Name.ToLower.Contains("frmimage") Then Answering(DialogResult.No, Sub() l_Close.Invoke(l_Dock, {l_Window}))
         Next
-        Pump(300)
+        PumpUntil(Function() Not Application.OpenForms.OfType(Of FrmImage).Any())
+        WaitForDocumentsShown()
     End Sub
 
     ''' <summary>

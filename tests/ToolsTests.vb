@@ -233,9 +233,10 @@ Public Class ToolsTests
                  IO.File.Copy(MakeImageFile(Color.Lime, ".png", 20, 20), PosIpCtl_2010.MdlMain.AppPatternPath & "\" & l_Name)
                  Browsing(Nothing, Sub() l_Main.TSBtnShapesBrowser.PerformClick())
                  Assert.Equal(1, l_Img.Layers.Count)
+                 ' The browser opens on the timer's next tick, after the click has returned.
                  Browsing(l_Name, Sub()
                                       l_Main.TSBtnStickers1.PerformClick()
-                                      Pump(1500)
+                                      PumpUntil(Function() l_Img.Layers.Count = 2)
                                   End Sub)
                  IO.File.Delete(PosIpCtl_2010.MdlMain.AppPatternPath & "\" & l_Name)
                  Assert.Equal(2, l_Img.Layers.Count)
@@ -455,7 +456,7 @@ Public Class ToolsTests
                  l_Main.CommandBarDropDownObjectsBlendMode.Text = "Normal"
                  ' The opacity slider moved to 50 (the value the control reports once it stays): the shape lies half over the red.
                  GetType(CtlPosPopupCombSlider).GetMethod("SetValueByUser", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main.CtlPosPopupObjectOpacity, {50.0F})
-                 Pump(300)
+                 PumpUntil(Function() Pixel(l_Img, 30, 30).B < 200)
                  Assert.InRange(CInt(Pixel(l_Img, 30, 30).R), 120, 135)
                  Assert.InRange(CInt(Pixel(l_Img, 30, 30).B), 120, 135)
              End Sub)

@@ -17,7 +17,6 @@ Public Class UITests
         Dim l_Main As FrmMain = MainForm()
         CloseAllImages()
         OpenImage(MakeImageFile(Color.Red))
-        Pump(300)
         Return l_Main
     End Function
 
@@ -41,14 +40,13 @@ Public Class UITests
                  l_Main.ClientSize = New Size(1264, l_Main.ClientSize.Height)
                  For Each l_Tool As ToolStripItem In {l_Main.TSBtnPaintBrushesGeo, l_Main.TSBtnCommonShapes}
                      l_Tool.PerformClick()
-                     Pump(200)
-                     Dim l_Bar As Rectangle = l_Main.RadCommandBarUp.RectangleToScreen(l_Main.RadCommandBarUp.ClientRectangle)
-                     For Each l_Strip As ToolStrip In {If(l_Tool Is l_Main.TSBtnCommonShapes, l_Main.CommandBarStripShapes, l_Main.CommandBarStripPaintBrush), l_Main.CommandBarStripObjects}
-                         For Each l_Item As ToolStripItem In l_Strip.Items.Cast(Of ToolStripItem).Where(Function(i) i.Available)
-                             Dim l_Rect As Rectangle = l_Strip.RectangleToScreen(l_Item.Bounds)
-                             Assert.True(l_Bar.Contains(l_Rect) AndAlso l_Strip.RectangleToScreen(l_Strip.ClientRectangle).Contains(l_Rect), l_Item.Name)
-                         Next
-                     Next
+                     Dim l_Strips() As ToolStrip = {If(l_Tool Is l_Main.TSBtnCommonShapes, l_Main.CommandBarStripShapes, l_Main.CommandBarStripPaintBrush), l_Main.CommandBarStripObjects}
+                     ' The names of the items not wholly on the bar and on their strip.
+                     Dim l_Outside As Func(Of String) = Function() String.Join(" ", From l_Strip In l_Strips From l_Item In l_Strip.Items.Cast(Of ToolStripItem)
+                                                                                    Where l_Item.Available AndAlso Not (l_Main.RadCommandBarUp.RectangleToScreen(l_Main.RadCommandBarUp.ClientRectangle).Contains(l_Strip.RectangleToScreen(l_Item.Bounds)) AndAlso l_Strip.ClientRectangle.Contains(l_Item.Bounds))
+                                                                                    Select l_Item.Name)
+                     PumpUntil(Function() l_Outside() = "")
+                     Assert.Equal("", l_Outside())
                  Next
              End Sub)
     End Sub
@@ -57,14 +55,14 @@ Public Class UITests
     Public Sub CollapsedHostedControlsAreHidden()
         OnUI(Sub()
                  Dim l_Main As FrmMain = Start()
-                 Dim l_Shown As Func(Of ToolStripItem, Control, Boolean) = Function(t, c)
-                                                                               t.PerformClick()
-                                                                               Pump(200)
-                                                                               Return c.Visible
-                                                                           End Function
-                 Assert.True(l_Shown(l_Main.TSBtnRefinersBrushe_RefineBrightness, l_Main.CtlRefinerParam1))
-                 Assert.False(l_Shown(l_Main.TSBtnPaintBrushesGeo, l_Main.CtlRefinerParam1))
-                 Assert.False(l_Shown(l_Main.TSBtnLines, l_Main.CommandBarDropDownCurveJoinMode.ComboBox))
+                 ' The tool is chosen, and the control shows (or is hidden) as expected.
+                 Dim l_Shows As Func(Of ToolStripItem, Control, Boolean, Boolean) = Function(t, c, v)
+                                                                                        t.PerformClick()
+                                                                                        Return PumpUntil(Function() c.Visible = v)
+                                                                                    End Function
+                 Assert.True(l_Shows(l_Main.TSBtnRefinersBrushe_RefineBrightness, l_Main.CtlRefinerParam1, True))
+                 Assert.True(l_Shows(l_Main.TSBtnPaintBrushesGeo, l_Main.CtlRefinerParam1, False))
+                 Assert.True(l_Shows(l_Main.TSBtnLines, l_Main.CommandBarDropDownCurveJoinMode.ComboBox, False))
              End Sub)
     End Sub
 
@@ -75,8 +73,7 @@ Public Class UITests
                  CloseAllImages()
                  Dim l_Key As Action(Of Keys) = Sub(k) GetType(RadForm).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {New Message, k})
                  Answering(DialogResult.OK, Sub() l_Key(Keys.Control Or Keys.N))
-                 Pump(300)
-                 Assert.Equal(1, Application.OpenForms.OfType(Of FrmImage).Count)
+                 Assert.True(PumpUntil(Function() Application.OpenForms.OfType(Of FrmImage).Count = 1))
                  l_Key(Keys.Control Or Keys.O)
                  Assert.True(l_Main.MenuOpen.DropDown.Visible)
                  l_Main.MenuFile.HideDropDown()
@@ -98,7 +95,7 @@ Public Class UITests
                                                          Dim l_Bar As TrackBar = AllControls(CType(l_Popup.Items(0), ToolStripControlHost).Control).OfType(Of TrackBar).First
                                                          l_Bar.Value = v
                                                          GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Bar, {EventArgs.Empty})
-                                                         Pump(700)
+                                                         PumpUntil(Function() CInt(l_Main.ActiveCtlPPPImage.Tool_MagicWandSelection_Propetries.WandTolerance) = v)
                                                      End Sub
                  Dim l_Old As Integer = CInt(l_Main.CtlMagicWandTolerance.Value)
                  l_Slide(30)
