@@ -117,6 +117,7 @@ Partial Public Class FrmMain
         Properties_DrawShapesCuvesMode = SwitchProperties_DrawShapesMode
         Properties_ShowBrushEraserShade = SwitchProperties_ShowBrushEraserShade
         Properties_DragOnNoneEmptyControlMode = SwitchProperties_DragOnNoneEmptyControlMode
+        Propetries_SelectionCommonTransformMode = ToolPropetries_SelectionCommonTransformMode
         If AppInterfaceType <> AppInterfacesType.MDIForms Then TimerSelectLastAddedImageTab.Enabled = True
     End Sub
 

@@ -144,4 +144,45 @@ Public Class CanvasToolsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub MoveWithContentReachesAnImageOpenedLater()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Start(l_Main)
+                 l_Main.RadMenuMoveSelectedWITHContent.PerformClick()
+                 Dim l_Img As CtlPPPImager = OpenImage(MakeImageFile(Color.Red, ".png", 120, 90))
+                 l_Img.SetCustomZoom(100, -1, -1)
+                 l_Main.TSBtnManualSelections_Standard.PerformClick()
+                 Drag(l_Img, New Point(10, 10), New Point(30, 30))
+                 l_Main.MenuSelectionsClearSelectedAreaFillForeStyle.PerformClick()
+                 Drag(l_Img, New Point(20, 20), New Point(50, 20))
+                 ' The stored mode reaches every new image: the next tests start without content.
+                 l_Main.RadMenuMoveSelectedWithoutContent.PerformClick()
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 45, 20).ToArgb())
+                 Assert.Equal(0, Pixel(l_Img, 15, 20).A)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SubtractAndAddDragsStartedInsideTheSelectionCutAndJoin()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnManualSelections_Standard.PerformClick()
+                 Drag(l_Img, New Point(10, 10), New Point(60, 60))
+                 Dim l_Steps As Integer = l_Img.HistoryStepsNames.Length
+                 l_Main.TsBtnPathSelectionModeSub.PerformClick()
+                 Drag(l_Img, New Point(20, 20), New Point(40, 40))
+                 l_Main.TsBtnPathSelectionModeAdd.PerformClick()
+                 Drag(l_Img, New Point(50, 50), New Point(80, 80))
+                 ' The mode is stored for every selection tool and new image: the next tests start without it.
+                 l_Main.TsBtnPathSelectionModeKeyboard.PerformClick()
+                 Assert.Equal(l_Steps + 2, l_Img.HistoryStepsNames.Length)
+                 l_Main.MenuSelectionsClearSelectedAreaFillForeStyle.PerformClick()
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 15, 15).ToArgb())
+                 Assert.Equal(Color.Red.ToArgb(), Pixel(l_Img, 30, 30).ToArgb())
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 75, 75).ToArgb())
+             End Sub)
+    End Sub
+
 End Class

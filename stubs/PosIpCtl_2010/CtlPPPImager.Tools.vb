@@ -313,7 +313,7 @@ Partial Public Class CtlPPPImager
         Dim l_Rect As Rectangle = l_DragRect
         Dim l_Moved As Boolean = l_Rect.Width > 1 OrElse l_Rect.Height > 1
         Dim l_InSelection As Boolean = l_SelMask IsNot Nothing AndAlso New Rectangle(0, 0, l_W, l_H).Contains(l_DragStart) AndAlso l_SelMask(l_DragStart.Y * l_W + l_DragStart.X) >= 128
-        If l_Moved AndAlso l_InSelection AndAlso ModifierKeys = Keys.None AndAlso (l_Family = ToolFamily.SelectArea OrElse l_Family = ToolFamily.SelectPath) Then MoveSelection(l_Pt.X - l_DragStart.X, l_Pt.Y - l_DragStart.Y) : Return
+        If l_Moved AndAlso l_InSelection AndAlso ModifierKeys = Keys.None AndAlso (l_Family = ToolFamily.SelectArea OrElse l_Family = ToolFamily.SelectPath) AndAlso If(l_Family = ToolFamily.SelectArea, Tool_StandardSelection_Propetries.SelectionMode, Tool_CustomAreaSelection_Propetries.SelectionMode) = SelectAreaMode.ByKeyBoard Then MoveSelection(l_Pt.X - l_DragStart.X, l_Pt.Y - l_DragStart.Y) : Return
         Select Case l_Family
             Case ToolFamily.Move
                 If l_Moved Then MoveActiveLayer(l_Pt.X - l_DragStart.X, l_Pt.Y - l_DragStart.Y)
