@@ -147,6 +147,7 @@ Public Module MdlMain
     Public Sub Main()
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
+        AddHandler Application.ThreadException, AddressOf ShowThreadException
         InitProgram()
 
         ' "Novice" or "Pro", written by the interface chooser; the main editor when nothing is saved.
@@ -155,6 +156,14 @@ Public Module MdlMain
         Else
             Application.Run(New ClsPPPApplicationContext(PPPMainEditorFrm))
         End If
+    End Sub
+
+    ''' <summary>
+    ''' An error that a click or another event of the program lets escape (a web address that cannot
+    ''' be opened...): its message is shown and the program goes on, as .NET's default dialog lets it.
+    ''' </summary>
+    Public Sub ShowThreadException(ByVal sender As System.Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
+        MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
     End Sub
 
     ''' <summary>

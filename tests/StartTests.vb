@@ -134,4 +134,33 @@ Public Class StartTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AClickWhoseHandlerThrowsShowsTheMessageAndTheMainWindowGoesOn()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = MainForm(), l_Message As String = "", l_Texts As New List(Of String)
+                 ' For this click the handler Main sets stands alone, in place of the tests' recorder of UI errors.
+                 Dim l_Handlers As Reflection.FieldInfo = GetType(Application).GetField("ThreadException", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+                 Dim l_Recorder As Object = l_Handlers.GetValue(Nothing), l_Link As String = ProductUsersGuideURL.LinkURL
+                 l_Handlers.SetValue(Nothing, Nothing)
+                 AddHandler Application.ThreadException, AddressOf ShowThreadException
+                 ' A link with no address throws on any machine; its error goes where the message loop sends it.
+                 ProductUsersGuideURL.LinkURL = ""
+                 Try
+                     l_Texts = Answering(DialogResult.OK, Sub()
+                                                              Try
+                                                                  l_Main.MenuHelpUsersGuide.PerformClick()
+                                                              Catch ex As Exception
+                                                                  l_Message = ex.Message
+                                                                  Application.OnThreadException(ex)
+                                                              End Try
+                                                          End Sub)
+                 Finally
+                     l_Handlers.SetValue(Nothing, l_Recorder)
+                     ProductUsersGuideURL.LinkURL = l_Link
+                 End Try
+                 Assert.Contains(l_Texts, Function(t) l_Message <> "" And t.Contains(l_Message))
+                 Assert.True(l_Main.Visible AndAlso Not l_Main.IsDisposed)
+             End Sub)
+    End Sub
+
 End Class

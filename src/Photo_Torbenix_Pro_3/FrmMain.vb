@@ -309,7 +309,11 @@ Partial Public Class FrmMain
                 UpdateSoftwareURL.LinkText = "Check For Updates..."
                 UpdateSoftwareURL.LinkURL = ProductRootURL.LinkURL & "/photopospro_update.asp"
                 If MsgBox("The current version is no longer supported. Please update to version " & PPP3_FreewareMinVer & " or higher. The latest version can be downloaded from:" & vbNewLine & UpdateSoftwareURL.LinkURL & vbNewLine & vbNewLine & "Do you wish to update?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    Process.Start(UpdateSoftwareURL.LinkURL)
+                    Try
+                        Process.Start(UpdateSoftwareURL.LinkURL)
+                    Catch ex As Exception ' no browser (Mono): its message shows here, as the handler set in Main shows it, and the program still ends
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    End Try
                 End If
                 EndProgram()
             End If
