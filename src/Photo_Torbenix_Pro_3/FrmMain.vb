@@ -311,7 +311,8 @@ Partial Public Class FrmMain
                 If MsgBox("The current version is no longer supported. Please update to version " & PPP3_FreewareMinVer & " or higher. The latest version can be downloaded from:" & vbNewLine & UpdateSoftwareURL.LinkURL & vbNewLine & vbNewLine & "Do you wish to update?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Try
                         Process.Start(UpdateSoftwareURL.LinkURL)
-                    Catch ex As Exception ' no browser (Mono): its message shows here, as the handler set in Main shows it, and the program still ends
+                    Catch ex As Exception
+                        ' The page cannot be opened (Mono without a browser): its message shows, and the program still ends.
                         MsgBox(ex.Message, MsgBoxStyle.Critical)
                     End Try
                 End If
