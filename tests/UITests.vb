@@ -131,4 +131,119 @@ Public Class UITests
                  Assert.True(l_RightClick(l_Tabs, New Point(l_Tab.X + l_Tab.Width \ 2, l_Tab.Y + l_Tab.Height \ 2)))
              End Sub)
     End Sub
+
+#Region " Issue 21: split-button bodies, the paint-brush strip's texture picker and boxes, the document tabs' menu "
+    Private Shared Function Invoke(ByVal l_Target As Object, ByVal l_Type As Type, ByVal l_Name As String, ByVal ParamArray l_Args As Object()) As Object
+        Return l_Type.GetMethod(l_Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Target, l_Args)
+    End Function
+
+    Private Shared Function DockField(ByVal l_Main As FrmMain, ByVal l_Name As String) As Object
+        Return GetType(Docking.RadDock).GetField(l_Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Main.Controls("RadDock1"))
+    End Function
+
+    ''' <summary>Right-clicks the tab of the strip (WM_CONTEXTMENU at the pointer), clicks the item of the tabs' menu so named and closes the menu.</summary>
+    Private Shared Sub TabMenu(ByVal l_Main As FrmMain, ByVal l_Strip As TabControl, ByVal l_Index As Integer, ByVal l_Item As String, Optional ByVal l_Before As Func(Of Boolean) = Nothing)
+        Dim l_Tab As Rectangle = l_Strip.GetTabRect(l_Index)
+        Cursor.Position = l_Strip.PointToScreen(New Point(l_Tab.X + l_Tab.Width \ 2, l_Tab.Y + l_Tab.Height \ 2))
+        Invoke(l_Strip, GetType(Control), "WndProc", Message.Create(l_Strip.Handle, &H7B, l_Strip.Handle, New IntPtr(Cursor.Position.Y << 16 Or Cursor.Position.X)))
+        Dim l_Menu As ContextMenuStrip = CType(DockField(l_Main, "m_Menu"), ContextMenuStrip)
+        If l_Before IsNot Nothing Then PumpUntil(l_Before)
+        l_Menu.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = l_Item).PerformClick()
+        l_Menu.Close()
+    End Sub
+
+    ''' <summary>The index of the image's tab among the documents' tabs, once the dock has taken its window in.</summary>
+    Private Shared Function TabOf(ByVal l_Tabs As TabControl, ByVal l_Img As CtlPPPImager) As Integer
+        Dim l_Index As Func(Of Integer) = Function() l_Tabs.TabPages.Cast(Of TabPage).ToList.FindIndex(Function(p) p.Controls.OfType(Of FrmImage).Any(Function(f) f.CtlPPPImager1 Is l_Img))
+        PumpUntil(Function() l_Index() >= 0)
+        Return l_Index()
+    End Function
+
+    <Fact>
+    Public Sub ASplitButtonsBodyClicksThePresetChosenInItsDropDown()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 For Each l_Pick As ToolStripItem() In {New ToolStripItem() {l_Main.TSBtnAutoFills, l_Main.TSBtnMagicFill}, New ToolStripItem() {l_Main.TSBtnPaintBrushes, l_Main.TSBtnPenBrush}}
+                     Dim l_Btn As ToolStripSplitButton = CType(l_Pick(0), ToolStripSplitButton)
+                     Click(l_Main.CommandBarStripTools1, New Point(l_Btn.Bounds.Right - 3, l_Btn.Bounds.Top + l_Btn.Bounds.Height \ 2))
+                     Click(l_Btn.DropDown, New Point(l_Pick(1).Bounds.X + 5, l_Pick(1).Bounds.Y + l_Pick(1).Bounds.Height \ 2))
+                 Next
+                 Assert.Equal(CtlPPPImager.EditingToolType.PaintBrush, l_Main.CurrentMainWorkingTool)
+                 Dim l_Body As Rectangle = CType(l_Main.TSBtnAutoFills, ToolStripItem).Bounds
+                 Click(l_Main.CommandBarStripTools1, New Point(l_Body.X + 5, l_Body.Y + l_Body.Height \ 2))
+                 Assert.Equal(CtlPPPImager.EditingToolType.AutoFillRegion, l_Main.CurrentMainWorkingTool)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheTexturePickerIsWhereItsItemIsAndOpens()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 l_Main.TSBtnPenBrush.PerformClick()
+                 Dim l_Strip As ToolStrip = l_Main.CommandBarStripPaintBrush
+                 Dim l_Item As Rectangle = CType(l_Main.CommandBarHostItemPaintBrushTexture, ToolStripItem).Bounds
+                 Dim l_Pt As Point = l_Strip.PointToScreen(New Point(l_Item.X + l_Item.Width * 3 \ 4, l_Item.Y + l_Item.Height \ 2))
+                 ' The control a click at the item reaches.
+                 Dim l_Hit As Control = l_Strip
+                 Do While l_Hit.GetChildAtPoint(l_Hit.PointToClient(l_Pt)) IsNot Nothing
+                     l_Hit = l_Hit.GetChildAtPoint(l_Hit.PointToClient(l_Pt))
+                 Loop
+                 Assert.Same(l_Main.CtlPaintBrushTexture, l_Hit.Parent)
+                 Invoke(l_Hit, GetType(Control), "OnClick", EventArgs.Empty)
+                 Dim l_Popup As ToolStripDropDown = CType(GetType(CtlPopupTextureSelector).GetField("l_Popup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Main.CtlPaintBrushTexture), ToolStripDropDown)
+                 Assert.True(PumpUntil(Function() l_Popup.Visible))
+                 l_Popup.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AQuickClickInABrushBoxWhileTheLastOneTakesItsValueLeavesNoMouseCapture()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 l_Main.TSBtnPenBrush.PerformClick()
+                 Dim l_Mouse As Action(Of Control, Integer) = Sub(c, m) Invoke(c, GetType(Control), "WndProc", Message.Create(c.Handle, m, New IntPtr(If(m = &H201, 1, 0)), New IntPtr(5 << 16 Or 5)))
+                 Dim l_Wi As TextBox = l_Main.TSBtnPaintBrushWi.TextBox, l_He As TextBox = l_Main.TSBtnPaintBrushHe.TextBox
+                 l_Mouse(l_Wi, &H201)
+                 l_Mouse(l_Wi, &H202)
+                 ' The release is queued: the width box's LostFocus (which runs DoEvents) handles it while the press moves the focus.
+                 l_He.BeginInvoke(Sub() l_Mouse(l_He, &H202))
+                 l_Mouse(l_He, &H201)
+                 Assert.True(l_He.Focused)
+                 Assert.True(PumpUntil(Function() Not l_He.Capture))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheTabMenuActsOnTheTabRightClicked()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 Dim l_Red As CtlPPPImager = l_Main.ActiveCtlPPPImage
+                 l_Main.MenuNegative.PerformClick()
+                 Dim l_Blue As CtlPPPImager = OpenImage(MakeImageFile(Color.Blue))
+                 l_Main.MenuNegative.PerformClick()
+                 Dim l_Tabs As TabControl = CType(DockField(l_Main, "m_DocTabs"), TabControl)
+                 TabOf(l_Tabs, l_Blue)
+                 Dim l_Texts As List(Of String) = Answering(DialogResult.Cancel, Sub() TabMenu(l_Main, l_Tabs, TabOf(l_Tabs, l_Red), "Close", Function() l_Main.ActiveCtlPPPImage Is l_Red))
+                 Assert.Contains(l_Texts, Function(t) t.Contains(IO.Path.GetFileName(l_Red.InEditFilePath) & " has been modified"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ADocumentBackFromFloatingIsTheOneShownAndTheNextCommandChangesIt()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 Dim l_Blue As CtlPPPImager = OpenImage(MakeImageFile(Color.Blue))
+                 Dim l_Tabs As TabControl = CType(DockField(l_Main, "m_DocTabs"), TabControl)
+                 Dim l_Window As TabPage = l_Tabs.TabPages(TabOf(l_Tabs, l_Blue))
+                 TabMenu(l_Main, l_Tabs, TabOf(l_Tabs, l_Blue), "Floating")
+                 Assert.True(PumpUntil(Function() TypeOf l_Window.FindForm() Is Docking.FloatingWindow))
+                 TabMenu(l_Main, CType(l_Window.Parent, TabControl), 0, "TabbedDocument")
+                 PumpUntil(Function() l_Tabs.SelectedTab Is l_Window AndAlso l_Main.ActiveCtlPPPImage Is l_Blue)
+                 l_Main.MenuNegative.PerformClick()
+                 Using l_Bmp As Bitmap = l_Tabs.SelectedTab.Controls.OfType(Of FrmImage).First.CtlPPPImager1.GetEntireImageFlatView()
+                     Assert.Equal(Color.Yellow.ToArgb, l_Bmp.GetPixel(20, 15).ToArgb)
+                 End Using
+             End Sub)
+    End Sub
+#End Region
 End Class

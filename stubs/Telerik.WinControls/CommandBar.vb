@@ -797,7 +797,7 @@ Namespace Telerik.WinControls.UI
 #End Region
     End Class
 
-    ''' <summary>Clicking the button part clicks DefaultItem (as ToolStripSplitButton does).</summary>
+    ''' <summary>Clicking the button part clicks DefaultItem (Mono's ToolStripSplitButton raises only ButtonClick).</summary>
     Public Class CommandBarSplitButton
         Inherits ToolStripSplitButton
         Implements RadElement, RadItem, RadCommandBarVisualElement, RadCommandBarBaseItem
@@ -842,6 +842,11 @@ Namespace Telerik.WinControls.UI
             If Owner IsNot Nothing Then DropDown.ImageList = Owner.ImageList
             MyBase.OnDropDownShow(e)
             ArrowPart.RaiseClick(Me)
+        End Sub
+
+        Protected Overrides Sub OnButtonClick(ByVal e As EventArgs)
+            If DefaultItem IsNot Nothing Then DefaultItem.PerformClick()
+            MyBase.OnButtonClick(e)
         End Sub
 
         ''' <summary>A press on the arrow part opens or closes the drop-down: Mono's own test takes the arrow at Y = 0 of the strip.</summary>
@@ -916,6 +921,16 @@ Namespace Telerik.WinControls.UI
         Public Shared ReadOnly BackColor3Property As New RadProperty("BackColor3")
         Public Shared ReadOnly GradientStyleProperty As New RadProperty("GradientStyle")
         Public Shared ReadOnly BorderColorProperty As New RadProperty("BorderColor")
+
+        ''' <summary>
+        ''' Mono captures the mouse for a press once the press has moved the focus; a release handled meanwhile
+        ''' (the program's LostFocus handlers run DoEvents) would leave the box holding the mouse: it lets go.
+        ''' </summary>
+        Public Sub New()
+            AddHandler TextBox.MouseDown, Sub()
+                                              If System.Windows.Forms.Control.MouseButtons = MouseButtons.None Then TextBox.Capture = False
+                                          End Sub
+        End Sub
 
         Public WriteOnly Property MinSize As Size
             Set(ByVal value As Size)
@@ -999,6 +1014,12 @@ Namespace Telerik.WinControls.UI
                 value.Visible = True
             End Set
         End Property
+
+        ''' <summary>The panel fills the item: Mono keeps the control's own size, which a layout of the item at no size leaves at 0×0.</summary>
+        Protected Overrides Sub OnBoundsChanged()
+            MyBase.OnBoundsChanged()
+            Control.Bounds = MyBase.Bounds
+        End Sub
 
 #Region " Ancestor interfaces "
         Public Property Visibility As ElementVisibility Implements RadElement.Visibility

@@ -394,6 +394,7 @@ Namespace Telerik.WinControls.UI.Docking
             pWindow.State = pState
             If pState = DockState.TabbedDocument Then
                 m_DocTabs.TabPages.Add(pWindow)
+                m_DocTabs.SelectedTab = pWindow
             ElseIf pState = DockState.Floating Then
                 Dim l_Float As New FloatingWindow(pWindow)
                 l_Float.Size = New Size(Math.Max(pWindow.Width, 250) + 16, Math.Max(pWindow.Height, 200) + 40)
@@ -525,13 +526,14 @@ Namespace Telerik.WinControls.UI.Docking
         Private Sub Menu_Opening(ByVal sender As Object, ByVal e As CancelEventArgs)
             m_Menu.Items.Clear()
             Dim l_Strip As DockTabStrip = TryCast(m_Menu.SourceControl, DockTabStrip)
-            Dim l_Window As DockWindow = If(l_Strip Is Nothing, Nothing, TryCast(l_Strip.SelectedTab, DockWindow))
-            ' The menu is the tabs' own: a right click inside a page (an image, a panel) is the page's.
+            ' The menu is the tabs' own and acts on the tab right-clicked, which it shows: a right click inside a page (an image, a panel) is the page's.
             Dim l_Pt As Point = If(l_Strip Is Nothing, Point.Empty, l_Strip.PointToClient(Cursor.Position))
-            If l_Window Is Nothing OrElse Not Enumerable.Range(0, l_Strip.TabCount).Any(Function(i) l_Strip.GetTabRect(i).Contains(l_Pt)) Then
+            Dim l_Window As DockWindow = If(l_Strip Is Nothing, Nothing, Enumerable.Range(0, l_Strip.TabCount).Where(Function(i) l_Strip.GetTabRect(i).Contains(l_Pt)).Select(Function(i) TryCast(l_Strip.TabPages(i), DockWindow)).FirstOrDefault())
+            If l_Window Is Nothing Then
                 e.Cancel = True
                 Exit Sub
             End If
+            ActiveWindow = l_Window
             For Each l_State As DockState In If(TypeOf l_Window Is DocumentWindow, {DockState.TabbedDocument, DockState.Floating}, {DockState.Docked, DockState.Floating, DockState.AutoHide})
                 If l_State <> l_Window.State Then m_Menu.Items.Add(l_State.ToString(), Nothing, Sub() SetDockState(l_Window, l_State))
             Next
