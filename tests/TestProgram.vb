@@ -54,15 +54,6 @@ Public Module TestProgram
         Return l_RunEnded.WaitOne(30000)
     End Function
 
-    ''' <summary>Lets the program handle its pending events and timers for a while.</summary>
-    Public Sub Pump(ByVal l_Milliseconds As Integer)
-        Dim l_End As Date = Now.AddMilliseconds(l_Milliseconds)
-        Do
-            Application.DoEvents()
-            Thread.Sleep(5)
-        Loop While Now < l_End
-    End Sub
-
     ''' <summary>Lets the program handle its events and timers until the condition holds (up to 30 s); returns whether it held.</summary>
     Public Function PumpUntil(ByVal l_Condition As Func(Of Boolean), Optional ByVal l_Seconds As Integer = 30) As Boolean
         Dim l_End As Date = Now.AddSeconds(l_Seconds)
