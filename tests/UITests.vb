@@ -109,10 +109,8 @@ Public Class UITests
     Public Sub TheTabMenuOpensOnTheTabsAndNotInsideTheImage()
         OnUI(Sub()
                  Dim l_Main As FrmMain = Start()
-                 Dim l_Dock As Docking.RadDock = CType(l_Main.Controls("RadDock1"), Docking.RadDock)
-                 Dim l_Field As Func(Of String, Object) = Function(n) GetType(Docking.RadDock).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Dock)
-                 Dim l_Menu As ContextMenuStrip = CType(l_Field("m_Menu"), ContextMenuStrip)
-                 Dim l_Tabs As TabControl = CType(l_Field("m_DocTabs"), TabControl)
+                 Dim l_Menu As ContextMenuStrip = CType(DockField(l_Main, "m_Menu"), ContextMenuStrip)
+                 Dim l_Tabs As TabControl = CType(DockField(l_Main, "m_DocTabs"), TabControl)
                  ' A right click: the window under the pointer gets WM_CONTEXTMENU, which goes up to the tabs' menu.
                  Dim l_RightClick As Func(Of Control, Point, Boolean) = Function(c, p)
                                                                             Cursor.Position = c.PointToScreen(p)
