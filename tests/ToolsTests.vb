@@ -279,7 +279,7 @@ Public Class ToolsTests
     Public Sub SavedTextureIsListedInThePickerAndTheBrushTakesIt()
         OnUI(Sub()
                  Dim l_Main As FrmMain = Nothing
-                 Start(l_Main)
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
                  Dim l_Name As String = "ppptest_" & Guid.NewGuid.ToString("N")
                  Answering(DialogResult.OK, Sub() l_Main.MenuSaveasBitmapTexture.PerformClick(), l_Name)
                  l_Main.TSBtnPaintBrushesGeo.PerformClick()
@@ -293,7 +293,11 @@ Public Class ToolsTests
                  ' The red texture's brightness (76 of 255) thins the tip.
                  Dim l_Tip As Bitmap = ForeBrushOf(l_Main).InnerBuffer
                  Assert.InRange(CInt(l_Tip.GetPixel(l_Tip.Width \ 2, l_Tip.Height \ 2).A), 60, 90)
+                 ' So does the stroke: the blue paint covers 76 of 255 over the red.
+                 Drag(l_Img, New Point(20, 45), New Point(100, 45))
+                 Assert.InRange(CInt(Pixel(l_Img, 60, 45).R), 160, 190)
                  IO.File.Delete(CStr(l_Thumb.Tag))
+                 l_Main.CtlPaintBrushTexture.UseTexture_Checked = False
              End Sub)
     End Sub
 
@@ -396,6 +400,38 @@ Public Class ToolsTests
                  Drag(l_Img, New Point(0, 45), New Point(119, 45))
                  ' Within the erased band (rows 20-70) the recovered stroke is 20 rows high.
                  Assert.Equal(20, Enumerable.Range(25, 40).Count(Function(y) Pixel(l_Img, 60, y).A > 127))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub APaintBrushClickLaysTheTipsHeightAngleAndShape()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnPaintBrushesGeo.PerformClick()
+                 Dim l_Type As Action(Of String, String) = Sub(he, angle)
+                                                               l_Main.TSBtnPaintBrushWi.Text = "20"
+                                                               l_Main.TSBtnPaintBrushHe.Text = he
+                                                               l_Main.CommandBarTextBoxPaintBrushAngle.Text = angle
+                                                               GetType(FrmMain).GetMethod("TSBtnPaintBrushWiHe_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {l_Main.TSBtnPaintBrushHe, EventArgs.Empty})
+                                                           End Sub
+                 ' A click at (x, 45); the rows it paints blue in column x.
+                 Dim l_Column As Func(Of Integer, Integer) = Function(x)
+                                                                 Drag(l_Img, New Point(x, 45))
+                                                                 Return Enumerable.Range(0, 90).Count(Function(y) Pixel(l_Img, x, y).B > 128)
+                                                             End Function
+                 l_Type("20", "0")
+                 Assert.Equal(20, l_Column(15))
+                 l_Type("4", "0")
+                 Assert.Equal(4, l_Column(45))
+                 ' The 20 x 4 tip turned by 60 degrees: 4 / cos 60 rows.
+                 l_Type("4", "60")
+                 Assert.InRange(l_Column(75), 7, 10)
+                 ' The heart's notch leaves the top of its middle column clear.
+                 l_Type("20", "0")
+                 l_Main.TSBtnPaintBrushShapeHeart.PerformClick()
+                 Assert.InRange(l_Column(105), 12, 18)
+                 l_Main.TSBtnPaintBrushesGeo.PerformClick()
              End Sub)
     End Sub
 

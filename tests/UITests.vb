@@ -191,20 +191,56 @@ Public Class UITests
              End Sub)
     End Sub
 
+    ''' <summary>Sends the left button's press (&H201) or release (&H202) at (5, 5) to the control's window procedure.</summary>
+    Private Shared Sub Mouse(ByVal l_Control As Control, ByVal l_Msg As Integer)
+        Invoke(l_Control, GetType(Control), "WndProc", Message.Create(l_Control.Handle, l_Msg, New IntPtr(If(l_Msg = &H201, 1, 0)), New IntPtr(5 << 16 Or 5)))
+    End Sub
+
+    ''' <summary>Clicks into the paint-brush strip's width box, then clicks the control at once: the release is queued, and the
+    ''' width box's LostFocus (which runs DoEvents) handles it while the press moves the focus.</summary>
+    Private Shared Sub QuickClickAfterTheWidthBox(ByVal l_Main As FrmMain, ByVal l_Target As Control)
+        l_Main.TSBtnPenBrush.PerformClick()
+        Mouse(l_Main.TSBtnPaintBrushWi.TextBox, &H201)
+        Mouse(l_Main.TSBtnPaintBrushWi.TextBox, &H202)
+        l_Target.BeginInvoke(Sub() Mouse(l_Target, &H202))
+        Mouse(l_Target, &H201)
+    End Sub
+
     <Fact>
     Public Sub AQuickClickInABrushBoxWhileTheLastOneTakesItsValueLeavesNoMouseCapture()
         OnUI(Sub()
                  Dim l_Main As FrmMain = Start()
-                 l_Main.TSBtnPenBrush.PerformClick()
-                 Dim l_Mouse As Action(Of Control, Integer) = Sub(c, m) Invoke(c, GetType(Control), "WndProc", Message.Create(c.Handle, m, New IntPtr(If(m = &H201, 1, 0)), New IntPtr(5 << 16 Or 5)))
-                 Dim l_Wi As TextBox = l_Main.TSBtnPaintBrushWi.TextBox, l_He As TextBox = l_Main.TSBtnPaintBrushHe.TextBox
-                 l_Mouse(l_Wi, &H201)
-                 l_Mouse(l_Wi, &H202)
-                 ' The release is queued: the width box's LostFocus (which runs DoEvents) handles it while the press moves the focus.
-                 l_He.BeginInvoke(Sub() l_Mouse(l_He, &H202))
-                 l_Mouse(l_He, &H201)
+                 Dim l_He As TextBox = l_Main.TSBtnPaintBrushHe.TextBox
+                 QuickClickAfterTheWidthBox(l_Main, l_He)
                  Assert.True(l_He.Focused)
                  Assert.True(PumpUntil(Function() Not l_He.Capture))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AQuickClickOnTheTexturePickerAfterTheWidthBoxOpensItsPopup()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 Dim l_Btn As Button = AllControls(l_Main.CtlPaintBrushTexture).OfType(Of Button).First()
+                 Dim l_Popup As ToolStripDropDown = CType(GetType(CtlPopupTextureSelector).GetField("l_Popup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Main.CtlPaintBrushTexture), ToolStripDropDown)
+                 QuickClickAfterTheWidthBox(l_Main, l_Btn)
+                 Assert.True(PumpUntil(Function() l_Popup.Visible AndAlso Not l_Btn.Capture))
+                 l_Popup.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AQuickClickOnTheImageAfterTheWidthBoxEndsItsStroke()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 Dim l_Img As CtlPPPImager = l_Main.ActiveCtlPPPImage
+                 l_Img.SetCustomZoom(100, -1, -1)
+                 QuickClickAfterTheWidthBox(l_Main, l_Img)
+                 ' A move after the click paints nothing.
+                 Invoke(l_Img, GetType(Control), "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, l_Img.Width \ 2, l_Img.Height \ 2, 0))
+                 Using l_Flat As Bitmap = l_Img.GetEntireImageFlatView()
+                     Assert.Equal(Color.Red.ToArgb(), l_Flat.GetPixel(l_Flat.Width \ 2, l_Flat.Height \ 2).ToArgb())
+                 End Using
              End Sub)
     End Sub
 

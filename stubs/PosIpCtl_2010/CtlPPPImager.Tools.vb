@@ -3,6 +3,7 @@
 ' (an object is a layer that keeps its object and is drawn again from it when a property changes).
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
+Imports System.Runtime.InteropServices
 
 Partial Public Class CtlPPPImager
 
@@ -41,8 +42,15 @@ Partial Public Class CtlPPPImager
     Private l_StrokeBrush As ClsPaintBrush
     Private l_StrokeColor As Color
     Private l_StrokeSize As Single
+    Private l_StrokeTip() As Integer
+    Private l_StrokeTipSize As Size
+    Private l_StrokeCover() As Byte
+    Private l_StrokeSrcPx() As Integer
+    Private l_StrokeTexture As Bitmap
     Private l_CloneSource As New Point(-1, -1)
     Private l_TextPathEdit As Boolean
+    Private l_Pressing As Boolean
+    Private l_EarlyRelease As MouseEventArgs
 
 #Region "Tool families"
     Private Shared Function FamilyOf(ByVal l_Tool As EditingToolType) As ToolFamily
@@ -150,7 +158,20 @@ Partial Public Class CtlPPPImager
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono moves the focus before it raises a press, and the program's LostFocus handlers run DoEvents, which can
+    ''' handle the press's release first: that release is kept and handled after the press.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg <> &H201 AndAlso m.Msg <> &H204 Then MyBase.WndProc(m) : Return
+        l_Pressing = True : l_EarlyRelease = Nothing
+        MyBase.WndProc(m)
+        l_Pressing = False
+        If l_EarlyRelease IsNot Nothing Then OnMouseUp(l_EarlyRelease)
+    End Sub
+
     Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+        If l_Pressing Then l_EarlyRelease = e : Return
         MyBase.OnMouseUp(e)
         If Not l_Dragging Then Return
         l_Dragging = False
@@ -181,6 +202,15 @@ Partial Public Class CtlPPPImager
         If l_Family <> ToolFamily.SelectBrush Then BeginStep(l_ActiveTool.ToString())
         l_StrokeSrc = New Bitmap(ActiveLayer.Bmp)
         l_StrokeMask = New Bitmap(l_W, l_H, PixelFormat.Format32bppArgb)
+        ' A paint brush lays its tip (shape, size, angle, flips, effect) along the stroke.
+        l_StrokeTip = Nothing
+        If l_Family = ToolFamily.Paint AndAlso l_StrokeBrush IsNot Nothing AndAlso l_StrokeBrush.TipShape IsNot Nothing Then
+            l_StrokeTip = PixelsOf(l_StrokeBrush.TipShape)
+            l_StrokeTipSize = l_StrokeBrush.TipShape.Size
+            l_StrokeCover = New Byte(l_W * l_H - 1) {}
+            l_StrokeSrcPx = PixelsOf(l_StrokeSrc)
+            l_StrokeTexture = If(l_StrokeBrush.RenderCanvasTexture AndAlso l_StrokeBrush.CanvasTexture IsNot Nothing, l_StrokeBrush.CanvasTexture.GetTextureBitmap(), Nothing)
+        End If
         StrokeSegment(l_DragStart, l_DragStart)
     End Sub
 
@@ -188,7 +218,7 @@ Partial Public Class CtlPPPImager
     Private Sub StrokeSegment(ByVal l_From As Point, ByVal l_To As Point)
         Dim l_Family As ToolFamily = FamilyOf(l_ActiveTool)
         Dim l_Targets As New List(Of Bitmap) From {l_StrokeMask}
-        If l_Family = ToolFamily.Paint OrElse l_Family = ToolFamily.Eraser Then l_Targets.Add(ActiveLayer.Bmp)
+        If (l_Family = ToolFamily.Paint AndAlso l_StrokeTip Is Nothing) OrElse l_Family = ToolFamily.Eraser Then l_Targets.Add(ActiveLayer.Bmp)
         For Each l_Bmp As Bitmap In l_Targets
             Dim l_Color As Color = If(l_Bmp Is l_StrokeMask, Color.White, If(l_Family = ToolFamily.Eraser, Color.Transparent, l_StrokeColor))
             Using g As Graphics = Graphics.FromImage(l_Bmp), l_Pen As New Pen(l_Color, l_StrokeSize) With {.StartCap = LineCap.Round, .EndCap = LineCap.Round}
@@ -203,7 +233,46 @@ Partial Public Class CtlPPPImager
                 End If
             End Using
         Next
-        If l_Targets.Count > 1 Then DocumentChanged()
+        If l_Family = ToolFamily.Paint AndAlso l_StrokeTip IsNot Nothing Then LayTip(l_From, l_To)
+        If l_Targets.Count > 1 OrElse l_Family = ToolFamily.Paint Then DocumentChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Lays the brush tip along the segment, a stamp every eighth of the brush's smaller side. Each pixel keeps the most
+    ''' of the tip laid on it (times the canvas texture there) as the alpha of the stroke's colour over the stroke's source.
+    ''' </summary>
+    Private Sub LayTip(ByVal l_From As Point, ByVal l_To As Point)
+        Dim l_TipW As Integer = l_StrokeTipSize.Width, l_TipH As Integer = l_StrokeTipSize.Height
+        Dim l_Len As Double = Math.Sqrt((l_To.X - l_From.X) ^ 2 + (l_To.Y - l_From.Y) ^ 2)
+        Dim l_Stamps As Integer = CInt(Math.Ceiling(l_Len / Math.Max(1, Math.Min(l_StrokeBrush.Width, l_StrokeBrush.Height) / 8)))
+        For k As Integer = 0 To l_Stamps
+            Dim l_X0 As Integer = CInt(l_From.X + (l_To.X - l_From.X) * k / Math.Max(1, l_Stamps)) - l_TipW \ 2
+            Dim l_Y0 As Integer = CInt(l_From.Y + (l_To.Y - l_From.Y) * k / Math.Max(1, l_Stamps)) - l_TipH \ 2
+            For ty As Integer = Math.Max(0, -l_Y0) To Math.Min(l_TipH, l_H - l_Y0) - 1
+                For tx As Integer = Math.Max(0, -l_X0) To Math.Min(l_TipW, l_W - l_X0) - 1
+                    Dim i As Integer = (l_Y0 + ty) * l_W + l_X0 + tx
+                    l_StrokeCover(i) = Math.Max(l_StrokeCover(i), (l_StrokeTip(ty * l_TipW + tx) >> 24) And 255)
+                Next
+            Next
+        Next
+        Dim l_Area As Rectangle = Rectangle.FromLTRB(Math.Min(l_From.X, l_To.X) - l_TipW, Math.Min(l_From.Y, l_To.Y) - l_TipH, Math.Max(l_From.X, l_To.X) + l_TipW, Math.Max(l_From.Y, l_To.Y) + l_TipH)
+        l_Area.Intersect(New Rectangle(0, 0, l_W, l_H))
+        If l_Area.IsEmpty Then Return
+        ' The whole layer is locked: Mono writes a part's lock back to the wrong place.
+        Dim l_Data As BitmapData = ActiveLayer.Bmp.LockBits(New Rectangle(0, 0, l_W, l_H), ImageLockMode.ReadWrite, PixelFormat.Format32bppArgb)
+        Dim l_Row(l_Area.Width - 1) As Integer
+        For y As Integer = l_Area.Top To l_Area.Bottom - 1
+            For x As Integer = l_Area.Left To l_Area.Right - 1
+                Dim i As Integer = y * l_W + x
+                Dim a As Double = l_StrokeCover(i) / 255
+                If l_StrokeTexture IsNot Nothing Then a *= Lum(l_StrokeTexture.GetPixel(x Mod l_StrokeTexture.Width, y Mod l_StrokeTexture.Height)) / 255
+                Dim s As Color = Color.FromArgb(l_StrokeSrcPx(i))
+                Dim l_Under As Double = s.A / 255 * (1 - a), l_Out As Double = a + l_Under
+                l_Row(x - l_Area.Left) = If(l_Out <= 0, 0, Rgb(CInt(l_Out * 255), (l_StrokeColor.R * a + s.R * l_Under) / l_Out, (l_StrokeColor.G * a + s.G * l_Under) / l_Out, (l_StrokeColor.B * a + s.B * l_Under) / l_Out).ToArgb())
+            Next
+            Marshal.Copy(l_Row, 0, l_Data.Scan0 + y * l_Data.Stride + l_Area.Left * 4, l_Area.Width)
+        Next
+        ActiveLayer.Bmp.UnlockBits(l_Data)
     End Sub
 
     ''' <summary>Finishes a stroke: the tool's effect is applied under the stroke area.</summary>

@@ -27,6 +27,9 @@ Public Class ClsPaintBrush
     ''' </summary>
     Public InnerBuffer As Bitmap
 
+    ''' <summary>The same tip without the canvas texture: a stroke lays this tip, and the texture where it lands on the canvas.</summary>
+    Friend TipShape As Bitmap
+
     Private l_SourceBitmap As Bitmap
     Private l_FlipH As Boolean
     Private l_FlipV As Boolean
@@ -115,10 +118,13 @@ Public Class ClsPaintBrush
         Dim l_Wi As Integer = Math.Max(1, Math.Min(MaxBrushWiHe, CInt(Width))), l_He As Integer = Math.Max(1, Math.Min(MaxBrushWiHe, CInt(Height)))
         Dim l_Color As Color = IIf(FillStyle Is Nothing, Color.Black, FillStyle.PaintColor)
         Dim l_Alpha As Double = l_Color.A / 255 * Math.Max(0, Math.Min(100, FillOpacity)) / 100 * Math.Max(0, Math.Min(100, Density)) / 100
-        Dim l_Bmp As New Bitmap(l_Wi, l_He, PixelFormat.Format32bppArgb)
+        ' The tip bitmap holds the whole turned shape.
+        Dim l_Turn As Double = Angle * Math.PI / 180
+        Dim l_Bmp As New Bitmap(Math.Max(1, CInt(Math.Ceiling(Math.Abs(l_Wi * Math.Cos(l_Turn)) + Math.Abs(l_He * Math.Sin(l_Turn)) - 0.001))),
+                                Math.Max(1, CInt(Math.Ceiling(Math.Abs(l_Wi * Math.Sin(l_Turn)) + Math.Abs(l_He * Math.Cos(l_Turn)) - 0.001))), PixelFormat.Format32bppArgb)
         Using l_G As Graphics = Graphics.FromImage(l_Bmp)
             l_G.SmoothingMode = IIf(AntiAlias = 1, SmoothingMode.AntiAlias, SmoothingMode.None)
-            l_G.TranslateTransform(l_Wi / 2, l_He / 2)
+            l_G.TranslateTransform(l_Bmp.Width / 2, l_Bmp.Height / 2)
             l_G.RotateTransform(-Angle)
             l_G.TranslateTransform(-l_Wi / 2, -l_He / 2)
             If l_SourceBitmap IsNot Nothing Then
@@ -150,10 +156,13 @@ Public Class ClsPaintBrush
                 End Using
             End If
         End Using
-        FinishAlpha(l_Bmp, l_Alpha)
-        If l_FlipH Then l_Bmp.RotateFlip(RotateFlipType.RotateNoneFlipX)
-        If l_FlipV Then l_Bmp.RotateFlip(RotateFlipType.RotateNoneFlipY)
+        Dim l_Shape As Bitmap = FinishAlpha(l_Bmp, l_Alpha)
+        For Each l_Tip As Bitmap In {l_Bmp, l_Shape}
+            If l_FlipH Then l_Tip.RotateFlip(RotateFlipType.RotateNoneFlipX)
+            If l_FlipV Then l_Tip.RotateFlip(RotateFlipType.RotateNoneFlipY)
+        Next
         InnerBuffer = l_Bmp
+        TipShape = l_Shape
     End Sub
 
     ''' <summary>
@@ -172,15 +181,16 @@ Public Class ClsPaintBrush
 
     ''' <summary>
     ''' Scales the alpha by l_Alpha, softens the edge by Feather (percent of the half size; a sharp
-    ''' feather keeps a harder edge) and multiplies by the canvas texture's brightness.
+    ''' feather keeps a harder edge) and multiplies by the canvas texture's brightness. Returns the tip as it is
+    ''' before the texture.
     ''' </summary>
-    Private Sub FinishAlpha(ByVal l_Bmp As Bitmap, ByVal l_Alpha As Double)
+    Private Function FinishAlpha(ByVal l_Bmp As Bitmap, ByVal l_Alpha As Double) As Bitmap
         Dim l_Pixels() As Integer = ReadPixels(l_Bmp)
         Dim l_A(l_Pixels.Length - 1) As Double
         For i As Integer = 0 To l_Pixels.Length - 1
             l_A(i) = ((l_Pixels(i) >> 24) And 255)
         Next
-        Dim l_Radius As Integer = CInt(Math.Min(100, Math.Max(0, Feather)) / 100 * Math.Min(l_Bmp.Width, l_Bmp.Height) / 2 / IIf(SharpFeather = 1, 2, 1))
+        Dim l_Radius As Integer = CInt(Math.Min(100, Math.Max(0, Feather)) / 100 * Math.Min(Math.Min(l_Bmp.Width, l_Bmp.Height), Math.Min(Width, Height)) / 2 / IIf(SharpFeather = 1, 2, 1))
         If l_Radius > 0 Then
             ' An eroded-and-blurred alpha (two box blurs, limited to the original), so the edge
             ' fades inside the shape.
@@ -193,10 +203,12 @@ Public Class ClsPaintBrush
         End If
         Dim l_Texture As Bitmap = If(RenderCanvasTexture AndAlso CanvasTexture IsNot Nothing, CanvasTexture.GetTextureBitmap(), Nothing)
         Dim l_TexPixels() As Integer = If(l_Texture Is Nothing, Nothing, ReadPixels(To32bppBitmap(l_Texture)))
+        Dim l_Shape(l_Pixels.Length - 1) As Integer
         For y As Integer = 0 To l_Bmp.Height - 1
             For x As Integer = 0 To l_Bmp.Width - 1
                 Dim i As Integer = y * l_Bmp.Width + x
                 Dim l_Value As Double = l_A(i) * l_Alpha
+                l_Shape(i) = (CInt(Math.Min(255, l_Value)) << 24) Or (l_Pixels(i) And &HFFFFFF)
                 If l_TexPixels IsNot Nothing Then
                     l_Value *= ClsColors.ColorLuminance(Color.FromArgb(l_TexPixels((y Mod l_Texture.Height) * l_Texture.Width + (x Mod l_Texture.Width)))) / 255
                 End If
@@ -204,7 +216,9 @@ Public Class ClsPaintBrush
             Next
         Next
         WritePixels(l_Bmp, l_Pixels)
-    End Sub
+        FinishAlpha = New Bitmap(l_Bmp.Width, l_Bmp.Height, PixelFormat.Format32bppArgb)
+        WritePixels(FinishAlpha, l_Shape)
+    End Function
 
     ''' <summary>
     ''' Box blur of radius l_R (running sums along the rows, then the columns).
@@ -251,7 +265,7 @@ Public Class ClsPaintBrush
     Public Overloads Sub CloneTo(ByRef l_Target As ClsPaintBrush, Optional ByVal l_WithStyle As Boolean = True, Optional ByVal l_WithTexture As Boolean = True,
                                  Optional ByVal l_WithDynamics As Boolean = True, Optional ByVal l_WithTip As Boolean = True)
         If l_Target Is Nothing Then l_Target = New ClsPaintBrush
-        Dim l_Keep() As Object = {l_Target.FillStyle, l_Target.CanvasTexture, l_Target.BrushDynamicProperties, l_Target.InnerBuffer}
+        Dim l_Keep() As Object = {l_Target.FillStyle, l_Target.CanvasTexture, l_Target.BrushDynamicProperties, l_Target.InnerBuffer, l_Target.TipShape}
         Dim l_Base As Cls2010VectorialObject = l_Target
         MyBase.CloneTo(l_Base)
         For Each l_Field As FieldInfo In GetType(ClsPaintBrush).GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
@@ -264,6 +278,7 @@ Public Class ClsPaintBrush
         If l_WithDynamics Then BrushDynamicProperties.CloneTo(l_Target.BrushDynamicProperties)
         l_Target.BrushRefinerParam1 = BrushRefinerParam1.Clone()
         l_Target.InnerBuffer = IIf(l_WithTip, If(InnerBuffer Is Nothing, Nothing, CType(InnerBuffer.Clone(), Bitmap)), l_Keep(3))
+        If Not l_WithTip Then l_Target.TipShape = l_Keep(4)
     End Sub
 
     ''' <summary>

@@ -124,6 +124,12 @@ Public Class CtlPopupTextureSelector
         l_Popup.ShowAt(Me, CtlPosPopup.ePlacement.BottomLeftOfAnchor)
     End Sub
 
+    ' Mono captures the mouse for a press once the press has moved the focus. When the release was handled meanwhile (the
+    ' program's LostFocus handlers run DoEvents), the button lets go of the mouse and takes the press as its click.
+    Private Sub BtnTexture_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles BtnTexture.MouseDown
+        If Control.MouseButtons = MouseButtons.None Then BtnTexture.Capture = False : BtnTexture.PerformClick()
+    End Sub
+
     Private Shared Function LoadThumb(ByVal l_File As String) As Image
         Try
             ' Through a stream: Mono's native image library cannot resolve the data folder's backslash paths.
