@@ -34,6 +34,24 @@ Public Class UITests
     End Sub
 
     <Fact>
+    Public Sub ASplitButtonsArrowOnlyOpensItsDropDown()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Start()
+                 l_Main.CurrentMainWorkingTool = CtlPPPImager.EditingToolType.Zoom
+                 For Each l_Btn As ToolStripSplitButton In {l_Main.TSBtnPaintBrushes, l_Main.TSBtnRefinersBrushes, l_Main.TSBtnAutoFills}
+                     ' Before any preset is chosen, the button's own Click selects its tool.
+                     Dim l_Default As ToolStripItem = l_Btn.DefaultItem
+                     l_Btn.DefaultItem = Nothing
+                     Click(l_Main.CommandBarStripTools1, New Point(l_Btn.Bounds.Right - 3, l_Btn.Bounds.Top + l_Btn.Bounds.Height \ 2))
+                     Assert.True(l_Btn.DropDown.Visible)
+                     l_Btn.DropDown.Close()
+                     l_Btn.DefaultItem = l_Default
+                     Assert.Equal(CtlPPPImager.EditingToolType.Zoom, l_Main.CurrentMainWorkingTool)
+                 Next
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BrushAndShapeOptionsAndTheObjectsStripAreAllOnTheBarAt1264Pixels()
         OnUI(Sub()
                  Dim l_Main As FrmMain = Start()

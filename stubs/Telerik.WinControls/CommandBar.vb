@@ -803,6 +803,7 @@ Namespace Telerik.WinControls.UI
         Implements RadElement, RadItem, RadCommandBarVisualElement, RadCommandBarBaseItem
 
         Private m_Items As RadItemCollection
+        Private m_ArrowPressed As Boolean
 
         Public ReadOnly Property ArrowPart As New RadCommandBarArrowButton
         Public Property BackColor2 As Color
@@ -849,15 +850,20 @@ Namespace Telerik.WinControls.UI
             MyBase.OnButtonClick(e)
         End Sub
 
-        ''' <summary>A press on the arrow part opens or closes the drop-down: Mono's own test takes the arrow at Y = 0 of the strip.</summary>
+        ''' <summary>A press on the arrow part opens or closes the drop-down: Mono's own test takes the arrow at Y = 0 of the strip.
+        ''' Its release raises no Click (Mono raises one for any release on the item).</summary>
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             If e.X < MyBase.Bounds.Right - DropDownButtonWidth Then
+                m_ArrowPressed = False
                 MyBase.OnMouseDown(e)
-            ElseIf DropDown.Visible Then
-                HideDropDown()
             Else
-                ShowDropDown()
+                If DropDown.Visible Then HideDropDown() Else ShowDropDown()
+                m_ArrowPressed = True
             End If
+        End Sub
+
+        Protected Overrides Sub OnClick(ByVal e As EventArgs)
+            If m_ArrowPressed Then m_ArrowPressed = False Else MyBase.OnClick(e)
         End Sub
 
 #Region " Ancestor interfaces "
