@@ -431,6 +431,14 @@ Public Class ToolsTests
                  l_Type("20", "0")
                  l_Main.TSBtnPaintBrushShapeHeart.PerformClick()
                  Assert.InRange(l_Column(105), 12, 18)
+                 ' The single-pixel pen drags a one-pixel line, the pen a line whose middle is the fore colour.
+                 l_Main.TSBtnSinglePixelPenBrush.PerformClick()
+                 Drag(l_Img, New Point(5, 80), New Point(60, 80))
+                 Assert.Equal(1, Enumerable.Range(70, 20).Count(Function(y) Pixel(l_Img, 30, y).B > 128))
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 30, 80).ToArgb())
+                 l_Main.TSBtnPenBrush.PerformClick()
+                 Drag(l_Img, New Point(65, 80), New Point(115, 80))
+                 Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 90, 80).ToArgb())
                  l_Main.TSBtnPaintBrushesGeo.PerformClick()
              End Sub)
     End Sub
@@ -495,6 +503,10 @@ Public Class ToolsTests
                  PumpUntil(Function() Pixel(l_Img, 30, 30).B < 200)
                  Assert.InRange(CInt(Pixel(l_Img, 30, 30).R), 120, 135)
                  Assert.InRange(CInt(Pixel(l_Img, 30, 30).B), 120, 135)
+                 ' Its box is read-only: a typed key changes nothing.
+                 Dim l_Box As TextBox = AllControls(l_Main.CtlPosPopupObjectOpacity).OfType(Of TextBox).First()
+                 GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Box, {Message.Create(l_Box.Handle, &H102, New IntPtr(AscW("4"c)), IntPtr.Zero)})
+                 Assert.Equal("50", l_Box.Text)
              End Sub)
     End Sub
 

@@ -42,9 +42,14 @@ Public Class UITests
                      ' Before any preset is chosen, the button's own Click selects its tool.
                      Dim l_Default As ToolStripItem = l_Btn.DefaultItem
                      l_Btn.DefaultItem = Nothing
-                     Click(l_Main.CommandBarStripTools1, New Point(l_Btn.Bounds.Right - 3, l_Btn.Bounds.Top + l_Btn.Bounds.Height \ 2))
+                     Dim l_Arrow As New Point(l_Btn.Bounds.Right - 3, l_Btn.Bounds.Top + l_Btn.Bounds.Height \ 2)
+                     Click(l_Main.CommandBarStripTools1, l_Arrow)
                      Assert.True(l_Btn.DropDown.Visible)
-                     l_Btn.DropDown.Close()
+                     ' A second press on the arrow closes it; Mono closes the drop-down on the press before the button sees it.
+                     Cursor.Position = l_Main.CommandBarStripTools1.PointToScreen(l_Arrow)
+                     l_Btn.DropDown.Close(ToolStripDropDownCloseReason.AppClicked)
+                     Click(l_Main.CommandBarStripTools1, l_Arrow)
+                     Assert.False(l_Btn.DropDown.Visible)
                      l_Btn.DefaultItem = l_Default
                      Assert.Equal(CtlPPPImager.EditingToolType.Zoom, l_Main.CurrentMainWorkingTool)
                  Next
@@ -244,6 +249,10 @@ Public Class UITests
                  QuickClickAfterTheWidthBox(l_Main, l_Btn)
                  Assert.True(PumpUntil(Function() l_Popup.Visible AndAlso Not l_Btn.Capture))
                  l_Popup.Close()
+                 ' The brush-shape picker lets go of the mouse as well.
+                 Dim l_Shape As Control = l_Main.CommandBarHostItemCustomPaintBrush.HostedControl
+                 QuickClickAfterTheWidthBox(l_Main, l_Shape)
+                 Assert.True(PumpUntil(Function() Not l_Shape.Capture))
              End Sub)
     End Sub
 
@@ -254,6 +263,7 @@ Public Class UITests
                  Dim l_Img As CtlPPPImager = l_Main.ActiveCtlPPPImage
                  l_Img.SetCustomZoom(100, -1, -1)
                  QuickClickAfterTheWidthBox(l_Main, l_Img)
+                 Assert.True(PumpUntil(Function() Not l_Img.Capture))
                  ' A move after the click paints nothing.
                  Invoke(l_Img, GetType(Control), "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, l_Img.Width \ 2, l_Img.Height \ 2, 0))
                  Using l_Flat As Bitmap = l_Img.GetEntireImageFlatView()

@@ -160,14 +160,15 @@ Partial Public Class CtlPPPImager
 
     ''' <summary>
     ''' Mono moves the focus before it raises a press, and the program's LostFocus handlers run DoEvents, which can
-    ''' handle the press's release first: that release is kept and handled after the press.
+    ''' handle the press's release first: that release is kept and handled after the press, and the mouse that the press
+    ''' captured is let go.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
         If m.Msg <> &H201 AndAlso m.Msg <> &H204 Then MyBase.WndProc(m) : Return
         l_Pressing = True : l_EarlyRelease = Nothing
         MyBase.WndProc(m)
         l_Pressing = False
-        If l_EarlyRelease IsNot Nothing Then OnMouseUp(l_EarlyRelease)
+        If l_EarlyRelease IsNot Nothing Then OnMouseUp(l_EarlyRelease) : Capture = False
     End Sub
 
     Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)

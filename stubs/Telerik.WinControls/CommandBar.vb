@@ -804,6 +804,7 @@ Namespace Telerik.WinControls.UI
 
         Private m_Items As RadItemCollection
         Private m_ArrowPressed As Boolean
+        Private m_ClosedByArrow As Boolean
 
         Public ReadOnly Property ArrowPart As New RadCommandBarArrowButton
         Public Property BackColor2 As Color
@@ -815,6 +816,13 @@ Namespace Telerik.WinControls.UI
         Public Sub New()
             DisplayStyle = ToolStripItemDisplayStyle.Image
             m_Items = New RadItemCollection(DropDownItems)
+            AddHandler DropDown.Closed, AddressOf DropDown_Closed
+        End Sub
+
+        ''' <summary>Mono closes the open drop-down on a press outside it before the press reaches the item: a press on the arrow is noted.</summary>
+        Private Sub DropDown_Closed(ByVal sender As Object, ByVal e As ToolStripDropDownClosedEventArgs)
+            Dim l_Pt As Point = If(Owner Is Nothing, Point.Empty, Owner.PointToClient(Control.MousePosition))
+            m_ClosedByArrow = e.CloseReason = ToolStripDropDownCloseReason.AppClicked AndAlso MyBase.Bounds.Contains(l_Pt) AndAlso l_Pt.X >= MyBase.Bounds.Right - DropDownButtonWidth
         End Sub
 
         Public ReadOnly Property Items As RadItemCollection
@@ -857,8 +865,8 @@ Namespace Telerik.WinControls.UI
                 m_ArrowPressed = False
                 MyBase.OnMouseDown(e)
             Else
-                If DropDown.Visible Then HideDropDown() Else ShowDropDown()
-                m_ArrowPressed = True
+                If DropDown.Visible Then HideDropDown() Else If Not m_ClosedByArrow Then ShowDropDown()
+                m_ArrowPressed = True : m_ClosedByArrow = False
             End If
         End Sub
 

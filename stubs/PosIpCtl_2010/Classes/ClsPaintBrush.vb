@@ -132,6 +132,8 @@ Public Class ClsPaintBrush
                 l_G.DrawImage(TipFromBitmap(l_SourceBitmap, l_Color), New Rectangle(0, 0, l_Wi, l_He))
             Else
                 Dim l_Solid As Color = Color.FromArgb(255, l_Color)
+                ' Mono fills a path one pixel wider and higher than it is: half of it on each side.
+                l_G.TranslateTransform(-0.5F, -0.5F)
                 Dim l_Outline As Single = Math.Max(1, ShapeOutlineW)
                 Using l_Path As GraphicsPath = MdlPaths.GetShapePath(ShapeLibrary, ShapeID, New RectangleF(l_Outline / 2, l_Outline / 2, l_Wi - l_Outline, l_He - l_Outline)),
                       l_Brush As New SolidBrush(l_Solid), l_Pen As New Pen(l_Solid, l_Outline)
@@ -156,6 +158,8 @@ Public Class ClsPaintBrush
                 End Using
             End If
         End Using
+        ' A path of no size draws nothing: a one-pixel tip is the pixel at its middle, whatever its shape.
+        If l_Wi = 1 AndAlso l_He = 1 AndAlso l_SourceBitmap Is Nothing Then l_Bmp.SetPixel(l_Bmp.Width \ 2, l_Bmp.Height \ 2, Color.FromArgb(255, l_Color))
         Dim l_Shape As Bitmap = FinishAlpha(l_Bmp, l_Alpha)
         For Each l_Tip As Bitmap In {l_Bmp, l_Shape}
             If l_FlipH Then l_Tip.RotateFlip(RotateFlipType.RotateNoneFlipX)

@@ -33,7 +33,6 @@ Public Class CtlPosPopupCombSlider
     Public Property SpcCount As Integer
     Public Property StableValueTimeInterval As Integer = 100
     Public Property Symmetrical As Boolean
-    Public Property TextBoxReadOnly As Boolean
     Public Property TextBoxScale As Single
     Public Property TextBoxVisible As Boolean = True
     Public Property TextDivSize As Integer
@@ -50,6 +49,15 @@ Public Class CtlPosPopupCombSlider
         Set(ByVal value As String)
             LblCaption.Text = value
             LblCaption.Visible = (value <> "")
+        End Set
+    End Property
+
+    Public Property TextBoxReadOnly As Boolean
+        Get
+            Return TxtValue.ReadOnly
+        End Get
+        Set(ByVal value As Boolean)
+            TxtValue.ReadOnly = value
         End Set
     End Property
 

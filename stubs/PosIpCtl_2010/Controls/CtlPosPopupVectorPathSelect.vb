@@ -118,6 +118,13 @@ Public Class CtlPosPopupVectorPathSelect
         ControlPaint.DrawBorder3D(e.Graphics, Me.ClientRectangle, If(l_Checked, Border3DStyle.SunkenOuter, Border3DStyle.RaisedInner))
     End Sub
 
+    ' Mono captures the mouse for a press once the press has moved the focus. When the release was handled meanwhile (the
+    ' program's LostFocus handlers run DoEvents), the picker lets go of the mouse.
+    Protected Overrides Sub OnMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
+        MyBase.OnMouseDown(e)
+        If Control.MouseButtons = MouseButtons.None Then Capture = False
+    End Sub
+
     Protected Overrides Sub OnClick(ByVal e As System.EventArgs)
         MyBase.OnClick(e)
         l_Popup.ShowAt(Me, CtlPosPopup.ePlacement.BottomLeftOfAnchor)
