@@ -113,6 +113,27 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub PolygonClicksCloseOnARightClickAndUndoTakesTheLastPointOff()
+        OnUI(Sub()
+                 Dim l_Main As FrmMain = Nothing
+                 Dim l_Img As CtlPPPImager = Start(l_Main)
+                 l_Main.TSBtnManualSelections_Polygon.PerformClick()
+                 Dim l_Steps As Integer = l_Img.HistoryStepsNames.Length
+                 For Each l_Pt As Point In {New Point(20, 20), New Point(100, 20), New Point(100, 70), New Point(20, 70), New Point(115, 85)}
+                     Drag(l_Img, l_Pt)
+                 Next
+                 Assert.False(l_Img.SelectedArea)
+                 ' Ctrl+Z takes the stray fifth point off; the right click selects the rectangle of the other four.
+                 l_Main.MenuUndo.PerformClick()
+                 Drag(MouseButtons.Right, l_Img, New Point(60, 45))
+                 Assert.Equal(l_Steps + 1, l_Img.HistoryStepsNames.Length)
+                 l_Main.MenuCropSelection.PerformClick()
+                 Assert.InRange(l_Img.ActiveFrameWidthPx, 79, 82)
+                 Assert.InRange(l_Img.ActiveFrameHeightPx, 49, 52)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FloodFillSamplerAndCropWork()
         OnUI(Sub()
                  Dim l_Main As FrmMain = Nothing

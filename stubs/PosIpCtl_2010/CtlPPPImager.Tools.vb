@@ -51,6 +51,8 @@ Partial Public Class CtlPPPImager
     Private l_TextPathEdit As Boolean
     Private l_Pressing As Boolean
     Private l_EarlyRelease As MouseEventArgs
+    ''' <summary>The points clicked so far with the polygon tool; a right click closes the area.</summary>
+    Private l_PolyPts As New List(Of Point)
 
 #Region "Tool families"
     Private Shared Function FamilyOf(ByVal l_Tool As EditingToolType) As ToolFamily
@@ -128,6 +130,14 @@ Partial Public Class CtlPPPImager
                 End If
                 Return
         End Select
+        ' A right click closes the area clicked with the polygon tool.
+        If e.Button = MouseButtons.Right AndAlso l_PolyPts.Count > 0 Then
+            Dim l_Pts As New List(Of Point)(l_PolyPts)
+            l_PolyPts.Clear()
+            SelectPolygon(l_Pts)
+            Invalidate()
+            Return
+        End If
         If e.Button = MouseButtons.Right AndAlso Not {ToolFamily.Paint, ToolFamily.FloodFill, ToolFamily.MagicFill, ToolFamily.Clone}.Contains(l_Family) Then
             RaiseEvent PopupContextMenuGeneral(PointToScreen(e.Location), If(SelectedArea, PopupMenuType.SelectionMenu, PopupMenuType.GeneralMenu))
             Return
@@ -383,7 +393,7 @@ Partial Public Class CtlPPPImager
         Dim l_Rect As Rectangle = l_DragRect
         Dim l_Moved As Boolean = l_Rect.Width > 1 OrElse l_Rect.Height > 1
         Dim l_InSelection As Boolean = l_SelMask IsNot Nothing AndAlso New Rectangle(0, 0, l_W, l_H).Contains(l_DragStart) AndAlso l_SelMask(l_DragStart.Y * l_W + l_DragStart.X) >= 128
-        If l_Moved AndAlso l_InSelection AndAlso ModifierKeys = Keys.None AndAlso (l_Family = ToolFamily.SelectArea OrElse l_Family = ToolFamily.SelectPath) AndAlso If(l_Family = ToolFamily.SelectArea, Tool_StandardSelection_Propetries.SelectionMode, Tool_CustomAreaSelection_Propetries.SelectionMode) = SelectAreaMode.ByKeyBoard Then MoveSelection(l_Pt.X - l_DragStart.X, l_Pt.Y - l_DragStart.Y) : Return
+        If l_Moved AndAlso l_InSelection AndAlso l_PolyPts.Count = 0 AndAlso ModifierKeys = Keys.None AndAlso (l_Family = ToolFamily.SelectArea OrElse l_Family = ToolFamily.SelectPath) AndAlso If(l_Family = ToolFamily.SelectArea, Tool_StandardSelection_Propetries.SelectionMode, Tool_CustomAreaSelection_Propetries.SelectionMode) = SelectAreaMode.ByKeyBoard Then MoveSelection(l_Pt.X - l_DragStart.X, l_Pt.Y - l_DragStart.Y) : Return
         Select Case l_Family
             Case ToolFamily.Move
                 If l_Moved Then MoveActiveLayer(l_Pt.X - l_DragStart.X, l_Pt.Y - l_DragStart.Y)
@@ -398,11 +408,9 @@ Partial Public Class CtlPPPImager
                     End Using
                 End With
             Case ToolFamily.SelectPath
-                If l_StrokePts.Count < 3 Then SelectNoneArea(True, True) : Return
-                Using l_Path As New GraphicsPath
-                    l_Path.AddPolygon(l_StrokePts.ToArray())
-                    ApplySelection("Select Area", PathToMask(l_Path), Tool_CustomAreaSelection_Propetries.SelectionMode, Tool_CustomAreaSelection_Propetries.SelectionFeatherLevel)
-                End Using
+                ' The polygon tool adds the click (or the drag's points) to its area.
+                If l_ActiveTool = EditingToolType.CustomAreaSelection Then l_PolyPts.AddRange(l_StrokePts) : Return
+                SelectPolygon(l_StrokePts)
             Case ToolFamily.MagicWand, ToolFamily.SuperWand, ToolFamily.FloodFill, ToolFamily.MagicFill
                 If l_Pt.X < 0 OrElse l_Pt.Y < 0 OrElse l_Pt.X >= l_W OrElse l_Pt.Y >= l_H Then Return
                 Dim l_Props As MagicWandSelectionToolProperties = Tool_MagicWandSelection_Propetries
@@ -440,11 +448,20 @@ Partial Public Class CtlPPPImager
         End Select
     End Sub
 
-    ''' <summary>Replaces, adds to (Shift or Add) or takes from (Alt or Sub) the selection; a feather level softens the new area's edge.</summary>
+    ''' <summary>The polygon of the points, selected through the custom-area tool's mode and feather; fewer than three points select nothing.</summary>
+    Private Sub SelectPolygon(ByVal l_Pts As List(Of Point))
+        If l_Pts.Count < 3 Then SelectNoneArea(True, True) : Return
+        Using l_Path As New GraphicsPath
+            l_Path.AddPolygon(l_Pts.ToArray())
+            ApplySelection("Select Area", PathToMask(l_Path), Tool_CustomAreaSelection_Propetries.SelectionMode, Tool_CustomAreaSelection_Propetries.SelectionFeatherLevel)
+        End Using
+    End Sub
+
+    ''' <summary>Replaces, adds to (Shift or Add) or takes from (Ctrl, Alt or Sub) the selection; a feather level softens the new area's edge.</summary>
     Private Sub ApplySelection(ByVal l_Description As String, ByVal l_New As Byte(), ByVal l_Mode As SelectAreaMode, ByVal l_Feather As Integer)
         If l_Feather > 0 Then l_New = FeatherMask(l_New, Math.Min(100, l_Feather))
         If (ModifierKeys And Keys.Shift) <> 0 Then l_Mode = SelectAreaMode.Add
-        If (ModifierKeys And Keys.Alt) <> 0 Then l_Mode = SelectAreaMode.Sub
+        If (ModifierKeys And (Keys.Control Or Keys.Alt)) <> 0 Then l_Mode = SelectAreaMode.Sub
         If l_SelMask IsNot Nothing AndAlso l_Mode <> SelectAreaMode.ByKeyBoard Then
             For i As Integer = 0 To l_New.Length - 1
                 l_New(i) = If(l_Mode = SelectAreaMode.Add, Math.Max(l_New(i), l_SelMask(i)), Math.Min(l_SelMask(i), CByte(255 - l_New(i))))

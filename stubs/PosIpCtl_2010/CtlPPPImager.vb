@@ -455,6 +455,8 @@ Partial Public Class CtlPPPImager
     End Property
 
     Public Sub HistoryUndo(ByVal l_RefreshView As Boolean)
+        ' While the polygon tool has points, Undo takes the last one off.
+        If l_PolyPts.Count > 0 Then l_PolyPts.RemoveAt(l_PolyPts.Count - 1) : Invalidate() : Return
         MoveHistory(l_Undo, l_Redo)
     End Sub
 
@@ -599,6 +601,13 @@ Partial Public Class CtlPPPImager
                 g.DrawRectangle(l_Pen, l_O.X + l_DragRect.X * l_Scale, l_O.Y + l_DragRect.Y * l_Scale, l_DragRect.Width * l_Scale, l_DragRect.Height * l_Scale)
             End Using
         End If
+        If l_PolyPts.Count > 0 Then
+            ' The polygon tool's points so far, joined.
+            Dim l_Pts() As PointF = l_PolyPts.Select(Function(p) New PointF(l_O.X + (p.X + 0.5F) * l_Scale, l_O.Y + (p.Y + 0.5F) * l_Scale)).ToArray()
+            Using l_Pen As New Pen(Color.Red) With {.DashStyle = DashStyle.Dot}
+                If l_Pts.Length = 1 Then g.DrawRectangle(l_Pen, l_Pts(0).X - 2, l_Pts(0).Y - 2, 4, 4) Else g.DrawLines(l_Pen, l_Pts)
+            End Using
+        End If
     End Sub
 
     ''' <summary>Top and left rulers over the view, marked in Units (pixels, inches or centimetres at the image's DPI).</summary>
@@ -676,6 +685,7 @@ Partial Public Class CtlPPPImager
             Return l_ActiveTool
         End Get
         Set(value As EditingToolType)
+            If value <> l_ActiveTool Then l_PolyPts.Clear()
             l_ActiveTool = value
             If IsCropTool(value) AndAlso l_CropRect.IsEmpty Then InitCropRect(False)
             Cursor = If(value = EditingToolType.None OrElse value = EditingToolType.Transform, Cursors.Default, Cursors.Cross)
