@@ -123,6 +123,8 @@ Public Class ToolsTests
                      Drag(l_Img, l_Pt)
                  Next
                  Assert.False(l_Img.SelectedArea)
+                 ' The new image has nothing to undo, but its pending points can be undone.
+                 Assert.True(l_Main.MenuUndo.Enabled AndAlso l_Main.TSBtnUndo.Enabled)
                  ' Ctrl+Z takes the stray fifth point off; the right click selects the rectangle of the other four.
                  l_Main.MenuUndo.PerformClick()
                  Drag(MouseButtons.Right, l_Img, New Point(60, 45))
@@ -460,7 +462,17 @@ Public Class ToolsTests
                  l_Main.TSBtnPenBrush.PerformClick()
                  Drag(l_Img, New Point(65, 80), New Point(115, 80))
                  Assert.Equal(Color.Blue.ToArgb(), Pixel(l_Img, 90, 80).ToArgb())
+                 ' A wet-edge stroke keeps its dab's lighter inside; only its outer edge is full strength.
                  l_Main.TSBtnPaintBrushesGeo.PerformClick()
+                 l_Type("20", "0")
+                 l_Main.TSBtnPaintBrushShapeCirc.PerformClick()
+                 l_Main.TSBtnPaintBrushEffectWetEdge.PerformClick()
+                 Drag(l_Img, New Point(15, 15))
+                 Drag(l_Img, New Point(45, 15), New Point(110, 15))
+                 Assert.NotEqual(Color.Blue.ToArgb(), Pixel(l_Img, 75, 15).ToArgb())
+                 Assert.Equal(Pixel(l_Img, 15, 15).ToArgb(), Pixel(l_Img, 75, 15).ToArgb())
+                 Assert.Equal(1, Enumerable.Range(0, 15).Count(Function(y) Pixel(l_Img, 75, y).R < Pixel(l_Img, 75, 15).R))
+                 l_Main.TSBtnPaintBrushDefaultBrushEffect.PerformClick()
              End Sub)
     End Sub
 

@@ -136,6 +136,7 @@ Partial Public Class CtlPPPImager
             l_PolyPts.Clear()
             SelectPolygon(l_Pts)
             Invalidate()
+            RaiseHistoryButtons()
             Return
         End If
         If e.Button = MouseButtons.Right AndAlso Not {ToolFamily.Paint, ToolFamily.FloodFill, ToolFamily.MagicFill, ToolFamily.Clone}.Contains(l_Family) Then
@@ -275,7 +276,7 @@ Partial Public Class CtlPPPImager
         For y As Integer = l_Area.Top To l_Area.Bottom - 1
             For x As Integer = l_Area.Left To l_Area.Right - 1
                 Dim i As Integer = y * l_W + x
-                Dim a As Double = l_StrokeCover(i) / 255
+                Dim a As Double = StrokeCoverAt(x, y) / 255
                 If l_StrokeTexture IsNot Nothing Then a *= Lum(l_StrokeTexture.GetPixel(x Mod l_StrokeTexture.Width, y Mod l_StrokeTexture.Height)) / 255
                 Dim s As Color = Color.FromArgb(l_StrokeSrcPx(i))
                 Dim l_Under As Double = s.A / 255 * (1 - a), l_Out As Double = a + l_Under
@@ -285,6 +286,22 @@ Partial Public Class CtlPPPImager
         Next
         ActiveLayer.Bmp.UnlockBits(l_Data)
     End Sub
+
+    ''' <summary>
+    ''' The stroke's cover at a pixel. A wet-edge stroke is its tip's inside strength but along its outer edge
+    ''' (a pixel beside one lighter than the inside), so the rims of the stamps inside the stroke don't show.
+    ''' </summary>
+    Private Function StrokeCoverAt(ByVal x As Integer, ByVal y As Integer) As Integer
+        Dim l_Inside As Integer = l_StrokeBrush.TipInside
+        StrokeCoverAt = l_StrokeCover(y * l_W + x)
+        If StrokeCoverAt <= l_Inside Then Return StrokeCoverAt
+        For ny As Integer = Math.Max(0, y - 1) To Math.Min(l_H - 1, y + 1)
+            For nx As Integer = Math.Max(0, x - 1) To Math.Min(l_W - 1, x + 1)
+                If l_StrokeCover(ny * l_W + nx) < l_Inside Then Return StrokeCoverAt
+            Next
+        Next
+        Return l_Inside
+    End Function
 
     ''' <summary>Finishes a stroke: the tool's effect is applied under the stroke area.</summary>
     Private Sub EndStroke(ByVal l_Family As ToolFamily)
@@ -409,7 +426,7 @@ Partial Public Class CtlPPPImager
                 End With
             Case ToolFamily.SelectPath
                 ' The polygon tool adds the click (or the drag's points) to its area.
-                If l_ActiveTool = EditingToolType.CustomAreaSelection Then l_PolyPts.AddRange(l_StrokePts) : Return
+                If l_ActiveTool = EditingToolType.CustomAreaSelection Then l_PolyPts.AddRange(l_StrokePts) : RaiseHistoryButtons() : Return
                 SelectPolygon(l_StrokePts)
             Case ToolFamily.MagicWand, ToolFamily.SuperWand, ToolFamily.FloodFill, ToolFamily.MagicFill
                 If l_Pt.X < 0 OrElse l_Pt.Y < 0 OrElse l_Pt.X >= l_W OrElse l_Pt.Y >= l_H Then Return

@@ -422,7 +422,8 @@ Partial Public Class CtlPPPImager
     End Sub
 
     Private Sub RaiseHistoryButtons()
-        RaiseEvent RefreshUndoRedoButtons(l_Undo.Count > 0, l_Redo.Count > 0, If(l_Undo.Count > 0, l_Undo(l_Undo.Count - 1).Description, ""), If(l_Redo.Count > 0, l_Redo(l_Redo.Count - 1).Description, ""))
+        ' Pending polygon points can be undone one by one.
+        RaiseEvent RefreshUndoRedoButtons(l_Undo.Count > 0 OrElse l_PolyPts.Count > 0, l_Redo.Count > 0, If(l_Undo.Count > 0, l_Undo(l_Undo.Count - 1).Description, ""), If(l_Redo.Count > 0, l_Redo(l_Redo.Count - 1).Description, ""))
     End Sub
 
     Private Sub MoveHistory(ByVal l_From As List(Of HistoryStep), ByVal l_To As List(Of HistoryStep))
@@ -456,7 +457,7 @@ Partial Public Class CtlPPPImager
 
     Public Sub HistoryUndo(ByVal l_RefreshView As Boolean)
         ' While the polygon tool has points, Undo takes the last one off.
-        If l_PolyPts.Count > 0 Then l_PolyPts.RemoveAt(l_PolyPts.Count - 1) : Invalidate() : Return
+        If l_PolyPts.Count > 0 Then l_PolyPts.RemoveAt(l_PolyPts.Count - 1) : Invalidate() : RaiseHistoryButtons() : Return
         MoveHistory(l_Undo, l_Redo)
     End Sub
 
@@ -685,7 +686,7 @@ Partial Public Class CtlPPPImager
             Return l_ActiveTool
         End Get
         Set(value As EditingToolType)
-            If value <> l_ActiveTool Then l_PolyPts.Clear()
+            If value <> l_ActiveTool AndAlso l_PolyPts.Count > 0 Then l_PolyPts.Clear() : RaiseHistoryButtons()
             l_ActiveTool = value
             If IsCropTool(value) AndAlso l_CropRect.IsEmpty Then InitCropRect(False)
             Cursor = If(value = EditingToolType.None OrElse value = EditingToolType.Transform, Cursors.Default, Cursors.Cross)

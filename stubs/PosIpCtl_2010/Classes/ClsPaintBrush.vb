@@ -30,6 +30,9 @@ Public Class ClsPaintBrush
     ''' <summary>The same tip without the canvas texture: a stroke lays this tip, and the texture where it lands on the canvas.</summary>
     Friend TipShape As Bitmap
 
+    ''' <summary>The most of TipShape a stroke keeps inside its outer edge: a wet-edge tip's inside, else 255.</summary>
+    Friend TipInside As Integer = 255
+
     Private l_SourceBitmap As Bitmap
     Private l_FlipH As Boolean
     Private l_FlipV As Boolean
@@ -117,6 +120,7 @@ Public Class ClsPaintBrush
                                           ByVal l_Reserved1 As Boolean, ByVal l_Reserved2 As Boolean)
         Dim l_Wi As Integer = Math.Max(1, Math.Min(MaxBrushWiHe, CInt(Width))), l_He As Integer = Math.Max(1, Math.Min(MaxBrushWiHe, CInt(Height)))
         Dim l_Color As Color = IIf(FillStyle Is Nothing, Color.Black, FillStyle.PaintColor)
+        Dim l_WetAlpha As Integer = 255
         Dim l_Alpha As Double = l_Color.A / 255 * Math.Max(0, Math.Min(100, FillOpacity)) / 100 * Math.Max(0, Math.Min(100, Density)) / 100
         ' The tip bitmap holds the whole turned shape.
         Dim l_Turn As Double = Angle * Math.PI / 180
@@ -143,7 +147,8 @@ Public Class ClsPaintBrush
                             l_G.DrawPath(l_Pen, l_Path)
                         Case PaintBrushEffect.WetPaint
                             ' A lighter inside with a full-strength rim, as wet paint dries.
-                            Using l_WetBrush As New SolidBrush(Color.FromArgb(CInt(255 * (1 - Math.Min(90, AdditionalEddectLevel1) / 100)), l_Solid))
+                            l_WetAlpha = CInt(255 * (1 - Math.Min(90, AdditionalEddectLevel1) / 100))
+                            Using l_WetBrush As New SolidBrush(Color.FromArgb(l_WetAlpha, l_Solid))
                                 l_G.FillPath(l_WetBrush, l_Path)
                             End Using
                             l_G.DrawPath(l_Pen, l_Path)
@@ -167,6 +172,7 @@ Public Class ClsPaintBrush
         Next
         InnerBuffer = l_Bmp
         TipShape = l_Shape
+        TipInside = CInt(Math.Min(255, l_WetAlpha * l_Alpha))
     End Sub
 
     ''' <summary>
@@ -269,7 +275,7 @@ Public Class ClsPaintBrush
     Public Overloads Sub CloneTo(ByRef l_Target As ClsPaintBrush, Optional ByVal l_WithStyle As Boolean = True, Optional ByVal l_WithTexture As Boolean = True,
                                  Optional ByVal l_WithDynamics As Boolean = True, Optional ByVal l_WithTip As Boolean = True)
         If l_Target Is Nothing Then l_Target = New ClsPaintBrush
-        Dim l_Keep() As Object = {l_Target.FillStyle, l_Target.CanvasTexture, l_Target.BrushDynamicProperties, l_Target.InnerBuffer, l_Target.TipShape}
+        Dim l_Keep() As Object = {l_Target.FillStyle, l_Target.CanvasTexture, l_Target.BrushDynamicProperties, l_Target.InnerBuffer, l_Target.TipShape, l_Target.TipInside}
         Dim l_Base As Cls2010VectorialObject = l_Target
         MyBase.CloneTo(l_Base)
         For Each l_Field As FieldInfo In GetType(ClsPaintBrush).GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
@@ -282,7 +288,7 @@ Public Class ClsPaintBrush
         If l_WithDynamics Then BrushDynamicProperties.CloneTo(l_Target.BrushDynamicProperties)
         l_Target.BrushRefinerParam1 = BrushRefinerParam1.Clone()
         l_Target.InnerBuffer = IIf(l_WithTip, If(InnerBuffer Is Nothing, Nothing, CType(InnerBuffer.Clone(), Bitmap)), l_Keep(3))
-        If Not l_WithTip Then l_Target.TipShape = l_Keep(4)
+        If Not l_WithTip Then l_Target.TipShape = l_Keep(4) : l_Target.TipInside = l_Keep(5)
     End Sub
 
     ''' <summary>
