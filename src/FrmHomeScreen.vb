@@ -21,7 +21,9 @@ Public Class FrmHomeScreen
             ' Removes the current browser, assumed to be the form's only control. BringToFront
             ' below moves the new browser to Controls(0), which AfterLoadViewSettings and the
             ' clear-recent handler read instead of the WebBrowser1 field.
+            Dim L_OldCtl As Control = Me.Controls(0)
             Me.Controls.RemoveAt(0)
+            If L_OldCtl IsNot WebBrowser1 Then L_OldCtl.Dispose()
             Me.Controls.Add(N_WebBrowser)
             N_WebBrowser.Width = 800
             N_WebBrowser.Height = 800
@@ -36,6 +38,7 @@ Public Class FrmHomeScreen
             End While
             AddHandler N_WebBrowser.Navigating, AddressOf WebBrowser1_Navigating
             AddHandler N_WebBrowser.DocumentCompleted, AddressOf WebBrowser1_DocumentCompleted
+            AfterLoadViewSettings()
         End If
     End Sub
 
@@ -160,6 +163,8 @@ Public Class FrmHomeScreen
                 l_AppendFileFormat = PosIpCtl_2010.MdlMain.AppDataRoot & "\" & FileSystem.GetName(l_FilePath)
                 l_AppendFileFormat = Replace(l_AppendFileFormat, ".fpos", ".jpg")
                 If Not L_AppCtl.PrviewImageBmp Is Nothing Then L_AppCtl.PrviewImageBmp.Save(l_AppendFileFormat, Drawing.Imaging.ImageFormat.Jpeg)
+                If Not L_AppCtl.PrviewImageBmp Is Nothing Then L_AppCtl.PrviewImageBmp.Dispose()
+                L_AppCtl.Dispose()
                 L_AppCtl = Nothing
                 ' The path follows the prefix directly. The Navigating handler strips the
                 ' prefix to get the path back.
