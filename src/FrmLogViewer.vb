@@ -1,8 +1,8 @@
 Public Class FrmLogViewer
 
     Private Sub BtnCopyToClipboard_Click(sender As System.Object, e As System.EventArgs) Handles BtnCopyToClipboard.Click
-        ' Clipboard.SetText throws when TxtLogInfo holds no text.
-        Clipboard.SetText(TxtLogInfo.Text)
+        ' Clipboard.SetText throws on empty text, so an empty log copies nothing.
+        If Not String.IsNullOrEmpty(TxtLogInfo.Text) Then Clipboard.SetText(TxtLogInfo.Text)
     End Sub
 
 End Class
