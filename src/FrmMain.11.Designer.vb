@@ -606,7 +606,7 @@ Partial Class FrmMain
         Me.MenuSupportForum.AccessibleDescription = "&Support & Information..."
         Me.MenuSupportForum.AccessibleName = "&Support & Information..."
         Me.MenuSupportForum.Name = "MenuSupportForum"
-        Me.MenuSupportForum.Text = "&Support & Information..."
+        Me.MenuSupportForum.Text = "&Support && Information..."
         Me.MenuSupportForum.Visibility = Telerik.WinControls.ElementVisibility.Visible
         '
         'MenuHomePage
@@ -993,7 +993,7 @@ Partial Class FrmMain
         Me.MenuPUGroupObjects.AccessibleDescription = "Group Selected Layers & Objects"
         Me.MenuPUGroupObjects.AccessibleName = "Group Selected Layers & Objects"
         Me.MenuPUGroupObjects.Name = "MenuPUGroupObjects"
-        Me.MenuPUGroupObjects.Text = "Group Selected Layers & Objects"
+        Me.MenuPUGroupObjects.Text = "Group Selected Layers && Objects"
         Me.MenuPUGroupObjects.Visibility = Telerik.WinControls.ElementVisibility.Visible
         '
         'MenuPUUngroupObjects

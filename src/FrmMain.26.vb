@@ -616,7 +616,7 @@ Partial Public Class FrmMain
 		MenuBlackandWhitePhotograph.AccessibleDescription = "&Black & White Photograph..."
 		MenuBlackandWhitePhotograph.AccessibleName = "&Black & White Photograph..."
 		MenuBlackandWhitePhotograph.Name = "MenuBlackandWhitePhotograph"
-		MenuBlackandWhitePhotograph.Text = "&Black & White Photograph..."
+		MenuBlackandWhitePhotograph.Text = "&Black && White Photograph..."
 		MenuBlackandWhitePhotograph.Visibility = Telerik.WinControls.ElementVisibility.Visible
 		MenuSepia.AccessibleDescription = "S&epia..."
 		MenuSepia.AccessibleName = "S&epia..."
