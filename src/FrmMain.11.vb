@@ -172,6 +172,14 @@ Partial Public Class FrmMain
     ''' </summary>
     Dim IdlBfr_VOBJPaintBrush As ClsPaintBrush
     Dim IdlBfr_VOBJBackPaintBrush As ClsPaintBrush
+    Dim IdlBfr_PreMarkerBlendMode As VObj_BlendMode?
+
+    Private Sub RestorePreMarkerBlendMode()
+        If IdlBfr_PreMarkerBlendMode.HasValue AndAlso DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).BlendMode = VObj_BlendMode.Darken Then
+            DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).BlendMode = IdlBfr_PreMarkerBlendMode.Value
+        End If
+        IdlBfr_PreMarkerBlendMode = Nothing
+    End Sub
 
 #Region "    PAINT BRUSHES"
 
@@ -194,6 +202,7 @@ Partial Public Class FrmMain
         ' IdlBfr_VOBJPaintBrush must already exist and be a Cls2010VectorialObject. Nothing here
         ' assigns it, and a Nothing or other-typed brush makes this line throw.
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).CreateVShape(50, 50, 1, 100, 0, 100, 100, 1, PosIpCtl_2010.ShapeDrawStyle.Both, MdlPaths.pathType.rectangle, "3")
+        RestorePreMarkerBlendMode()
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).Tag1 = "VectorialShapeBrush"
         IdlBfr_VOBJPaintBrush.BrushDynamicProperties.DynamicsEnabled = False
         IdlBfr_VOBJPaintBrush.BrushIntervalMode = PaintBrushIntervalsMode.Straight
@@ -213,6 +222,7 @@ Partial Public Class FrmMain
     Private Sub TSBtnPaintAirBrush_Click(sender As Object, e As EventArgs) Handles TSBtnPaintAirBrush.Click
 
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).CreateVShape(10, 10, 1, 100, 60, 50, 100, 1, PosIpCtl_2010.ShapeDrawStyle.Both, MdlPaths.pathType.rectangle, "3")
+        RestorePreMarkerBlendMode()
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).Tag1 = "VectorialShapeBrush"
         IdlBfr_VOBJPaintBrush.BrushDynamicProperties.DynamicsEnabled = False
         IdlBfr_VOBJPaintBrush.BrushIntervalMode = PaintBrushIntervalsMode.Straight
@@ -230,6 +240,7 @@ Partial Public Class FrmMain
     Private Sub TSBtnSprayBrush_Click(sender As Object, e As EventArgs) Handles TSBtnSprayBrush.Click
 
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).CreateVShape(40, 40, 1, 1, 20, 50, 100, 1, PosIpCtl_2010.ShapeDrawStyle.Both, MdlPaths.pathType.rectangle, "3")
+        RestorePreMarkerBlendMode()
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).Tag1 = "VectorialShapeBrush"
         IdlBfr_VOBJPaintBrush.BrushDynamicProperties.DynamicsEnabled = False
         IdlBfr_VOBJPaintBrush.BrushIntervalMode = PaintBrushIntervalsMode.Straight
@@ -251,7 +262,9 @@ Partial Public Class FrmMain
         IdlBfr_VOBJPaintBrush.BrushDynamicProperties.DynamicsEnabled = False
         IdlBfr_VOBJPaintBrush.BrushIntervalMode = PaintBrushIntervalsMode.Straight
         ' Darken is set before the clone so the back brush blends the same way. The other presets
-        ' never set BlendMode, so a blend mode left by an earlier preset stays on the brush.
+        ' put back the blend mode the brush had before Marker was chosen, unless another one was
+        ' picked since.
+        If DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).BlendMode <> VObj_BlendMode.Darken Then IdlBfr_PreMarkerBlendMode = DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).BlendMode
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).BlendMode = VObj_BlendMode.Darken
         IdlBfr_VOBJPaintBrush.CloneTo(IdlBfr_VOBJBackPaintBrush, True, True, True, True)
 
@@ -267,6 +280,7 @@ Partial Public Class FrmMain
     Private Sub TSBtnChalkBrush_Click(sender As Object, e As EventArgs) Handles TSBtnChalkBrush.Click
 
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).CreateVShape(20, 20, 1, 30, 0, 40, 100, 1, PosIpCtl_2010.ShapeDrawStyle.Both, MdlPaths.pathType.rectangle, "3")
+        RestorePreMarkerBlendMode()
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).Tag1 = "VectorialShapeBrush"
         IdlBfr_VOBJPaintBrush.BrushDynamicProperties.DynamicsEnabled = False
         IdlBfr_VOBJPaintBrush.BrushIntervalMode = PaintBrushIntervalsMode.Straight
@@ -284,6 +298,7 @@ Partial Public Class FrmMain
     Private Sub TSBtnPencilBrush_Click(sender As Object, e As EventArgs) Handles TSBtnPencilBrush.Click
 
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).CreateVShape(5, 5, 1, 70, 0, 80, 100, 1, PosIpCtl_2010.ShapeDrawStyle.Both, MdlPaths.pathType.rectangle, "3")
+        RestorePreMarkerBlendMode()
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).Tag1 = "VectorialShapeBrush"
         IdlBfr_VOBJPaintBrush.BrushDynamicProperties.DynamicsEnabled = False
         IdlBfr_VOBJPaintBrush.BrushIntervalMode = PaintBrushIntervalsMode.Straight
@@ -301,6 +316,7 @@ Partial Public Class FrmMain
     Private Sub TSBtnPenBrush_Click(sender As Object, e As EventArgs) Handles TSBtnPenBrush.Click
 
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).CreateVShape(3, 3, 1, 100, 0, 100, 100, 1, PosIpCtl_2010.ShapeDrawStyle.Both, MdlPaths.pathType.rectangle, "3")
+        RestorePreMarkerBlendMode()
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).Tag1 = "VectorialShapeBrush"
         IdlBfr_VOBJPaintBrush.BrushDynamicProperties.DynamicsEnabled = False
         IdlBfr_VOBJPaintBrush.BrushIntervalMode = PaintBrushIntervalsMode.Straight
@@ -321,6 +337,7 @@ Partial Public Class FrmMain
         ' This is the only preset here with 0 as its third argument and "0" as its last string;
         ' every other preset passes 1 and "3".
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).CreateVShape(1, 1, 0, 100, 0, 100, 100, 1, PosIpCtl_2010.ShapeDrawStyle.Both, MdlPaths.pathType.rectangle, "0")
+        RestorePreMarkerBlendMode()
         DirectCast(IdlBfr_VOBJPaintBrush, PosIpCtl_2010.Cls2010VectorialObject).Tag1 = "VectorialShapeBrush"
         IdlBfr_VOBJPaintBrush.BrushDynamicProperties.DynamicsEnabled = False
         IdlBfr_VOBJPaintBrush.BrushIntervalMode = PaintBrushIntervalsMode.Straight
