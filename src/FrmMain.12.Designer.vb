@@ -330,7 +330,7 @@ Partial Class FrmMain
         Me.CtlRefinerParam1.ButtonOffset = 1
         Me.CtlRefinerParam1.Caption = ""
         Me.CtlRefinerParam1.ControlViewStyle = PosIpCtl_2010.CtlPosPopupCombSlider.ControlStyle.PopUp
-        Me.CtlRefinerParam1.DefaultValue = CType(140, Single)
+        Me.CtlRefinerParam1.DefaultValue = CType(0, Single)
         Me.CtlRefinerParam1.DropDownButtonImage = CType(resources.GetObject("CtlRefinerParam1.DropDownButtonImage"), System.Drawing.Image)
         Me.CtlRefinerParam1.Location = New System.Drawing.Point(141, 333)
         Me.CtlRefinerParam1.MaxValue = CType(100, Single)
