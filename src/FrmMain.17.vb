@@ -86,6 +86,7 @@ Partial Public Class FrmMain
         ActiveCtlPPPImage.RefreshAllTexts()
     End Sub
     Private Sub CommandBarTextBoxCropSizeAngAngle_KeyUp(sender As Object, e As System.EventArgs) Handles CommandBarTextBoxCropWi.KeyUp, CommandBarTextBoxCropHe.KeyUp, CommandBarTextBoxCropAngle.KeyUp
+        If ActiveCtlPPPImage Is Nothing Then Return
         ' The plain And evaluates all three IsNumeric checks. AndAlso keeps Val from running
         ' unless all three texts are numeric. The angle is held to the same MaxImageWiHe bound as
         ' width and height.
