@@ -286,7 +286,7 @@ Partial Public Class FrmMain
                     ' If no shape button and no path is checked, the library and ID are left as
                     ' they were, so the buffer keeps its previous shape.
                     GetLidAndIDfromShapeTypeToolbarButtonsState(.ShapeLibrary, .ShapeID)
-                    .ShapeDrawStyle = GetDrawStyleFromShapeDrawStyleToolbarButtonsState()
+                    If PropertyToChange = PosIpCtl_2010.ShapeObjectProperyName.ShapePro_DrawStyle Then .ShapeDrawStyle = GetDrawStyleFromShapeDrawStyleToolbarButtonsState()
                     .LineBOTHDashStyleAndCap = CommandBarDropDownShapeOutlineDashStyle.SelectedIndex
                     .LineJoinMode = CommandBarDropDownShapeCorners.SelectedIndex
                     .ShapeOutlineW = CtlShapeOutlineThickness.Value

@@ -163,6 +163,11 @@ Public Class ToolsTests
                  Dim l_Img As CtlPPPImager = Start(l_Main)
                  l_Main.TSBtnCommonShapes.PerformClick()
                  Assert.True(Shown(l_Main.CommandBarStripShapes))
+                 ' A thickness change keeps the draw style picked before it.
+                 l_Main.TSBtnShapeTypeOutlined.PerformClick()
+                 GetType(FrmMain).GetMethod("CtlShapeOutlineThickness_PopupNewValueSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {5.0F})
+                 Assert.Equal(ShapeDrawStyle.Only_Outline, CType(GetType(FrmMain).GetField("IdlBfr_VOBJShapes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Main), Cls2010VectorialObject).ShapeDrawStyle)
+                 l_Main.TSBtnShapeTypeFilledAndOutlined.PerformClick()
                  Drag(l_Img, New Point(5, 5), New Point(30, 25))
                  Assert.Equal(2, l_Img.Layers.Count)
                  Assert.Equal(1, l_Img.SelectedObjectsCount)
