@@ -343,7 +343,7 @@ UnknownSetShape:
                 If ForeBrush.InvertBrush = True Then
                     Dim TempInvBmp As Bitmap = Nothing
                     PosIpCtl_2010.MdlBitmapFunctions.ApplyNegative(MiscBrushBitmap, TempInvBmp, 0, 0, PosIpCtl_2010.VObj_BlendMode.BlendMode_Normal, 255, 1)
-                    If TempInvBmp IsNot Nothing Then MiscBrushBitmap = TempInvBmp
+                    If TempInvBmp IsNot Nothing Then MiscBrushBitmap.Dispose() : MiscBrushBitmap = TempInvBmp
                 End If
 
                 If RefreshMode = RefreshBrushMode.RefreshBothBrushes Or RefreshMode = RefreshBrushMode.RefreshForeBrushONLY Then
@@ -368,7 +368,7 @@ UnknownSetShape:
                     SetBrushFlipBeforeRender(ApplyToBackBrush)
                 End If
 
-
+                MiscBrushBitmap.Dispose()
             End If
         End If
 
