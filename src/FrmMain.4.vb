@@ -161,14 +161,24 @@ Partial Public Class FrmMain
                 Me.RadCommandBarUp.ImageList = Me.ImgLstMenus16px
                 Me.RadCommandLeft.ImageList = Me.ImgLstToolsSetA16px
             Case AppIconsSize.IconsSize_24x24
+                If EditorTheme = ThemeStyle.HighContrast Then
+                    For i = 0 To ImgLstMenus16px.Images.Count - 1
+                        If ImgLstMenus24px.Images.ContainsKey(ImgLstMenus16px.Images.Keys(i).ToString) Then
+                            ImgLstMenus24px.Images(ImgLstMenus24px.Images.IndexOfKey(ImgLstMenus16px.Images.Keys(i).ToString)) = ToolbarGetSizedIcon(ImgLstMenus16px.Images(i))
+                        End If
+                    Next
+                End If
                 Me.RadCommandBarUp.ImageList = Me.ImgLstMenus24px
-                ' Only keys missing from the 24 px tool list are added, each made through
-                ' ToolbarGetSizedIcon from its 16 px twin, so icons already present at 24 px are
-                ' kept and a repeat run adds nothing. Because this runs after the high-contrast
-                ' block, the added icons come from the already adjusted 16 px set.
+                ' Keys missing from the 24 px tool list are added, each made through
+                ' ToolbarGetSizedIcon from its 16 px twin. Icons already present at 24 px are
+                ' kept, except under high contrast, where they are replaced the same way. Because
+                ' this runs after the high-contrast block, these icons come from the already
+                ' adjusted 16 px set.
                 For i = 0 To ImgLstToolsSetA16px.Images.Count - 1
                     If Not ImgLstToolsSetA24px.Images.ContainsKey(ImgLstToolsSetA16px.Images.Keys(i).ToString) Then
                         ImgLstToolsSetA24px.Images.Add(ImgLstToolsSetA16px.Images.Keys(i).ToString, ToolbarGetSizedIcon(ImgLstToolsSetA16px.Images(i)))
+                    ElseIf EditorTheme = ThemeStyle.HighContrast Then
+                        ImgLstToolsSetA24px.Images(ImgLstToolsSetA24px.Images.IndexOfKey(ImgLstToolsSetA16px.Images.Keys(i).ToString)) = ToolbarGetSizedIcon(ImgLstToolsSetA16px.Images(i))
                     End If
 
                 Next
