@@ -90,6 +90,7 @@ Partial Public Class FrmMain
         RadMenuPUPasteAsCurrentObjectsStyleEffects.Enabled = False
         If data.GetDataPresent(DataFormats.Bitmap) Then
             Dim sharedBmp As Bitmap = CType(data.GetData(DataFormats.Bitmap), Bitmap)
+            If sharedBmp IsNot Nothing Then sharedBmp.Dispose()
             If Glbl_CopyHelpBuffer IsNot Nothing Then
                 Select Case Glbl_CopyHelpBuffer.HelperStoredDataType
                     Case CopyHelperDataType.PITBlendedStyle

@@ -65,7 +65,7 @@ Public Module Win32API
             If l_Data.GetDataPresent(DataFormats.Text) Then l_Signature &= "|" & CStr(l_Data.GetData(DataFormats.Text))
             If l_Data.GetDataPresent(DataFormats.Bitmap) Then
                 Dim l_Image As Image = TryCast(l_Data.GetData(DataFormats.Bitmap), Image)
-                If l_Image IsNot Nothing Then l_Signature &= "|" & l_Image.Width & "x" & l_Image.Height
+                If l_Image IsNot Nothing Then l_Signature &= "|" & l_Image.Width & "x" & l_Image.Height : l_Image.Dispose()
             End If
             Return l_Signature
         Catch ex As Exception
