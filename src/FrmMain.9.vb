@@ -321,6 +321,10 @@ Partial Public Class FrmMain
                 SaveSetting(AppGlobalRegEntryKey, "FrmMain", "ResetViewNextRestart", "1")
                 ' These calls remove the whole sections of both forms, not single keys.
                 DeleteSetting(AppGlobalRegEntryKey, "FrmSelectSoftwareInterface")
+            Catch ex As Exception
+
+            End Try
+            Try
                 DeleteSetting(AppGlobalRegEntryKey, "FrmSelectSoftwareTheme")
             Catch ex As Exception
 

@@ -43,9 +43,10 @@ Public Class FrmPPPStarterInterface
 
     Private Sub FrmPPPStarterInterface_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
-        ' The control decides whether closing is cancelled; saving and EndProgram follow in either
-        ' case.
+        ' The control decides whether closing is cancelled; saving and EndProgram follow only when
+        ' it is not.
         e.Cancel = CtlPPPPStarterInterface1.CancelShutDown()
+        If e.Cancel Then Exit Sub
 
         SaveFormSizeAndLocation(Me)
 
@@ -100,6 +101,10 @@ Public Class FrmPPPStarterInterface
                     ' reset still reports done.
                     Try
                         DeleteSetting(AppGlobalRegEntryKey, "FrmSelectSoftwareInterface")
+                    Catch ex As Exception
+
+                    End Try
+                    Try
                         DeleteSetting(AppGlobalRegEntryKey, "FrmSelectSoftwareTheme")
                     Catch ex As Exception
 

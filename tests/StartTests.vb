@@ -120,8 +120,12 @@ Public Class StartTests
                  Assert.False(l_Main.Visible)
                  Assert.True(l_Novice.Visible)
                  Assert.Contains(IO.Path.GetFileName(l_Path), l_Novice.Text)
+                 ' Cancel to the question on a changed image keeps the program and the image.
+                 l_Novice.CtlPPPPStarterInterface1.Controls.OfType(Of PosIpCtl_2010.CtlPPPImager).First.ApplyRasterAction(PosIpCtl_2010.CtlPPPImager.RasterActionType.Negative, True, "Negative", True, Nothing, Nothing, False, 255, 0, 0, 0, 0, 0, 0, PosIpCtl_2010.RasterActionMode.ApplyactionToSelectedLayer, Nothing, True, True, 0, 0, 0, 0)
+                 Answering(DialogResult.Cancel, Sub() l_Novice.Close())
+                 Assert.True(l_Novice.Visible AndAlso Not l_Main.IsDisposed)
                  Dim l_TopBar As Telerik.WinControls.UI.RadCommandBar = l_Novice.CtlPPPPStarterInterface1.Controls.OfType(Of Telerik.WinControls.UI.RadCommandBar).First(Function(b) b IsNot l_Novice.CtlPPPPStarterInterface1.RadCommandBarLeftReference)
-                 l_TopBar.Rows(0).Strips(0).Items("TSBtnProInterface").PerformClick()
+                 Answering(DialogResult.Yes, Sub() l_TopBar.Rows(0).Strips(0).Items("TSBtnProInterface").PerformClick())
                  Assert.True(l_Main.Visible)
                  Assert.False(l_Novice.Visible)
                  Assert.NotNull(WaitForActiveImage(Function(i) i.InEditFilePath = l_Path))
