@@ -155,10 +155,12 @@ Partial Public Class FrmMain
             CommandBarTextBoxPaintBrushAngle.Text = 0
         End If
 
-        ' The boxes are rewritten with the pixel size clamped to 1..MaxBrushWiHe. A value that
-        ' converts below 1 px becomes 1.
-        TSBtnPaintBrushWi.Text = Math.Max(Math.Min(l_ClsGeometricUnits.X_InPixels, PosIpCtl_2010.MdlMain.MaxBrushWiHe), 1)
-        TSBtnPaintBrushHe.Text = Math.Max(Math.Min(l_ClsGeometricUnits.Y_InPixels, PosIpCtl_2010.MdlMain.MaxBrushWiHe), 1)
+        ' The pixel size is clamped to 1..MaxBrushWiHe and the boxes are rewritten in the current
+        ' units. A value that converts below 1 px becomes 1.
+        l_ClsGeometricUnits.X_InPixels = Math.Max(Math.Min(l_ClsGeometricUnits.X_InPixels, PosIpCtl_2010.MdlMain.MaxBrushWiHe), 1)
+        l_ClsGeometricUnits.Y_InPixels = Math.Max(Math.Min(l_ClsGeometricUnits.Y_InPixels, PosIpCtl_2010.MdlMain.MaxBrushWiHe), 1)
+        TSBtnPaintBrushWi.Text = l_ClsGeometricUnits.x_InCurrentUnits
+        TSBtnPaintBrushHe.Text = l_ClsGeometricUnits.y_InCurrentUnits
         SetPaintBrushPropertyChanges()
 
 

@@ -242,15 +242,23 @@ Public Class WebTests
                  Dim l_Main As FrmMain = MainForm()
                  Dim l_First As CtlPPPImager = OpenImage(MakeImageFile(Color.Red))
                  Dim l_Second As CtlPPPImager = OpenImage(MakeImageFile(Color.Blue))
+                 Dim l_Wi As String = l_Main.TSBtnPaintBrushWi.Text
                  l_Main.MenuUnitsCentimeters.PerformClick()
                  Dim l_Grid As Boolean = l_Main.Properties_ShowGrid
+                 Dim l_LeaveBrushBox As Action = Sub() GetType(FrmMain).GetMethod("TSBtnPaintBrushWiHe_LostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l_Main, {l_Main.TSBtnPaintBrushWi, EventArgs.Empty})
                  l_Main.MenuToggleGrid.PerformClick()
                  Try
                      Assert.Equal({EnumUnitsName.Centimeter, EnumUnitsName.Centimeter}, {l_First.Units, l_Second.Units})
                      Assert.Equal("(cm)", l_Main.TSBtnUnits.Text)
                      Assert.Equal({Not l_Grid, Not l_Grid}, {l_First.Switch_ShowGrid, l_Second.Switch_ShowGrid})
+                     ' A brush size typed in cm is still shown in cm once its box is left.
+                     l_Main.TSBtnPaintBrushWi.Text = "1"
+                     l_LeaveBrushBox()
+                     Assert.Equal("1", l_Main.TSBtnPaintBrushWi.Text)
                  Finally
                      l_Main.MenuUnitsPixels.PerformClick()
+                     l_Main.TSBtnPaintBrushWi.Text = l_Wi
+                     l_LeaveBrushBox()
                      l_Main.MenuToggleGrid.PerformClick()
                      CloseAllImages()
                  End Try
