@@ -3,7 +3,7 @@ Imports PosIpCtl_2010
 Imports Xunit
 Imports PhotoPosPro3.Tests.ToolsTests
 
-''' <summary>Selection moves, tool options and mouse/key work on the canvas (issue 13), through FrmMain's handlers and the imager's mouse and key events.</summary>
+''' <summary>Selection moves, tool options and mouse/key work on the canvas, through FrmMain's handlers and the imager's mouse and key events.</summary>
 Public Class CanvasToolsTests
 
     Private Shared Sub Key(ByVal l_Img As CtlPPPImager, ByVal l_Key As Keys)

@@ -4,7 +4,7 @@ Imports Telerik.WinControls.UI.Docking
 Imports Xunit
 Imports PhotoPosPro3.Tests.ToolsTests
 
-''' <summary>The Edit menu's history and clipboard jobs and the View menu's jobs (issue 15), through FrmMain's menu items.</summary>
+''' <summary>The Edit menu's history and clipboard jobs and the View menu's jobs, through FrmMain's menu items.</summary>
 Public Class EditViewTests
 
     ''' <summary>Puts a setting back as it was before the test ("" = it was not there).</summary>

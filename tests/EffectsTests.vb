@@ -3,7 +3,7 @@ Imports PosIpCtl_2010
 Imports Telerik.WinControls.UI
 Imports Xunit
 
-''' <summary>The Image, Adjustments, Filters and Effects menus on a small picture (issue: the engine's raster and vectorial actions).</summary>
+''' <summary>The Image, Adjustments, Filters and Effects menus on a small picture.</summary>
 Public Class EffectsTests
 
     ''' <summary>A 40 x 30 picture: a red/green gradient on blue, a light square in the middle and one dark speck.</summary>

@@ -2,7 +2,7 @@ Imports Photo_Pos_Pro_3
 Imports PosIpCtl_2010
 Imports Xunit
 
-''' <summary>The file jobs joined to the menus (issue: file jobs) and the freeware save-size rule.</summary>
+''' <summary>The file jobs joined to the menus and the freeware save-size rule.</summary>
 Public Class FileTests
 
     ''' <summary>
@@ -298,7 +298,7 @@ Public Class FileTests
              End Sub)
     End Sub
 
-#Region "Menu file jobs (issue 15)"
+#Region "Menu file jobs"
 
     ''' <summary>
     ''' A new folder of the test's own, set as the folder the file dialogs of the FrmMain field

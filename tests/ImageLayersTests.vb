@@ -3,7 +3,7 @@ Imports PosIpCtl_2010
 Imports Xunit
 Imports PhotoPosPro3.Tests.ToolsTests
 
-''' <summary>The Image menu's rotate, colour and info items, and the Layers and Selections menus (issue 15), through FrmMain's handlers.</summary>
+''' <summary>The Image menu's rotate, colour and info items, and the Layers and Selections menus, through FrmMain's handlers.</summary>
 Public Class ImageLayersTests
 
     ''' <summary>The size of the selection's bounds, read by cropping to it and undoing the crop.</summary>

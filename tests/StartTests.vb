@@ -2,7 +2,7 @@ Imports Photo_Pos_Pro_3
 Imports Telerik.WinControls.UI.Docking
 Imports Xunit
 
-''' <summary>The start sequence and the shutdown's settings round trip (issue: the program starts).</summary>
+''' <summary>The start sequence and the shutdown's settings round trip.</summary>
 Public Class StartTests
 
     <Fact>

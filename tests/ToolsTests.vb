@@ -3,7 +3,7 @@ Imports PosIpCtl_2010
 Imports Telerik.WinControls
 Imports Xunit
 
-''' <summary>Tools, selections, layers, objects and text (issue 7): each tool family through FrmMain's buttons and a drag on the canvas.</summary>
+''' <summary>Tools, selections, layers, objects and text: each tool family through FrmMain's buttons and a drag on the canvas.</summary>
 Public Class ToolsTests
 
     ''' <summary>Presses, moves and releases the left button over the image points (image coordinates).</summary>

@@ -3,7 +3,7 @@ Imports PosIpCtl_2010
 Imports Telerik.WinControls.UI
 Imports Xunit
 
-''' <summary>The main window's tools, option strips and shortcuts reached by mouse and keys (issue 11).</summary>
+''' <summary>The main window's tools, option strips and shortcuts reached by mouse and keys.</summary>
 Public Class UITests
 
     ''' <summary>Moves to, presses and releases the left button at the point of the strip (strip coordinates).</summary>
@@ -150,7 +150,7 @@ Public Class UITests
              End Sub)
     End Sub
 
-#Region " Issue 21: split-button bodies, the paint-brush strip's texture picker and boxes, the document tabs' menu "
+#Region " Split-button bodies, the paint-brush strip's texture picker and boxes, the document tabs' menu "
     Private Shared Function Invoke(ByVal l_Target As Object, ByVal l_Type As Type, ByVal l_Name As String, ByVal ParamArray l_Args As Object()) As Object
         Return l_Type.GetMethod(l_Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Target, l_Args)
     End Function

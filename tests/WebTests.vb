@@ -4,7 +4,7 @@ Imports PosIpCtl_2010
 Imports PPPWebServer
 Imports Xunit
 
-''' <summary>View themes, the server's answers, the home page's links and the licence gates (issue: View, Help, premium, web).</summary>
+''' <summary>View themes, the server's answers, the home page's links and the licence gates.</summary>
 Public Class WebTests
     Private Shared l_Server As ClsPPPWebServer
     ''' <summary>
