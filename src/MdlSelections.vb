@@ -1,5 +1,5 @@
 ''' <summary>
-''' Selection helpers of the program. FrmMain.4.vb imports this module; it uses none of its
+''' Selection helpers of the program. FrmMain.ToolbarItemsInit.vb imports this module; it uses none of its
 ''' members, so the module is empty.
 ''' </summary>
 Public Module MdlSelections
