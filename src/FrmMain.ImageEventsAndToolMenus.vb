@@ -111,9 +111,7 @@ Partial Public Class FrmMain
         End If
 
         TextBoxSamplerPreview.Text = lColorCode
-        If Not (TextBoxSamplerPreview.Font.Name = "Arial" AndAlso TextBoxSamplerPreview.Font.Size = 7 AndAlso TextBoxSamplerPreview.Font.Style = FontStyle.Regular) Then
-            TextBoxSamplerPreview.Font = New Font("Arial", 7)
-        End If
+        If TextBoxSamplerPreview.Font.Size <> 7 Then TextBoxSamplerPreview.Font = New Font("Arial", 7)
         ' Alpha is forced to 255, so the preview always paints the colour fully opaque, whatever
         ' alpha was picked.
         TextBoxSamplerPreview.BackColor = System.Drawing.Color.FromArgb(255, PickedColor)
