@@ -44,8 +44,8 @@ Public Module MdlMain
     ''' The main editor's interface: one main window whose documents and tool panels are docked
     ''' (or floating) in RadDock1, or MDI child windows with the tool panels docked at the side.
     ''' The files name the docking interface SingleScreen, SingleWinAndDockFloats,
-    ''' DockingInterface and (in FrmMain.MenuHandlersEditView.vb, whose branches use the dock windows)
-    ''' MDIWindowInterface; all carry one value so the code paths meet.
+    ''' DockingInterface and (in FrmMain.MenuHandlersEditView.vb, whose branches use the dock
+    ''' windows) MDIWindowInterface; all carry one value so the code paths meet.
     ''' </summary>
     Public Enum AppInterfacesType
         SingleWinAndDockFloats = 0
