@@ -377,8 +377,8 @@ Partial Public Class FrmMain
                 LocalLineCurveVobj.CurveTensValue = CtlCurveTens.Value
 
                 ' The draw style is read back from the three toggle buttons, not from a separate
-                ' field.
-                LocalLineCurveVobj.ShapeDrawStyle = GetClosedCurveDrawStyleFromShapeDrawStyleToolbarButtonsState()
+                ' field, and only for a style change: the buttons are off at any other change.
+                If PropertyToChange = PosIpCtl_2010.LineObjectProperyName.ClosedCurveDrawStyle Then LocalLineCurveVobj.ShapeDrawStyle = GetClosedCurveDrawStyleFromShapeDrawStyleToolbarButtonsState()
             End If
 
         Else

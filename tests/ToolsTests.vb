@@ -161,6 +161,11 @@ Public Class ToolsTests
         OnUI(Sub()
                  Dim l_Main As FrmMain = Nothing
                  Dim l_Img As CtlPPPImager = Start(l_Main)
+                 ' A closed curve's style outlives a thickness change too (no button starts this tool; its strip does).
+                 l_Main.CurrentMainWorkingTool = CtlPPPImager.EditingToolType.FilledClosedCurves
+                 l_Main.TSBtnClosedCurveTypeOutlined.PerformClick()
+                 GetType(FrmMain).GetMethod("CtlLineThickness_PopupNewValueSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_Main, {5.0F})
+                 Assert.Equal(ShapeDrawStyle.Outlined, CType(GetType(FrmMain).GetField("IdlBfr_VOBJClosedCurves", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Main), Cls2010VectorialObject).ShapeDrawStyle)
                  l_Main.TSBtnCommonShapes.PerformClick()
                  Assert.True(Shown(l_Main.CommandBarStripShapes))
                  ' A thickness change keeps the draw style picked before it.
