@@ -14,26 +14,39 @@ Public Class FileTests
         Dim l_Queue As New Queue(Of String)(l_Steps)
         Dim l_Texts As New List(Of String)
         Dim l_Timer As New Timer With {.Interval = 150}
-        ' A dialog is acted on once while it shows (its button is clicked after the tick returns).
+        ' A dialog is acted on once while it shows (its button is clicked after the tick returns, a file
+        ' dialog's at once).
         Dim l_Done As New HashSet(Of Form)
         AddHandler l_Timer.Tick, Sub()
                                      l_Done.RemoveWhere(Function(f) Not f.Visible)
                                      For Each l_Form As Form In Application.OpenForms.Cast(Of Form).ToList
-                                         If Not (l_Form.Modal AndAlso l_Form.Visible) OrElse Not l_Done.Add(l_Form) Then Continue For
-                                         Dim l_Field = l_Form.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                         l_Texts.Add(l_Form.Text & ": " & If(l_Field Is Nothing, "", CStr(l_Field.GetValue(l_Form))))
-                                         Dim l_Step As String = If(l_Queue.Count > 0, l_Queue.Peek, "")
-                                         Dim l_Controls As List(Of Control) = AllControls(l_Form)
-                                         Dim l_Fits As Boolean = l_Step <> "" AndAlso If(l_Step.StartsWith("="), l_Controls.Any(Function(c) TypeOf c Is TextBox Or TypeOf c Is ComboBox), l_Controls.Any(Function(c) c.Name = l_Step Or c.Text.Replace("&", "").Trim = l_Step))
-                                         If l_Fits Then l_Queue.Dequeue() Else If l_Step <> "" Then l_Step = "OK"
-                                         If l_Step.StartsWith("=") Then
-                                             For Each l_Box As Control In l_Controls.Where(Function(c) TypeOf c Is TextBox Or TypeOf c Is ComboBox)
-                                                 l_Box.Text = l_Step.Substring(1)
-                                             Next
-                                             l_Step = "Open|Save|OK"
-                                         End If
-                                         Dim l_Button As Button = l_Controls.OfType(Of Button).FirstOrDefault(Function(b) l_Step <> "" And (b.Name = l_Step Or l_Step.Split("|"c).Contains(b.Text.Replace("&", "").Trim)))
-                                         If l_Button IsNot Nothing Then l_Button.BeginInvoke(New Action(AddressOf l_Button.PerformClick)) Else l_Form.DialogResult = If(l_Step = "", DialogResult.Cancel, DialogResult.OK)
+                                         If Not (l_Form.Modal AndAlso l_Form.Visible) OrElse l_Done.Contains(l_Form) Then Continue For
+                                         ' Mono's file dialog, at Open or Cancel, waits here for a lock that its thumbnail thread
+                                         ' holds while it waits for this thread: its button is clicked at once, holding that lock.
+                                         Dim l_View As Control = AllControls(l_Form).FirstOrDefault(Function(c) c.GetType.Name = "MWFFileView")
+                                         Dim l_Creator As Object = If(l_View Is Nothing, Nothing, l_View.GetType.GetField("thumbCreator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_View))
+                                         Dim l_Lock As Object = If(l_Creator Is Nothing, New Object, l_Creator.GetType.GetField("lockobject", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Creator))
+                                         If Not Threading.Monitor.TryEnter(l_Lock) Then Continue For
+                                         l_Done.Add(l_Form)
+                                         Try
+                                             Dim l_Field = l_Form.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                             l_Texts.Add(l_Form.Text & ": " & If(l_Field Is Nothing, "", CStr(l_Field.GetValue(l_Form))))
+                                             Dim l_Step As String = If(l_Queue.Count > 0, l_Queue.Peek, "")
+                                             Dim l_Controls As List(Of Control) = AllControls(l_Form)
+                                             Dim l_Fits As Boolean = l_Step <> "" AndAlso If(l_Step.StartsWith("="), l_Controls.Any(Function(c) TypeOf c Is TextBox Or TypeOf c Is ComboBox), l_Controls.Any(Function(c) c.Name = l_Step Or c.Text.Replace("&", "").Trim = l_Step))
+                                             If l_Fits Then l_Queue.Dequeue() Else If l_Step <> "" Then l_Step = "OK"
+                                             If l_Step.StartsWith("=") Then
+                                                 For Each l_Box As Control In l_Controls.Where(Function(c) TypeOf c Is TextBox Or TypeOf c Is ComboBox)
+                                                     l_Box.Text = l_Step.Substring(1)
+                                                 Next
+                                                 l_Step = "Open|Save|OK"
+                                             End If
+                                             Dim l_Button As Button = l_Controls.OfType(Of Button).FirstOrDefault(Function(b) l_Step <> "" And (b.Name = l_Step Or l_Step.Split("|"c).Contains(b.Text.Replace("&", "").Trim)))
+                                             If l_View IsNot Nothing AndAlso l_Button IsNot Nothing Then l_Button.PerformClick() : Continue For
+                                             If l_Button IsNot Nothing Then l_Button.BeginInvoke(New Action(AddressOf l_Button.PerformClick)) Else l_Form.DialogResult = If(l_Step = "", DialogResult.Cancel, DialogResult.OK)
+                                         Finally
+                                             Threading.Monitor.Exit(l_Lock)
+                                         End Try
                                      Next
                                  End Sub
         l_Timer.Start()
