@@ -23,7 +23,8 @@ Public Class FileTests
                                          If Not (l_Form.Modal AndAlso l_Form.Visible) OrElse l_Done.Contains(l_Form) Then Continue For
                                          ' Mono's file dialog, at Open or Cancel, waits here for a lock that its thumbnail thread
                                          ' holds while it waits for this thread: its button is clicked at once, holding that lock.
-                                         Dim l_View As Control = AllControls(l_Form).FirstOrDefault(Function(c) c.GetType.Name = "MWFFileView")
+                                         Dim l_Controls As List(Of Control) = AllControls(l_Form)
+                                         Dim l_View As Control = l_Controls.FirstOrDefault(Function(c) c.GetType.Name = "MWFFileView")
                                          Dim l_Creator As Object = If(l_View Is Nothing, Nothing, l_View.GetType.GetField("thumbCreator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_View))
                                          Dim l_Lock As Object = If(l_Creator Is Nothing, New Object, l_Creator.GetType.GetField("lockobject", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(l_Creator))
                                          If Not Threading.Monitor.TryEnter(l_Lock) Then Continue For
@@ -32,7 +33,6 @@ Public Class FileTests
                                              Dim l_Field = l_Form.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                              l_Texts.Add(l_Form.Text & ": " & If(l_Field Is Nothing, "", CStr(l_Field.GetValue(l_Form))))
                                              Dim l_Step As String = If(l_Queue.Count > 0, l_Queue.Peek, "")
-                                             Dim l_Controls As List(Of Control) = AllControls(l_Form)
                                              Dim l_Fits As Boolean = l_Step <> "" AndAlso If(l_Step.StartsWith("="), l_Controls.Any(Function(c) TypeOf c Is TextBox Or TypeOf c Is ComboBox), l_Controls.Any(Function(c) c.Name = l_Step Or c.Text.Replace("&", "").Trim = l_Step))
                                              If l_Fits Then l_Queue.Dequeue() Else If l_Step <> "" Then l_Step = "OK"
                                              If l_Step.StartsWith("=") Then
